@@ -1,0 +1,49 @@
+Partial Class FrmEmployeeList
+    Inherits Crownwood.DotNetMagic.Forms.DotNetMagicForm
+
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents NewToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents EditToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CollapseToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ExpandToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tvEmp As Crownwood.DotNetMagic.Controls.TreeControl
+    Friend WithEvents ContextMenuAction As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents OpenEmployeeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddEmployeeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteEmployeeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AddLogToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddGoalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuGoal As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents OpenGoalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddNewGoalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteGoalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReviewToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ContextMenuGroup As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AddGroupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddEmployeeToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditGroupMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteGroupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CutToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PasteToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ContextMenuLog As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents OpenLogToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddNewLogToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteLogToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuReview As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents cboStsRec As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ReactivateGroupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuEmptyGoal As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AddNewGoalToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEmptyLog As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AddNewLogToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEmptyAppraisal As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AddNewAppraisalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GraphToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SummarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsRenameBusiness As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents RenameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

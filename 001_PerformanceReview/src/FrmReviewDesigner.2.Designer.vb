@@ -1,0 +1,57 @@
+Partial Class FrmReviewDesigner
+    Inherits Crownwood.DotNetMagic.Forms.DotNetMagicForm
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents NewToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OpenToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PrintToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtFormName As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TabControl1 As Crownwood.DotNetMagic.Controls.TabControl
+    Friend WithEvents TabPage1 As Crownwood.DotNetMagic.Controls.TabPage
+    Friend WithEvents TabPage2 As Crownwood.DotNetMagic.Controls.TabPage
+    Friend WithEvents TabPage3 As Crownwood.DotNetMagic.Controls.TabPage
+    Friend WithEvents TabPage4 As Crownwood.DotNetMagic.Controls.TabPage
+    Friend WithEvents TabPage5 As Crownwood.DotNetMagic.Controls.TabPage
+    Friend WithEvents btnAddExplanatoryText As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents btnCustomCoaching As System.Windows.Forms.Button
+    Friend WithEvents btnDeselSection As System.Windows.Forms.Button
+    Friend WithEvents btnSelSection As System.Windows.Forms.Button
+    Friend WithEvents dgSelectedSection As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgAvailSections As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgAvailCompetency As System.Windows.Forms.DataGridView
+    Friend WithEvents cbFactor As System.Windows.Forms.CheckBox
+    Friend WithEvents btnDeselCompetency As System.Windows.Forms.Button
+    Friend WithEvents btnSelCompetency As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnSubtitutesnames As System.Windows.Forms.Button
+    Friend WithEvents dgSelectedCompetency As System.Windows.Forms.DataGridView
+    Friend WithEvents btnCompExplanTxt As System.Windows.Forms.Button
+    Friend WithEvents btnDeselHeading As System.Windows.Forms.Button
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgAvailFields As System.Windows.Forms.DataGridView
+    Friend WithEvents btnSelHeading As System.Windows.Forms.Button
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtTitle As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dgSelectedFields As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents cbAdjustSection As System.Windows.Forms.CheckBox
+    Friend WithEvents cbAdjustCompetency As System.Windows.Forms.CheckBox
+    Friend WithEvents cbUseCompetency As System.Windows.Forms.CheckBox
+    Friend WithEvents cbUseGoal As System.Windows.Forms.CheckBox
+    Friend WithEvents rbNumber As System.Windows.Forms.RadioButton
+End Class

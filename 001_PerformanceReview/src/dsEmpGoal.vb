@@ -1,0 +1,6 @@
+Partial Public Class dsEmpGoal
+    Partial Class dtGoalListDataTable
+
+    End Class
+
+End Class
