@@ -1,0 +1,30 @@
+#!/usr/bin/env bash
+# Builds the solution and runs the xunit tests under Mono on a private Xvfb display.
+# Ends with the line "N passed, N failed" taken from the runner's totals.
+set -uo pipefail
+cd "$(dirname "$0")"
+dotnet build PerformanceReview.sln -c Release -nologo -v q || exit 1
+pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
+runner="$pkgs/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
+export MONO_IOMAP=all
+if [ -z "${TEST_DISPLAY:-}" ]; then
+  Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  xvfb=$!
+  trap 'kill $xvfb 2>/dev/null' EXIT
+  export DISPLAY=:97
+  sleep 1
+else
+  export DISPLAY=$TEST_DISPLAY
+fi
+log=$(mktemp)
+mono "$runner" tests/bin/Release/net48/PerformanceReview.Tests.dll -noshadow -parallel none "$@" 2>&1 | tee "$log"
+rc=${PIPESTATUS[0]}
+total=$(grep -E '^=== TEST EXECUTION SUMMARY ===' -A 20 "$log" | grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' | tail -1)
+rm -f "$log"
+if [ -z "$total" ]; then echo "0 passed, 1 failed"; exit 1; fi
+t=$(echo "$total" | sed -E 's/Total: ([0-9]+).*/\1/')
+e=$(echo "$total" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
+f=$(echo "$total" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
+s=$(echo "$total" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
+echo "$((t - f - s)) passed, $((f + e)) failed, $s skipped"
+exit $rc
