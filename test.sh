@@ -3,21 +3,25 @@
 # Ends with the line "N passed, N failed" taken from the runner's totals.
 set -uo pipefail
 cd "$(dirname "$0")"
-dotnet build PerformanceReview.sln -c Release -nologo -v q || exit 1
+# ARTIFACTS=/some/dir builds into that folder instead of bin/ and obj/ (for builds side by side).
+if [ -n "${ARTIFACTS:-}" ]; then
+  dotnet build PerformanceReview.sln -c Release -nologo -v q -p:ArtifactsPath="$ARTIFACTS" || exit 1
+  dll="$ARTIFACTS/bin/PerformanceReview.Tests/release/PerformanceReview.Tests.dll"
+else
+  dotnet build PerformanceReview.sln -c Release -nologo -v q || exit 1
+  dll=tests/bin/Release/net48/PerformanceReview.Tests.dll
+fi
 pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 runner="$pkgs/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 export MONO_IOMAP=all
-if [ -z "${TEST_DISPLAY:-}" ]; then
-  Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 &
-  xvfb=$!
-  trap 'kill $xvfb 2>/dev/null' EXIT
-  export DISPLAY=:97
-  sleep 1
-else
-  export DISPLAY=$TEST_DISPLAY
-fi
+dfile=$(mktemp)
+Xvfb -displayfd 3 -screen 0 1280x1024x24 3>"$dfile" >/dev/null 2>&1 &
+xvfb=$!
+trap 'kill $xvfb 2>/dev/null; rm -f "$dfile"' EXIT
+for i in $(seq 50); do [ -s "$dfile" ] && break; sleep 0.1; done
+export DISPLAY=:$(head -1 "$dfile")
 log=$(mktemp)
-mono "$runner" tests/bin/Release/net48/PerformanceReview.Tests.dll -noshadow -parallel none "$@" 2>&1 | tee "$log"
+mono "$runner" "$dll" -noshadow -parallel none "$@" 2>&1 | tee "$log"
 rc=${PIPESTATUS[0]}
 total=$(grep -E '^=== TEST EXECUTION SUMMARY ===' -A 20 "$log" | grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' | tail -1)
 rm -f "$log"
