@@ -3,7 +3,7 @@ Option Explicit On
 Imports System
 Imports System.Drawing
 Imports System.Windows.Forms
-Imports System.Data.OleDb
+Imports OleDb
 
 ''' <summary>
 ''' OK sets isOK and then closes through the Cancel handler, so isOK ends True only when OK was

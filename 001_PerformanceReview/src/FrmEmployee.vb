@@ -211,8 +211,8 @@ Public Class FrmEmployee
                     GlobalVariable.oUser.SaveUserConfiguration(2, IIf(cbManager.Checked = True, "1", "0"), "Is employee Manager ?", txtUserID.Text.Trim)
 
                     If dtreviewee.Rows.Count > 0 Then
-                        Dim comm As System.Data.OleDb.OleDbCommand = GlobalVariable.oEmp.dbEmpDetail.Connection.CreateCommand()
-                        Dim tran As System.Data.OleDb.OleDbTransaction = GlobalVariable.oEmp.dbEmpDetail.Connection.BeginTransaction
+                        Dim comm As OleDb.OleDbCommand = GlobalVariable.oEmp.dbEmpDetail.Connection.CreateCommand()
+                        Dim tran As OleDb.OleDbTransaction = GlobalVariable.oEmp.dbEmpDetail.Connection.BeginTransaction
 
                         comm.Transaction = tran
                         Dim msg As FrmMsgBlankForm = New FrmMsgBlankForm

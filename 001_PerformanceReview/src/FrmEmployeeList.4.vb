@@ -272,7 +272,7 @@ Partial Public Class FrmEmployeeList
 
     Private Sub CutToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripButton.Click
         'Check for Demo Version
-        Dim prodInfo As MAUS_Product_Activation.clsActivation.ProdInfo = ActivationInst.MyProdInfo
+        Dim prodInfo As BRADANOR_Product_Activation.clsActivation.ProdInfo = ActivationInst.MyProdInfo
         ' Cut and Paste both stop here in the demo version before touching the selection or the
         ' clipboard Tag.
         If prodInfo.IsDemoVersion Then
@@ -298,7 +298,7 @@ Partial Public Class FrmEmployeeList
 
     Private Sub PasteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripButton.Click
         'Check for Demo Version
-        Dim prodInfo As MAUS_Product_Activation.clsActivation.ProdInfo = ActivationInst.MyProdInfo
+        Dim prodInfo As BRADANOR_Product_Activation.clsActivation.ProdInfo = ActivationInst.MyProdInfo
         If prodInfo.IsDemoVersion Then
             Dim frmEvalMsg As New frmEvalMsgBox
             frmEvalMsg.ShowDialog()

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 Imports tern.ProblemDetection
 Imports PerformanceReview.clsAppraisGraph
 Imports Microsoft.VisualBasic

@@ -414,9 +414,9 @@ Public Class FrmGoalByEmployee3
         Dim tblGoalList As DataTable = Nothing
         Dim rslt As Boolean = False
         If cboPeriod.SelectedIndex <> 3 Then
-            rslt = oEmpGoal.GetGoalList(empID, FromDate, ToDate, tblGoalList)
+            rslt = oEmpGoal.GetGoalList(CInt(empID), FromDate, ToDate, tblGoalList)
         Else
-            rslt = oEmpGoal.GetGoalList(empID, tblGoalList)
+            rslt = oEmpGoal.GetGoalList(CInt(empID), tblGoalList)
         End If
         Dim CatID As Int32
         Dim CatGoal As String
@@ -457,7 +457,7 @@ Public Class FrmGoalByEmployee3
     ''' </summary>
     Private Sub ShowListView()
         Dim tbl As DataTable = Nothing
-        oEmpGoal.GetGoalList(oUser.empTreeID, tbl)
+        oEmpGoal.GetGoalList(CInt(oUser.empTreeID), tbl)
         Dim dtArr() As DataRow
         If cboGoalStatus.SelectedIndex = 0 Then
             dtArr = tbl.Select
@@ -495,7 +495,7 @@ Public Class FrmGoalByEmployee3
     Private Sub ShowByPeriodeListView()
         lvList.Items.Clear()
         Dim tbl As DataTable = Nothing
-        oEmpGoal.GetGoalList(oUser.empTreeID, FromDate, ToDate, tbl)
+        oEmpGoal.GetGoalList(CInt(oUser.empTreeID), FromDate, ToDate, tbl)
         Dim dtArr() As DataRow
         If cboGoalStatus.SelectedIndex = 0 Then
             dtArr = tbl.Select

@@ -46,15 +46,15 @@ Public Class FrmListFinalAppraisal
         ' A non-admin always gets their own node first. A manager then gets one node per ID from
         ' GetListEmployee, split on ", ". For example, "12, 15" adds employees 12 and 15. A blank
         ' list adds nothing, and a non-numeric entry makes Convert.ToInt32 throw.
-        If Not My.Application.oUser.isAdmin Then
-            DisplayEmployeeTrs(My.Application.oUser.empTreeID)
+        If Not GlobalVariable.oUser.isAdmin Then
+            DisplayEmployeeTrs(GlobalVariable.oUser.empTreeID)
 
-            If My.Application.oUser.isManager Then
+            If GlobalVariable.oUser.isManager Then
                 Dim arr() As String
                 Dim sList As String
                 Dim i As Integer
 
-                sList = GetListEmployee(My.Application.oUser.empTreeID)
+                sList = GetListEmployee(GlobalVariable.oUser.empTreeID)
                 If sList.Trim <> "" Then
                     arr = Split(sList, ", ")
                     For i = 0 To arr.Length - 1
@@ -99,7 +99,7 @@ Public Class FrmListFinalAppraisal
             For Each row As DataRow In oDT.Rows
                 oE1 = New MyAppraisalNodeList()
 
-                If CInt(row("Category")) = 1 And (Not My.Application.oUser.isAdmin And Not My.Application.oUser.isManager) Then
+                If CInt(row("Category")) = 1 And (Not GlobalVariable.oUser.isAdmin And Not GlobalVariable.oUser.isManager) Then
                     PV = PV + 1
                     oE1 = New MyAppraisalNodeList(row("ReviewerID"), "PEER - " & PV, row("ReviewPeriodStartDate"), row("ReviewPeriodEndDate"), GlobalVariable.oConfig.GetReviewStatus(row("Status")))
 

@@ -1,4 +1,4 @@
-Imports MAUS_Product_Activation
+Imports BRADANOR_Product_Activation
 
 ''' <summary>
 ''' The main window hosts one child form at a time inside the right panel of SplitContainer3, chosen
@@ -240,7 +240,7 @@ Public Class FrmMainMenu
     ''' DblChkActStatusHandler.
     ''' </summary>
     Private Delegate Sub DblChkHandler(ByVal ActivationResult As clsActivation.ActivationResultStatus, ByVal rtnMsg As String)
-    Private Sub _activationInst_DblCheckActStatusComplete(ByVal ActivationResult As MAUS_Product_Activation.clsActivation.ActivationResultStatus, ByVal rtnMsg As String) Handles _activationInst.DblCheckActStatusComplete
+    Private Sub _activationInst_DblCheckActStatusComplete(ByVal ActivationResult As BRADANOR_Product_Activation.clsActivation.ActivationResultStatus, ByVal rtnMsg As String) Handles _activationInst.DblCheckActStatusComplete
         ' BeginInvoke queues the handler on the thread that owns this form and returns at once, so
         ' the message box and any End run on the UI thread whichever thread raised the event.
         Me.BeginInvoke(New DblChkHandler(AddressOf DblChkActStatusHandler), ActivationResult, rtnMsg)

@@ -1,5 +1,5 @@
 Imports System.Data
-Imports System.Data.OleDb
+Imports OleDb
 ''' <summary>
 ''' Shows the review documents locked by one user and releases a chosen lock. The user ID kept in
 ''' lblUserName.Tag is the state every grid load reads: load seeds it from oUser, the picker

@@ -772,7 +772,7 @@ Public Class FrmReviewResult
                 .DefaultExt = "RTF"
                 .FilterIndex = 0
                 .Title = "Export Performance Review"
-                If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                If .ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
                     Try
                         s = .FileName
                         Me.wbv.GetLock()

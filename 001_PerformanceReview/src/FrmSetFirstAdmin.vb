@@ -1,6 +1,6 @@
 Imports System.IO
 Imports System.Windows.Forms
-Imports System.Data.OleDb
+Imports OleDb
 Imports CompPerformanceReview
 ''' <summary>
 ''' Designer-generated partial of the same class supplies the controls. The dialog ends with

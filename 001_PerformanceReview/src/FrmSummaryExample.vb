@@ -71,7 +71,7 @@ Public Class FrmSummaryExample
         ' Setting Handled suppresses the default drawing, so column 0 shows only what
         ' PintaDegradado paints from the cell's Cat value.
         e.Handled = True
-        PintaDegradado(Color.DarkBlue, e, dgList.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, False)
+        Bar.PintaDegradado(Color.DarkBlue, e, dgList.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, False)
 
 
     End Sub

@@ -537,4 +537,9 @@ Module GlobalFunctions
         oFrm.ShowDialog()
         oFrm = Nothing
     End Sub
+
+    ''' <summary>"JAN" … "DEC" for month 1 … 12, the month columns of FrmCalAppraisal.</summary>
+    Public Function GetMonthName(ByVal month As Integer) As String
+        Return Globalization.CultureInfo.InvariantCulture.DateTimeFormat.GetAbbreviatedMonthName(month).ToUpperInvariant()
+    End Function
 End Module

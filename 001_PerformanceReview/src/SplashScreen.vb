@@ -63,13 +63,13 @@ Public NotInheritable Class SplashScreen
 
     ''' <summary>
     ''' Returns False only after it has shown the exception message itself, so the caller throws
-    ''' without a message of its own. The presence of InstallGUID.INI in the common data folder is
-    ''' the installed marker. Its name differs in case from the copied InstallGuid.ini, which still
-    ''' matches on the case-insensitive Windows file system.
+    ''' without a message of its own. The presence of InstallGuid.ini in the common data folder is
+    ''' the installed marker. It is checked under the name it is copied with, as file names are
+    ''' case-sensitive under Linux.
     ''' </summary>
     Private Function InitCommonApplicationData() As Boolean
         Try
-            If Not System.IO.File.Exists(CommonAppDataProductDir & "\InstallGUID.INI") Then   'if product NOT installed
+            If Not System.IO.File.Exists(CommonAppDataProductDir & "\InstallGuid.ini") Then   'if product NOT installed
                 Call CopyAllNecessaryFilesToCommonAppDataFolder()
 
                 ' FirstExec.txt is deleted in both branches, so the reinstall prompt below appears
@@ -156,7 +156,7 @@ Public NotInheritable Class SplashScreen
         System.IO.File.Copy(System.IO.Path.Combine(Application.StartupPath, SettingsINIFileName), System.IO.Path.Combine(CommonAppDataProductDir, SettingsINIFileName), True)
 
         ' The Template folder is only checked for existence here, not copied.
-        Dim tmpSpecificFolderName As String = "Template"
+        Dim tmpSpecificFolderName As String = "template"
         TargetDir = System.IO.Path.Combine(Application.StartupPath, tmpSpecificFolderName)
         If Not System.IO.Directory.Exists(TargetDir) Then
             Throw New System.Exception    'this error msg should NEVER reach the user.

@@ -1,4 +1,8 @@
 Public Class Configuration
+    Public Enum EnumSource
+        Core = 1
+        Supplied = 2
+    End Enum
     ''' <summary>
     ''' Database helper that every method in this class queries through. The constructor creates it;
     ''' its ErrMessage property is read after a call to decide whether that call failed.

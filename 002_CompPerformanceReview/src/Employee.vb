@@ -1,5 +1,5 @@
 Option Strict Off
-Imports System.Data.OleDb
+Imports OleDb
 ''' <summary>
 ''' Keeps groups and employees as rows of one employeeTree table, each linked to its parent by
 ''' PNodeID and carrying a Depth, with each employee's job, pay and reviewer data in a second
@@ -7,6 +7,11 @@ Imports System.Data.OleDb
 ''' ErrMessage rather than throwing.
 ''' </summary>
 Public Class Employee
+   Public Enum ReviewCategory
+      User = 0
+      Peer = 1
+      Manager = 2
+   End Enum
 
    ''' <summary>
    ''' Handle to the database that holds employeeTree. Every group and employee node lives there, so

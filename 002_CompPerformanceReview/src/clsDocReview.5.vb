@@ -6,7 +6,7 @@ Imports welvino.Utility.DB
 Imports welvino.Utility.XML
 Imports System.Data
 Imports System.Data.Odbc
-Imports System.Data.OleDb
+Imports OleDb
 Imports welvino.Utility
 Imports Microsoft.VisualBasic.Compatibility
 Partial Public Class clsDocReview

@@ -1,6 +1,9 @@
 Imports Microsoft.VisualBasic.Compatibility
 
 Partial Public Class clsDocReview
+    Public Enum REVIEW_TYPE
+        Elements = 1
+    End Enum
 
     'Declared like this so that we can test the functions in a stand-alone environment
 

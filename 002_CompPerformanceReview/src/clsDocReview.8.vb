@@ -2,22 +2,6 @@ Imports tern.ProductConfiguration
 Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 Partial Public Class clsDocReview
-  Private _EmployeeTreeID As Long
-  Private _ReviewerID As String
-  Private _endDate As Date
-  Private _JobCode As String
-  Private _Department As String
-  Private _Division As String
-  Private _Location As String
-  Private _ReviewerTitle As String
-  Private _NextReviewDate As Date
-  Private _Frequency As String
-  Private _taxstatus As String
-  Private _UDF2 As String
-  Private _UDF3 As String
-  Private _UDF4 As String
-  Private _ReviewFormName As String
-  Private _ReviewerComment As String
 
   Public Delegate Sub BlankDoc_DispSectionEventHandler(ByVal SectionName As String)
   Public Delegate Sub BlankDoc_DispSectionProgressEventHandler(ByVal sectionName As String, ByVal ival As Integer, ByVal UpperLimit As Integer)
@@ -103,7 +87,7 @@ Partial Public Class clsDocReview
       _dtCompetency.Rows.Clear()
       'CHANGED (06/04/2012)
       sCompetency = ""
-      Dim _con As New tern.ProductConfiguration.Configuration(dbConfigPath)
+      Dim _con As New Configuration(dbConfigPath)
       If _con.ErrMessage.Trim <> "" Then Err.Raise(402, , _con.ErrMessage)
       '------------------------------------
 

@@ -921,7 +921,7 @@ Partial Public Class clsDocReview
     ''' </summary>
     Private Sub AppendTextTableTMP(ByVal iTblSeq As Integer, ByVal vText As String, ByRef cRow As Integer, ByVal cCOl As Integer, _
                             ByVal fontname As String, ByVal fontsize As Integer, ByVal fontcolor As Double, _
-                            ByVal isBold As Boolean, Optional ByVal isAtEnd As Boolean = False)
+                            Optional ByVal isBold As Boolean = False, Optional ByVal isAtEnd As Boolean = False)
         Dim ok As Boolean
         ' isAtEnd only changes the fourth TerPosTable argument, from 0 to 1.
         If isAtEnd Then

@@ -1,5 +1,5 @@
 Imports System.Collections.Generic
-Imports System.Data.OleDb
+Imports OleDb
 Imports Microsoft.VisualBasic
 
 ''' <summary>
