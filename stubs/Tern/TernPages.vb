@@ -19,9 +19,12 @@ Namespace SubSystems.TE
         Private Shared ReadOnly Typo As New StringFormat(StringFormat.GenericTypographic) With {.FormatFlags = StringFormatFlags.MeasureTrailingSpaces}
 
         Private Shared Function NewMeasure() As Graphics
-            Dim g = Graphics.FromImage(New Bitmap(1, 1))
-            g.PageUnit = GraphicsUnit.Point
-            Return g
+            Return Graphics.FromImage(New Bitmap(1, 1))
+        End Function
+
+        ' Sizes are measured in pixels (Mono measures text in pixels whatever the page unit) and kept in points.
+        Private Shared Function LineH(f As Fmt) As Single
+            Return FontOf(f).GetHeight(Measure) * 72 / Measure.DpiX
         End Function
 
         Friend Shared Function FontOf(f As Fmt) As Font
@@ -40,7 +43,7 @@ Namespace SubSystems.TE
             Dim y As Single = 0, lw As Single = 0, lineP = a, line As New List(Of Piece)
             Dim flush = Sub(nextP As Integer)
                             Dim f = D.FmtAt(lineP, CurF)
-                            If line.Count = 0 Then line.Add(New Piece With {.P = lineP, .Text = "", .F = f, .H = FontOf(f).GetHeight(Measure)})
+                            If line.Count = 0 Then line.Add(New Piece With {.P = lineP, .Text = "", .F = f, .H = LineH(f)})
                             Dim lh = line.Max(Function(x) x.H), x1 = x0 + If(f.Align = 1, (w - lw) / 2, If(f.Align = 2, w - lw, 0))
                             For Each pc In line
                                 pc.X = x1
@@ -74,9 +77,9 @@ Namespace SubSystems.TE
                     End While
                     pc.Text = D.T.Substring(p, q - p).Replace(vbTab, "    ")
                     Dim key = D.F(p).Key() & "|" & pc.Text
-                    If Not Widths.ContainsKey(key) Then Widths(key) = Measure.MeasureString(pc.Text, FontOf(pc.F), PointF.Empty, Typo).Width
+                    If Not Widths.ContainsKey(key) Then Widths(key) = Measure.MeasureString(pc.Text, FontOf(pc.F), PointF.Empty, Typo).Width * 72 / Measure.DpiX
                     pc.W = Widths(key)
-                    pc.H = FontOf(pc.F).GetHeight(Measure)
+                    pc.H = LineH(pc.F)
                 End If
                 If lw + pc.W > w AndAlso line.Count > 0 Then flush(p)
                 line.Add(pc)
@@ -165,16 +168,16 @@ Namespace SubSystems.TE
                                           n = 0
                                       End Sub
             AddHandler pd.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
-                                         Dim g = e.Graphics, x0 = e.MarginBounds.Left * 0.72F, y0 = e.MarginBounds.Top * 0.72F
-                                         g.PageUnit = GraphicsUnit.Point
+                                         ' the page is in hundredths of an inch, the layout in points
+                                         Dim g = e.Graphics, k = 100 / 72.0F, x0 = e.MarginBounds.Left, y0 = e.MarginBounds.Top
                                          For Each pc In pages(n)
                                              If pc.Img IsNot Nothing Then
-                                                 g.DrawImage(pc.Img, x0 + pc.X, y0 + pc.Y, pc.W, pc.H)
+                                                 g.DrawImage(pc.Img, x0 + pc.X * k, y0 + pc.Y * k, pc.W * k, pc.H * k)
                                              ElseIf pc.F Is Nothing Then
-                                                 g.DrawRectangle(Pens.Black, x0 + pc.X, y0 + pc.Y, pc.W, pc.H)
+                                                 g.DrawRectangle(Pens.Black, x0 + pc.X * k, y0 + pc.Y * k, pc.W * k, pc.H * k)
                                              ElseIf pc.Text <> "" Then
                                                  Using br As New SolidBrush(Color.FromArgb(pc.F.Argb))
-                                                     g.DrawString(pc.Text, FontOf(pc.F), br, x0 + pc.X, y0 + pc.Y, Typo)
+                                                     g.DrawString(pc.Text, FontOf(pc.F), br, x0 + pc.X * k, y0 + pc.Y * k, Typo)
                                                  End Using
                                              End If
                                          Next
