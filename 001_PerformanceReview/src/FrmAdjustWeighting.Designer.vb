@@ -61,7 +61,7 @@ Partial Class FrmAdjustWeighting
         '
         'colResult
         '
-        Me.colResult.HeaderText = "Rating"
+        Me.colResult.HeaderText = "Result"
         Me.colResult.ReadOnly = True
         Me.colResult.Width = 80
         Me.colResult.Name = "colResult"

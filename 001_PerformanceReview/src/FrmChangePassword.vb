@@ -12,7 +12,7 @@ Public Class FrmChangePassword
         If isInitiateAdminPassword Then
             Me.Text = "Set Password for ADMIN"
             txtOld.Text = oldAdminPassword
-            lblOld.Visible = False
+            lblOld.Text = "Please set a new password for ADMIN."
             txtOld.Visible = False
         End If
     End Sub

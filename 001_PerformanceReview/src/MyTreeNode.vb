@@ -44,7 +44,7 @@ Public Class MyTreeNode
         End Set
     End Property
 
-    Public Property BackColor() As Color
+    Public Shadows Property BackColor() As Color
         Get
             Return _BackColor
         End Get
