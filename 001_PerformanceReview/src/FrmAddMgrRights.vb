@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Adds manager rights (edition 72C7E): an unlock code issued by the vendor is checked with the
 ''' program's own clsUnlock, and the number it carries is added to the maximum-manager-rights entry
-''' of CONFIGURATION. Each code is kept in INICONFIG group UNLOCKCODE, so it adds rights only once.
+''' of CONFIGURATION.
 ''' </summary>
 Public Class FrmAddMgrRights
 
@@ -40,12 +40,6 @@ Public Class FrmAddMgrRights
 
         Dim iMax As Integer = GetMaxManagerRights()
         If iMax < 0 Then Exit Sub
-
-        ' SaveINIConfig refuses a description already in the group, so a used code fails here.
-        If Not GlobalVariable.oConfig.SaveINIConfig("UNLOCKCODE", 0, sCode) Then
-            MsgBox("Unlock Code can not be used." & vbCrLf & GlobalVariable.oConfig.ErrMessage, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
-            Exit Sub
-        End If
 
         iMax += iAdd
         If Not GlobalVariable.oConfig.SaveINIConfig("CONFIGURATION", enumINIConfigItem.enMaxManagerRights, iMax.ToString) Then

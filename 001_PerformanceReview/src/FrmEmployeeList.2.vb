@@ -43,6 +43,8 @@ Partial Public Class FrmEmployeeList
         ' FindNode selects the node it finds, and the selection is how the group node is handed
         ' back.
         bSts = FindNode(CInt(GroupID), tvEmp.Nodes(0))
+        ' FindNode looks below the root only; an employee added to the root group (New Activity) goes there.
+        If Not bSts AndAlso tvEmp.Nodes(0).Tag = GroupID Then tvEmp.SelectedNode = tvEmp.Nodes(0) : bSts = True
         If bSts = True Then
             ' Captured now because FindEmpNode below moves the selection to the employee node.
             nodGroup = tvEmp.SelectedNode

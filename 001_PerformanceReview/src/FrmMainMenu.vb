@@ -489,7 +489,7 @@ Public Class FrmMainMenu
             frm.FormBorderStyle = Windows.Forms.FormBorderStyle.None
             frm.AutoScroll = True
             frm.WindowState = FormWindowState.Maximized
-            frm.AutoSize = True
+            frm.AutoSize = False ' Mono sizes an AutoSize form to its content (0x0 here) even when docked to fill; .NET lets Dock win.
             frm.AutoSizeMode = Windows.Forms.AutoSizeMode.GrowAndShrink
             frm.AutoValidate = Windows.Forms.AutoValidate.Inherit
             SplitContainer3.Panel2.Controls.Add(frm)
@@ -829,23 +829,23 @@ Public Class FrmMainMenu
     ''' then one message and True.
     ''' </summary>
     Private Function isAlreadyExist(ByVal dirPath As String) As Boolean
-        If System.IO.File.Exists(dirPath & "\" & "EmployeeList.KPD") Then
+        If System.IO.File.Exists(dirPath & "\" & "EmployeeList.kpd") Then
             MsgBox("File EmployeeList.KPD is exist in " & dirPath, pMsgInfo, MsgBoxTitle)
             Return True
         End If
-        If System.IO.File.Exists(dirPath & "\" & "EmployeeDetail.KPD") Then
+        If System.IO.File.Exists(dirPath & "\" & "EmployeeDetail.kpd") Then
             MsgBox("File EmployeeDetail.KPD is exist in " & dirPath, pMsgInfo, MsgBoxTitle)
             Return True
         End If
-        If System.IO.File.Exists(dirPath & "\" & "Forms.KPD") Then
+        If System.IO.File.Exists(dirPath & "\" & "Forms.kpd") Then
             MsgBox("File Forms.KPD is exist in " & dirPath, pMsgInfo, MsgBoxTitle)
             Return True
         End If
-        If System.IO.File.Exists(dirPath & "\" & "PRConfig.KPD") Then
+        If System.IO.File.Exists(dirPath & "\" & "PRConfig.kpd") Then
             MsgBox("File PRConfig.KPD is exist in " & dirPath, pMsgInfo, MsgBoxTitle)
             Return True
         End If
-        If System.IO.File.Exists(dirPath & "\" & "PRTrans.KPD") Then
+        If System.IO.File.Exists(dirPath & "\" & "PRTrans.kpd") Then
             MsgBox("File PRTrans.KPD is exist in " & dirPath, pMsgInfo, MsgBoxTitle)
             Return True
         End If

@@ -160,7 +160,7 @@ Partial Public Class FrmReviewDesigner
             ' match removes nothing.
             For i = 0 To dgAvailSections.Rows.Count - 1
                 If dgAvailSections.Rows(i).Cells(0).Value = SR.Item("sectionID") Then
-                    dgAvailSections.Rows.RemoveAt(i)
+                    CType(dgAvailSections.DataSource, DataTable).Rows.Remove(CType(dgAvailSections.Rows(i).DataBoundItem, DataRowView).Row)
                     Exit For
                 End If
             Next
@@ -185,7 +185,7 @@ Partial Public Class FrmReviewDesigner
             ' The same move from available to selected as for sections, matched on elementID.
             For i = 0 To dgAvailCompetency.Rows.Count - 1
                 If dgAvailCompetency.Rows(i).Cells(0).Value = dr.Item("elementID") Then
-                    dgAvailCompetency.Rows.RemoveAt(i)
+                    CType(dgAvailCompetency.DataSource, DataTable).Rows.Remove(CType(dgAvailCompetency.Rows(i).DataBoundItem, DataRowView).Row)
                     Exit For
                 End If
             Next
@@ -206,7 +206,7 @@ Partial Public Class FrmReviewDesigner
             ' The same move again, matched on fieldID.
             For i = 0 To dgAvailFields.Rows.Count - 1
                 If dgAvailFields.Rows(i).Cells(0).Value = dF.Item("fieldID") Then
-                    dgAvailFields.Rows.RemoveAt(i)
+                    CType(dgAvailFields.DataSource, DataTable).Rows.Remove(CType(dgAvailFields.Rows(i).DataBoundItem, DataRowView).Row)
                     Exit For
                 End If
             Next

@@ -333,8 +333,8 @@ Partial Public Class FrmReviewDesigner
         dgAvailFields.DataSource = Nothing
         dgSelectedFields.DataSource = Nothing
 
-        ' DoEvents lets the emptied grids repaint before the master lists load.
-        My.Application.DoEvents()
+        ' No DoEvents while the grids are unbound: Mono's DataGridView throws painting an unbound
+        ' grid that was scrolled sideways (a current cell set past its hidden column 0).
 
 
         'Create Availabe Section
@@ -359,8 +359,8 @@ Partial Public Class FrmReviewDesigner
         'create selected competency and weight
         TableLocal = oDesigner.FormElements
         dgSelectedCompetency.DataSource = TableLocal.Clone
-        ' Each grid gets its own clone, so rows added to one never show up in the other.
-        dgCompetencyWeights.DataSource = TableLocal.Clone
+        ' The weights grid shows the same table, so the competencies picked get their weights there.
+        dgCompetencyWeights.DataSource = dgSelectedCompetency.DataSource
         TableLocal = Nothing
 
         'create available and selected fields

@@ -190,7 +190,7 @@ Partial Public Class FrmReviewDesigner
         dtFields = Nothing
         ' Taking the row out of the available grid makes the move one-way. btnDeselSection_Click
         ' is what puts it back.
-        dgAvailSections.Rows.Remove(dgAvailSections.SelectedRows(0))
+        CType(dgAvailSections.DataSource, DataTable).Rows.Remove(CType(dgAvailSections.SelectedRows(0).DataBoundItem, DataRowView).Row)
     End Sub
 
     'this is for section selection
@@ -222,7 +222,7 @@ Partial Public Class FrmReviewDesigner
         ' The ID is read before Remove, because after that the selected row is no longer there to
         ' read.
         Dim StrVal As String = dgSelectedSection.SelectedRows(0).Cells(0).Value.ToString
-        dgSelectedSection.Rows.Remove(dgSelectedSection.SelectedRows(0))
+        CType(dgSelectedSection.DataSource, DataTable).Rows.Remove(CType(dgSelectedSection.SelectedRows(0).DataBoundItem, DataRowView).Row)
         If StrVal = "24" Or StrVal = "22" Then SetWeightingSummary()
     End Sub
 
@@ -274,7 +274,7 @@ Partial Public Class FrmReviewDesigner
         dtFields = Nothing
         ' Having at least one competency makes cbUseCompetency available.
         cbUseCompetency.Enabled = True
-        dgAvailCompetency.Rows.Remove(dgAvailCompetency.SelectedRows(0))
+        CType(dgAvailCompetency.DataSource, DataTable).Rows.Remove(CType(dgAvailCompetency.SelectedRows(0).DataBoundItem, DataRowView).Row)
     End Sub
 
     'this is for competency selection
@@ -325,7 +325,7 @@ Partial Public Class FrmReviewDesigner
             nRow("ElementType") = .Cells(2).Value
         End With
         dtFields.Rows.Add(nRow)
-        dgSelectedCompetency.Rows.Remove(dgSelectedCompetency.SelectedRows(0))
+        CType(dgSelectedCompetency.DataSource, DataTable).Rows.Remove(CType(dgSelectedCompetency.SelectedRows(0).DataBoundItem, DataRowView).Row)
         ' Removing a competency in percentage mode spreads 100% again over the ones left, so a
         ' manually set split is lost.
         If rbPCT.Checked Then Call SetPctWeight()

@@ -234,7 +234,7 @@ Partial Public Class FrmReviewDesigner
         oDT = Nothing
         ' Removing the row from the available grid means a field appears in only one list at a
         ' time.
-        dgAvailFields.Rows.Remove(dgAvailFields.SelectedRows(0))
+        CType(dgAvailFields.DataSource, DataTable).Rows.Remove(CType(dgAvailFields.SelectedRows(0).DataBoundItem, DataRowView).Row)
     End Sub
 
     ''' <summary>
@@ -256,7 +256,7 @@ Partial Public Class FrmReviewDesigner
         oDT.Rows.Add(oDRow)
         oDT = Nothing
 
-        dgSelectedFields.Rows.Remove(dgSelectedFields.SelectedRows(0))
+        CType(dgSelectedFields.DataSource, DataTable).Rows.Remove(CType(dgSelectedFields.SelectedRows(0).DataBoundItem, DataRowView).Row)
 
     End Sub
 

@@ -102,19 +102,19 @@ Module GlobalFunctions
     ''' passes only when all five exist.
     ''' </summary>
     Function isValidDir(ByVal dirPath As String) As Boolean
-        If Not System.IO.File.Exists(dirpath & "\" & "EmployeeList.KPD") Then
+        If Not System.IO.File.Exists(dirpath & "\" & "EmployeeList.kpd") Then
             MsgBox("File EmployeeList.KPD does not exist in " & dirPath, pMsgInfo, MsgBoxTitle)
             Return False
-        ElseIf Not System.IO.File.Exists(dirpath & "\" & "EmployeeDetail.KPD") Then
+        ElseIf Not System.IO.File.Exists(dirpath & "\" & "EmployeeDetail.kpd") Then
             MsgBox("File EmployeeDetail.KPD does not exist in " & dirPath, pMsgInfo, MsgBoxTitle)
             Return False
-        ElseIf Not System.IO.File.Exists(dirpath & "\" & "Forms.KPD") Then
+        ElseIf Not System.IO.File.Exists(dirpath & "\" & "Forms.kpd") Then
             MsgBox("File Forms.KPD does not exist in " & dirPath, pMsgInfo, MsgBoxTitle)
             Return False
-        ElseIf Not System.IO.File.Exists(dirpath & "\" & "PRConfig.KPD") Then
+        ElseIf Not System.IO.File.Exists(dirpath & "\" & "PRConfig.kpd") Then
             MsgBox("File PRConfig.KPD does not exist in " & dirPath, pMsgInfo, MsgBoxTitle)
             Return False
-        ElseIf Not System.IO.File.Exists(dirpath & "\" & "PRTrans.KPD") Then
+        ElseIf Not System.IO.File.Exists(dirpath & "\" & "PRTrans.kpd") Then
             MsgBox("File PRTrans.KPD does not exist in " & dirPath, pMsgInfo, MsgBoxTitle)
             Return False
         End If
@@ -336,7 +336,7 @@ Module GlobalFunctions
         Dim activeDir As String = ""
         If System.IO.Directory.Exists(targetPath) Then
             Dim myINI As New BRADANOR_Product_Activation.INIAccess()
-            activeDir = myINI.INIRead(CommonAppDataProductDir & "\PR.INI", "Applications", "ActiveDir", "")
+            activeDir = myINI.INIRead(CommonAppDataProductDir & "\" & SettingsINIFileName, "Applications", "ActiveDir", "")
             myINI = Nothing
             Dim fbD As New FolderBrowserDialog
             With fbD

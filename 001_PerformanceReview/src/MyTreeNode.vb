@@ -18,7 +18,7 @@ Public Class MyTreeNode
         textobject.Text = text
         textobject.NodeFont = New Font("Calibri", 8.5)
         textobject.ForeColor = Color.Black
-        textobject.SelectedForeColor = Color.Red
+        textobject.SelectedForeColor = Color.Navy
         NormalTable.ColumnCount = 1
         NormalTable.RowCount = 1
         NormalTable.Objects.Add(textobject, 0, 0)

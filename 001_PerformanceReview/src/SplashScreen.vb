@@ -99,10 +99,10 @@ Public NotInheritable Class SplashScreen
                             ' and the whole program ends.
                             If tmpDir.Trim <> "" Then
                                 Dim tmpStr As String = ""
-                                tmpStr = clsINI.INIRead(CommonAppDataProductDir & "\PR.INI", "Applications", "ActiveDir", "")
+                                tmpStr = clsINI.INIRead(CommonAppDataProductDir & "\" & SettingsINIFileName, "Applications", "ActiveDir", "")
                                 ' The new directory is written to PR.INI in the common data
                                 ' folder, which replaces the old database location.
-                                clsINI.INIWrite(CommonAppDataProductDir & "\PR.INI", "Applications", "ActiveDir", tmpDir)
+                                clsINI.INIWrite(CommonAppDataProductDir & "\" & SettingsINIFileName, "Applications", "ActiveDir", tmpDir)
                                 clsINI = Nothing
                             Else
                                 Msg = "You have not set a new database directory." & vbNewLine & "The program will now be closed."

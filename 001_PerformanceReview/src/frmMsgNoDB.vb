@@ -32,7 +32,7 @@ Public Class frmMsgNoDB
 
         ' The check looks for PR.INI beside the executable, while the writes below go to PR.INI in
         ' CommonAppDataProductDir.
-        If IO.File.Exists(Application.StartupPath & "\PR.INI") = False Then
+        If IO.File.Exists(Application.StartupPath & "\" & SettingsINIFileName) = False Then
             MsgBox("File PR.INI is missing.", pMsgInfo, MsgBoxTitle)
             Exit Sub
         End If
@@ -48,9 +48,9 @@ Public Class frmMsgNoDB
         ' A failed copy is swallowed; the folder is still recorded, and any problem surfaces in
         ' the initialisation below.
         Try
-            'copy sample database file from Template folder to common user folder
+            'copy sample database file from the template folder beside the program (as CreateWorkingDir does) to common user folder
             Dim sDirInfo As String()
-            sDirInfo = IO.Directory.GetFiles(IO.Path.Combine(CommonAppDataProductDir, "Template"))
+            sDirInfo = IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, "template"))
 
             For Each SourceFile In sDirInfo
                 ' Copies only files whose extension matches ProdFileExt, ignoring case, and skips
@@ -72,7 +72,7 @@ Public Class frmMsgNoDB
 
         objINI = New BRADANOR_Product_Activation.INIAccess
 
-        objINI.INIWrite(CommonAppDataProductDir & "\PR.INI", "Applications", "ActiveDir", DirPath)
+        objINI.INIWrite(CommonAppDataProductDir & "\" & SettingsINIFileName, "Applications", "ActiveDir", DirPath)
         Try
             My.Application.SetApplicationObject()
             My.Application.CheckConfigData()
@@ -80,7 +80,7 @@ Public Class frmMsgNoDB
         Catch ex As Exception
             MsgBox("Fail Initialize database. " & vbNewLine & ex.Message, pMsgInfo, MsgBoxTitle)
             ' On failure the INI points back at the previous folder before the process ends.
-            objINI.INIWrite(CommonAppDataProductDir & "\PR.INI", "Applications", "ActiveDir", pathStr)
+            objINI.INIWrite(CommonAppDataProductDir & "\" & SettingsINIFileName, "Applications", "ActiveDir", pathStr)
             End
         End Try
 

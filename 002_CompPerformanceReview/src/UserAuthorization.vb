@@ -322,7 +322,8 @@ Public Class UserAuthorization
             If listUserID.Trim = "" Then
                 oTbl = oDB.GetDataTable("select * from MstUserID where UserId <> 'ADMIN'")
             Else
-                oTbl = oDB.GetDataTable("select * from MstUserID where UserID in (" & listUserID & ") and userID <> 'ADMIN'")
+                ' Both callers pass EmployeeTreeIDs (FrmSearchUser, FrmUserMaintenance), so the list filters on that column.
+                oTbl = oDB.GetDataTable("select * from MstUserID where EmployeeTreeID in (" & listUserID & ") and userID <> 'ADMIN'")
             End If
             If oDB.ErrMessage.Trim <> "" Then Err.Raise(402, , oDB.ErrMessage)
             Return True

@@ -21,7 +21,6 @@ Namespace Crownwood.DotNetMagic.Controls
         Public Event SelectionChanging As SelectTabHandler
         Public Event SelectionChanged As SelectTabHandler
         Private _pages As Crownwood.DotNetMagic.Controls.TabPageCollection
-        Private _hide As HideTabsModes
         Private _old As TabPage
 
         Public Shadows ReadOnly Property TabPages As Crownwood.DotNetMagic.Controls.TabPageCollection
@@ -31,12 +30,9 @@ Namespace Crownwood.DotNetMagic.Controls
             End Get
         End Property
 
-        Public Property HideTabsMode As HideTabsModes
-            Get
-                Return _hide
-            End Get
+        ' HideAlways hides the tab headers (wizard pages switched by code).
+        Public WriteOnly Property HideTabsMode As HideTabsModes
             Set(value As HideTabsModes)
-                _hide = value
                 If value = HideTabsModes.HideAlways Then
                     Appearance = TabAppearance.FlatButtons
                     ItemSize = New Size(0, 1)
@@ -52,7 +48,7 @@ Namespace Crownwood.DotNetMagic.Controls
         End Sub
 
         Protected Overrides Sub OnSelecting(e As TabControlCancelEventArgs)
-            If e.TabPage IsNot _old Then RaiseEvent SelectionChanging(Me, _old, CType(e.TabPage, TabPage))
+            If e.TabPage IsNot Nothing AndAlso e.TabPage IsNot _old Then RaiseEvent SelectionChanging(Me, _old, CType(e.TabPage, TabPage))
             MyBase.OnSelecting(e)
         End Sub
 

@@ -1,0 +1,254 @@
+Imports CompPerformanceReview
+Imports PerformanceReview
+
+''' <summary>Tools → Setup (jobs 17–23): the setup dialogs driven through their own handlers, on a data folder copied from template/.</summary>
+Public Class SetupTests
+
+    ''' <summary>A new data folder with the business objects set the way SetApplicationObject and the splash set them.</summary>
+    Private Shared Function Program() As String
+        Dim bin = Path.GetDirectoryName(GetType(SetupTests).Assembly.Location)
+        Dim dir = Path.Combine(Path.GetTempPath(), "prsetup-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        For Each f In Directory.GetFiles(Path.Combine(bin, "template"))
+            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
+        Next
+        gstrDBConfig = dir & "\PRConfig.kpd" : gstrDBForms = dir & "\Forms.kpd" : gstrDBEmpTree = dir & "\EmployeeList.kpd"
+        gstrDBEmpPR = dir & "\EmployeeDetail.kpd" : gstrDBPRTrans = dir & "\PRTrans.kpd"
+        oConfig = New Configuration(gstrDBConfig)
+        oEmpGoal = New EmpGoal(gstrDBPRTrans)
+        oEmp = New Employee(gstrDBEmpTree, gstrDBEmpPR, gstrDBConfig)
+        oEmpLog = New EmpLog(gstrDBPRTrans)
+        oForm = New FormReviewDesigner(gstrDBForms, gstrDBConfig)
+        oDoc = New clsDocReview(New SubSystems.TE.Tern, oForm, gstrDBPRTrans)
+        Assert.True(oConfig.GetConfiguration(), oConfig.ErrMessage)
+        gstrFormatDate = oConfig.Configuration.FormatDate
+        ActivationInst = New BRADANOR_Product_Activation.clsActivation(bin, "NPSettings_PR.ini")
+        ActivationInst.InitializeProductInfo(Nothing)
+        Return dir
+    End Function
+
+    ''' <summary>
+    ''' Runs act (a click that opens modal dialogs) while a timer answers each dialog that comes up: a
+    ''' message box is recorded, an InputBox gets the next answer (a string), any other dialog is handed to
+    ''' the next answer (an Action); then the dialog's default button is pressed or it is closed. Returns
+    ''' the text of each dialog met (a message box's message, an InputBox's prompt, a dialog's title).
+    ''' </summary>
+    Private Shared Function Answering(ByVal act As Action, ParamArray answers() As Object) As List(Of String)
+        Dim seen As New List(Of String), n = 0
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick,
+                Sub()
+                    t.Stop()
+                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                        Dim msg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                        If msg IsNot Nothing Then
+                            seen.Add(CStr(msg.GetValue(f)))
+                        ElseIf TypeOf answers(n) Is String Then
+                            seen.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                            f.Controls.OfType(Of TextBox)().First().Text = CStr(answers(n)) : n += 1
+                        Else
+                            seen.Add(f.Text)
+                            CType(answers(n), Action(Of Form))(f) : n += 1
+                        End If
+                        If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                    Next
+                    t.Start()
+                End Sub
+            t.Start()
+            act()
+        End Using
+        Return seen
+    End Function
+
+    ''' <summary>Clicks a button the way the user does: its tab page is brought to the front first.</summary>
+    Private Shared Sub Click(ByVal b As Button)
+        Dim p As Control = b.Parent
+        While p IsNot Nothing AndAlso Not TypeOf p Is TabPage
+            p = p.Parent
+        End While
+        If p IsNot Nothing Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+        b.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SystemConfigurationSavesAndTellsTheOtherScreens()
+        Dim dir = Program()
+        Dim raised As New List(Of String)
+        Dim app = PerformanceReview.My.MyProject.Application
+        Dim onName As PerformanceReview.My.MyApplication.ChangeBusinessNameEventHandler = Sub() raised.Add("name")
+        Dim onDate As PerformanceReview.My.MyApplication.ChangeFormatDateEventHandler = Sub() raised.Add("date")
+        Dim onList As PerformanceReview.My.MyApplication.RefreshListEventHandler = Sub() raised.Add("list")
+        AddHandler app.ChangeBusinessName, onName
+        AddHandler app.ChangeFormatDate, onDate
+        AddHandler app.RefreshList, onList
+        Try
+            Using f As New frmSetup()
+                f.Show()
+                f.txtBusiness.Text = "O'Hara Ltd"
+                f.cboFormatDate.SelectedValue = "dd/MM/yyyy"
+                f.rbGroupFirst.Checked = True
+                f.txtPrefixEmp.Text = "EMP"
+                f.TabControl1.SelectedTab = f.TabPage4
+                f.btnGoal.PerformClick()
+                ' job 18: a new goal status, then the same name again (refused)
+                Assert.Equal({"Input new category :"}, Answering(Sub() f.btnNewStatus.PerformClick(), "On hold"))
+                Assert.Contains("already exist in row 4", Answering(Sub() f.btnNewStatus.PerformClick(), "On hold").Last())
+                f.btnSave.PerformClick()
+                Assert.True(f.isOK, oConfig.ErrMessage)
+            End Using
+        Finally
+            RemoveHandler app.ChangeBusinessName, onName
+            RemoveHandler app.ChangeFormatDate, onDate
+            RemoveHandler app.RefreshList, onList
+        End Try
+        Assert.Equal({"name", "date", "list"}, raised)
+        Assert.Equal("dd/MM/yyyy", gstrFormatDate)
+
+        Dim cfg As New Configuration(gstrDBConfig)
+        Assert.True(cfg.GetConfiguration(), cfg.ErrMessage)
+        Assert.Equal("O'Hara Ltd", cfg.CompanyName)
+        Assert.Equal("dd/MM/yyyy", cfg.Configuration.FormatDate)
+        Assert.Equal(2, cfg.Configuration.EmployeeListOrder)
+        Assert.Equal("EMP", cfg.Configuration.PrefixEmpNumber)
+        Assert.Equal("On hold", cfg.GetGoalStatus(4))
+        ' the tree's root group carries the new name
+        Assert.Equal("O'Hara Ltd", CStr(oEmp.dbEmpTree.ExecuteScalar("select GroupName from EmployeeTree where EmployeeTreeID = 1")))
+        ' and the dialog shows it all again
+        Using f As New frmSetup()
+            f.Show()
+            Assert.Equal("O'Hara Ltd", f.txtBusiness.Text)
+            Assert.Equal("dd/MM/yyyy", f.cboFormatDate.SelectedValue)
+            Assert.True(f.rbGroupFirst.Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewCurrencyIsSavedAndOfferedToTheEmployeeScreen()
+        Program()
+        isChangingCurrency = False
+        ' as GlobalFunctions.MaintainCurrency builds it
+        Using f As New FrmMstINIConfig With {.Text = "Currency", .Group = "CURRENCY"}
+            f.Label1.Text = "Currency"
+            f.Show()
+            f.txtDesc.Text = " jpy "
+            f.btnAdd.PerformClick()
+            f.txtDesc.Text = "Jpy"
+            Assert.Equal({"Currency 'Jpy' is already exist."}, Answering(Sub() f.btnAdd.PerformClick()))
+            f.txtDesc.Text = " "
+            Assert.Equal({"Currency must be filled."}, Answering(Sub() f.btnAdd.PerformClick()))
+            Assert.Equal(4, f.lst.Items.Count)
+        End Using
+        Assert.True(isChangingCurrency)
+        ' FrmEmployee.LoadCurrency reads the list again when it is next activated
+        Dim dt As DataTable = Nothing
+        Assert.True(oConfig.GetListConfig("CURRENCY", dt), oConfig.ErrMessage)
+        Assert.Equal({"USD", "EUR", "GBP", "JPY"}, dt.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("CURRENCY"))))
+        ' the duplicate check of SaveINIConfig itself
+        Assert.False(oConfig.SaveINIConfig("CURRENCY", 0, "jpy"))
+        Assert.Contains("Data already exist", oConfig.ErrMessage)
+    End Sub
+
+    <Fact>
+    Public Sub JobTitleIsAddedRenamedAndReadBack()
+        Program()
+        Using f As New FrmMstJobDesc()
+            f.Show()
+            f.txtDesc.Text = "Clerk"
+            f.btnAdd.PerformClick()
+            f.txtDesc.Text = "Senior Clerk"
+            f.btnAdd.PerformClick()
+            f.lst.SelectedIndex = 0
+            f.txtDesc.Text = "Junior Clerk"
+            f.btnChange.PerformClick()
+            f.txtDesc.Text = "senior clerk"
+            Assert.Equal({"Job Title 'senior clerk' is already exist."}, Answering(Sub() f.btnAdd.PerformClick()))
+        End Using
+        ' FrmEmployee.LoadJDTitle's list when DescriptionsNow is not installed
+        Dim dt As DataTable = Nothing
+        Assert.True(oConfig.GetListJD(dt), oConfig.ErrMessage)
+        Assert.Equal({"Junior Clerk", "Senior Clerk"}, dt.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("JDTitle"))))
+    End Sub
+
+    <Fact>
+    Public Sub LogCategoryIsAddedAndAUsedOneCannotBeRemoved()
+        Program()
+        Dim log As New EmpLog.recLog With {.LogEntryID = -1, .EmpTreeID = 3, .EventTitle = "Late", .CategoryName = "3",
+            .EventDate = #2/10/2026#, .EventText = "", .DiscussionDate = #2/12/2026#, .DiscussionText = "", .LastModifiedByUserID = "ADMIN",
+            .LastModifiedDateTime = #2/12/2026#, .CreationDate = #2/12/2026#, .CreationUserID = "ADMIN", .LogStatus = 1, .LogGroup = 1,
+            .ActionPlan = "", .EmpComment = "", .MgrComment = ""}
+        Assert.True(oEmpLog.SaveLog(log), oEmpLog.ErrMessage)
+        Using f As New FrmMstLogAndGoalCategory With {.sType = "LOG"}
+            f.Show()
+            Assert.Equal({"Input new category :"}, Answering(Sub() f.btnNewStatus.PerformClick(), "Coaching"))
+            Assert.Equal("The status is already exist in row 1", Answering(Sub() f.btnNewStatus.PerformClick(), "general").Last())
+            f.dgvSts.CurrentCell = f.dgvSts.Rows(2).Cells(1)
+            Assert.Equal({"Can not delete category. There are transaction(s) that use this category."},
+                         Answering(Sub() f.btnRemoveFromList.PerformClick()))
+            f.btnSave.PerformClick()
+        End Using
+        ' FrmLogEntry's category list, now and after the next start
+        Assert.Equal("Coaching", oConfig.TblLogCategory.Rows(3)("DESC"))
+        Dim cfg As New Configuration(gstrDBConfig)
+        Assert.True(cfg.GetConfiguration(), cfg.ErrMessage)
+        Assert.Equal({"GENERAL", "ACHIEVEMENT", "CONCERN", "Coaching"}, cfg.TblLogCategory.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DESC"))))
+    End Sub
+
+    <Fact>
+    Public Sub ReviewFormMadeAvailableIsOfferedAndTheLastOneStays()
+        Program()
+        Assert.True(oForm.UpdateAvailability(24, False), oForm.ErrMessage)
+        Using f As New FrmReviewFormAvail()
+            f.Show()
+            Assert.Equal({"At least one review form must be available."}, Answering(Sub() f.btnOK.PerformClick()))
+            f.dgv.Rows(0).Cells("isAvailableForReview").Value = True
+            f.btnOK.PerformClick()
+        End Using
+        ' FrmEmployee's "Appraisal Criteria" list
+        Dim dt As DataTable = Nothing
+        Assert.True(oForm.ListForm(dt, True), oForm.ErrMessage)
+        Assert.Equal("Standard Review", dt.Rows.Cast(Of DataRow)().Single()("FormName"))
+    End Sub
+
+    <Fact>
+    Public Sub AuthorSavesSectionCompetencyAndInteliTextAndTestsTheSentences()
+        Program()
+        Using f As New FrmDesignerMaintenance()
+            f.Show()
+            ' Section: rename "Summary"
+            f.dgSection.CurrentCell = f.dgSection.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = 11).Cells(1)
+            f.txtDescSection.Text = "Overall Summary"
+            Click(f.btnSaveSection)
+            ' Competency: not without a factor, then with one
+            Click(f.btnNewCompetency)
+            f.txtElementName.Text = "Initiative"
+            Assert.Equal({"you can not save competency without keyin factor(s)"}, Answering(Sub() Click(f.btnSaveCompetency)))
+            f.txtFactorName.Text = "Acts unasked"
+            Click(f.btnSaveToList)
+            Click(f.btnSaveCompetency)
+            ' Inteli Text of its factor 1, rating 1
+            Click(f.btnIntelitext)
+            f.txtInteli1.Text = "waits to be told"
+            f.cb1A.Checked = True
+            Click(f.btnSaveInteli)
+            ' Test Intelli-Text on it: rate factor 1 at 1
+            Dim support = ""
+            Answering(Sub() Click(f.btnTestInteli),
+                      New Action(Of Form)(Sub(t)
+                                              CType(t, FrmTestInteliText).txtName.Text = "Ann"
+                                              t.Controls.Find("Slider0", True).OfType(Of MB.Controls.ColorSlider)().Single().Value = 1
+                                              support = CType(t, FrmTestInteliText).txtSupport.Text
+                                          End Sub))
+            Assert.Contains("Ann waits to be told", support)
+        End Using
+        Dim desc = ""
+        Assert.True(oConfig.GetSectionDescription(11, desc), oConfig.ErrMessage)
+        Assert.Equal("Overall Summary", desc)
+        Dim el As New DataTable
+        Assert.True(oConfig.GetListMasterElements("STD", 1, el), oConfig.ErrMessage)
+        Dim id = CInt(el.Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("elementName")) = "Initiative")("elementID"))
+        Dim it As DataTable = Nothing
+        Assert.True(oConfig.GetListFactorIntellitext("STD", 1, id, it), oConfig.ErrMessage)
+        Assert.Equal("waits to be told", it.Select("FactorID = 1 and RatingID = 1").Single()("TEXT1"))
+    End Sub
+
+End Class
