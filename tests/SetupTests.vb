@@ -93,6 +93,7 @@ Public Class SetupTests
                 ' job 18: a new goal status, then the same name again (refused)
                 Assert.Equal({"Input new category :"}, Answering(Sub() f.btnNewStatus.PerformClick(), "On hold"))
                 Assert.Contains("already exist in row 4", Answering(Sub() f.btnNewStatus.PerformClick(), "On hold").Last())
+                Assert.Equal({"Can not delete a default status."}, Answering(Sub() f.btnRemoveFromList.PerformClick()))
                 f.btnSave.PerformClick()
                 Assert.True(f.isOK, oConfig.ErrMessage)
             End Using
@@ -170,20 +171,14 @@ Public Class SetupTests
     End Sub
 
     <Fact>
-    Public Sub LogCategoryIsAddedAndAUsedOneCannotBeRemoved()
+    Public Sub LogCategoryIsAddedAndAUsedOrDefaultOneCannotBeRemoved()
         Program()
-        Dim log As New EmpLog.recLog With {.LogEntryID = -1, .EmpTreeID = 3, .EventTitle = "Late", .CategoryName = "3",
-            .EventDate = #2/10/2026#, .EventText = "", .DiscussionDate = #2/12/2026#, .DiscussionText = "", .LastModifiedByUserID = "ADMIN",
-            .LastModifiedDateTime = #2/12/2026#, .CreationDate = #2/12/2026#, .CreationUserID = "ADMIN", .LogStatus = 1, .LogGroup = 1,
-            .ActionPlan = "", .EmpComment = "", .MgrComment = ""}
-        Assert.True(oEmpLog.SaveLog(log), oEmpLog.ErrMessage)
         Using f As New FrmMstLogAndGoalCategory With {.sType = "LOG"}
             f.Show()
             Assert.Equal({"Input new category :"}, Answering(Sub() f.btnNewStatus.PerformClick(), "Coaching"))
             Assert.Equal("The status is already exist in row 1", Answering(Sub() f.btnNewStatus.PerformClick(), "general").Last())
-            f.dgvSts.CurrentCell = f.dgvSts.Rows(2).Cells(1)
-            Assert.Equal({"Can not delete category. There are transaction(s) that use this category."},
-                         Answering(Sub() f.btnRemoveFromList.PerformClick()))
+            ' a built-in one: the save would drop the last code instead
+            Assert.Equal({"Can not delete a default category."}, Answering(Sub() f.btnRemoveFromList.PerformClick()))
             f.btnSave.PerformClick()
         End Using
         ' FrmLogEntry's category list, now and after the next start
@@ -191,6 +186,18 @@ Public Class SetupTests
         Dim cfg As New Configuration(gstrDBConfig)
         Assert.True(cfg.GetConfiguration(), cfg.ErrMessage)
         Assert.Equal({"GENERAL", "ACHIEVEMENT", "CONCERN", "Coaching"}, cfg.TblLogCategory.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DESC"))))
+        ' once a log uses it, it stays
+        Dim log As New EmpLog.recLog With {.LogEntryID = -1, .EmpTreeID = 3, .EventTitle = "Late", .CategoryName = "4",
+            .EventDate = #2/10/2026#, .EventText = "", .DiscussionDate = #2/12/2026#, .DiscussionText = "", .LastModifiedByUserID = "ADMIN",
+            .LastModifiedDateTime = #2/12/2026#, .CreationDate = #2/12/2026#, .CreationUserID = "ADMIN", .LogStatus = 1, .LogGroup = 1,
+            .ActionPlan = "", .EmpComment = "", .MgrComment = ""}
+        Assert.True(oEmpLog.SaveLog(log), oEmpLog.ErrMessage)
+        Using f As New FrmMstLogAndGoalCategory With {.sType = "LOG"}
+            f.Show()
+            f.dgvSts.CurrentCell = f.dgvSts.Rows(3).Cells(1)
+            Assert.Equal({"Can not delete category. There are transaction(s) that use this category."},
+                         Answering(Sub() f.btnRemoveFromList.PerformClick()))
+        End Using
     End Sub
 
     <Fact>

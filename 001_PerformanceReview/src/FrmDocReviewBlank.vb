@@ -16,7 +16,8 @@ Public Class FrmDocReviewBlank
 
 
     Private isFirstActivated As Boolean = True
-    Private Sub FrmDocReviewBlank_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    ' Shown as well: Mono raises no Activated for a dialog when no window manager gives it the focus.
+    Private Sub FrmDocReviewBlank_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.Shown
         ' Activated fires each time the window regains focus, and this flag limits the build to
         ' one run. The flag is cleared only after the FormID check passes, so a later activation
         ' with a valid ID still builds. A failed GetForm is not retried.

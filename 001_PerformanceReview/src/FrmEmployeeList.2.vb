@@ -211,7 +211,8 @@ Partial Public Class FrmEmployeeList
                     nodReview.Tag = ReviewID & "; " & RowReview("seq")
                     ' Key "5" marks appraisal nodes; neither finder checks for it.
                     nodReview.Key = "5"
-                    tvEmp.SelectedNode.Nodes(2).Nodes.Add(nodReview)
+                    ' Added to the employee's Appraisal node found above: after the first row the selection is the new review node.
+                    nodEmpTree.Nodes.Add(nodReview)
                     tvEmp.SelectedNode = nodReview
                 Next
             End If

@@ -159,9 +159,10 @@ Partial Public Class FrmEmployeeList
             ' QueryContinueDrag keeps firing while the drag goes on. In a trial copy each call
             ' shows the notice and skips capture.
             If ActivationInst.MyProdInfo.IsDemoVersion Then
-                With New frmEvalMsgBox
-                    .ShowDialog()
-                End With
+                ' The drag ends here and the notice shows once it has (under Mono a dialog inside the running
+                ' drag is re-entered on every move and the program hangs or crashes).
+                e.Action = DragAction.Cancel : IO.File.AppendAllText("/tmp/employees-qcd.log", "QCD " & Now.ToString("HH:mm:ss.fff") & vbLf) 'TEMPDEBUG
+                BeginInvoke(New MethodInvoker(Sub() Call New frmEvalMsgBox().ShowDialog()))
                 Return
             End If
             ' Only the first Continue sets the dragged node. Hovering later changes

@@ -255,6 +255,8 @@ Public Class FrmGoalByEmployee3
     ''' </summary>
     Private Sub ShowListGoal()
         Dim tbl As DataTable = Nothing
+        ' An admin who is not a manager has only the all-employee tree: filters, saves and deletes rebuild it.
+        If Not (oUser.isManager Or Not oUser.isAdmin) Then ShowListForAdmin() : Exit Sub
         Me.Cursor = Cursors.WaitCursor
         Me.Panel2.Visible = False
         If btnMy.Pushed Then

@@ -89,7 +89,8 @@ Public Class FrmGoalEntry
             With mydata.Rows(0)
                 txtTitle.Text = .Item("GoalTitle")
                 dtpickDue.Value = .Item("ReviewByDate")
-                cboCategory.SelectedValue = .Item("GoalCategory")
+                ' GoalCategory is a text column; Mono matches SelectedValue by Equals, so it is given the CODE's Integer.
+                cboCategory.SelectedValue = CInt(Val(.Item("GoalCategory").ToString))
                 txtDescription.Text = .Item("GoalDescription")
                 txtMeasurement.Text = .Item("GoalMeasurement")
                 EmployeeTreeID = .Item("EmployeeTreeID")

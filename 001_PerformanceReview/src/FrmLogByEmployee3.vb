@@ -453,6 +453,8 @@ Public Class FrmLogByEmployee3
   ''' Panel2 is hidden first and shown again only when Other mode finds no rows.
   ''' </summary>
   Private Sub ShowListLog()
+    ' An admin who is not a manager has only the all-employee tree: filters, saves and deletes rebuild it.
+    If Not (oUser.isManager Or Not oUser.isAdmin) Then ShowListForAdmin() : Exit Sub
 
     Me.Cursor = Cursors.WaitCursor
 

@@ -117,7 +117,8 @@ Public Class FrmLogEntry
         Call oEmpLog.GetLog(LogID, rec)
 
         cboConfidential.SelectedValue = rec.LogGroup
-        cboCategory.SelectedValue = rec.CategoryName
+        ' CategoryName is read as text; Mono matches SelectedValue by Equals, so it is given the CODE's Integer.
+        cboCategory.SelectedValue = CInt(Val(rec.CategoryName))
         dtDiscuss.Value = rec.DiscussionDate
         txtDiscuss.Text = rec.DiscussionText
 

@@ -1172,8 +1172,13 @@ Public Class FrmMainMenu
     End Sub
 
     Private Sub DisplayHelpToolStripMnuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisplayHelpToolStripMnuItem.Click
-        ' Process.Start opens the help file with the program Windows associates with it.
-        Process.Start(gHelpFile)
+        ' Process.Start opens the help file with the program Windows associates with it. A missing file
+        ' or opener is reported here: under Mono an exception left in a menu handler ends the program.
+        Try
+            Process.Start(gHelpFile)
+        Catch ex As Exception
+            MsgBox("Fail to open the help file." & vbNewLine & ex.Message, pMsgInfo, MsgBoxTitle)
+        End Try
     End Sub
 
     Private Sub FeedBackMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeedBackMenuItem.Click

@@ -68,6 +68,8 @@ Public Class FrmMstLogAndGoalCategory
         ' The grid row index is used as the table row index, which holds only while the grid shows
         ' rows in table order.
         Dim drow As DataRow = dt.Rows(dgvSts.CurrentRow.Index)
+        ' A default (built-in) category is never written by the save, so removing one would drop the last code instead.
+        If drow("default") Then MsgBox("Can not delete a default category.", pMsgInfo, MsgBoxTitle) : Exit Sub
         Dim iCount As Integer = 0
 
         If sType = "LOG" Then

@@ -150,7 +150,8 @@ Partial Public Class FrmReviewDesigner
     ''' NewForm binds.
     ''' </summary>
     Private Sub SetDatagridFormat()
-
+        ' Mono rebuilds a bound grid's columns when its handle is made (as its tab is first shown), so the handles come first.
+        For Each g As DataGridView In {dgAvailCompetency, dgSelectedCompetency, dgCompetencyWeights, dgAvailFields, dgSelectedFields} : g.Handle.ToString() : Next
         With dgAvailSections
             ' Columns 0 and 2 are hidden, so only the name in column 1 shows. It spans the grid
             ' less 20 pixels.

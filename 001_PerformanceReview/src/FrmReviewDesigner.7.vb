@@ -119,7 +119,8 @@ Partial Public Class FrmReviewDesigner
             ' ErrMessage. On success the text box shows the name the designer now holds, and the
             ' form is then marked available; if that step fails, it is only reported and the
             ' design stays saved.
-            If Not oDesigner.SaveFormDesigner(isSaveAs) Then
+            ' An untitled design is inserted as a new form, even when the shared oForm still holds the last form read.
+            If Not oDesigner.SaveFormDesigner(isSaveAs Or txtFormName.Text = "Untitled") Then
                 MsgBox("Fail to save Form Review." & vbNewLine & oDesigner.ErrMessage, MsgBoxStyle.Critical, MsgBoxTitle)
             Else
                 txtFormName.Text = oDesigner.FormName

@@ -197,6 +197,8 @@ Public Class FrmReviewTrs
             End If
 
             frmEntry.Visible = False
+            ' Mono's ShowDialog disables every open form, this one too once it has been shown; it is enabled again as it appears.
+            AddHandler frmEntry.VisibleChanged, Sub(s, e) CType(s, Form).Enabled = True
             frmEntry.ShowDialog()
 
             Return True

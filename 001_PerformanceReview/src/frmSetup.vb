@@ -431,6 +431,8 @@ Public Class frmSetup
         ' The row is looked up by grid index, on the same assumption of table order as in
         ' btnEdit_Click.
         Dim drTmp As DataRow = dt.Rows(dgvSts.CurrentRow.Index)
+        ' A default (built-in) status is never written by SaveConfigAndReminder, so removing one would drop the last code instead.
+        If drTmp("default") Then MsgBox("Can not delete a default status.", GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle) : Exit Sub
 
         Dim iTotRec As Integer = 0
         If btnReview.Pushed Then

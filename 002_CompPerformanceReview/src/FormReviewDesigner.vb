@@ -1176,10 +1176,9 @@ Public Class FormReviewDesigner
 
     ''' <summary>
     ''' Deletes the loaded form (FormID) and its rows in all six child tables inside one
-    ''' transaction. The Forms delete must remove exactly one row and each child delete at least
-    ''' one, or the whole delete is rolled back. A form with no rows in any one child table, such as
-    ''' no goal categories, therefore stays stored. In-memory fields and tables are left as they
-    ''' were.
+    ''' transaction. The Forms delete must remove exactly one row and each child delete but the goal
+    ''' categories at least one, or the whole delete is rolled back. In-memory fields and tables are
+    ''' left as they were.
     ''' </summary>
     Public Function DeleteForm() As Boolean
         _ErrMsg = ""
@@ -1229,7 +1228,7 @@ Public Class FormReviewDesigner
             End If
 
             cmd.CommandText = "delete from [FormGoalCategories] where formID = " & FormID
-            If cmd.ExecuteNonQuery < 1 Then
+            If cmd.ExecuteNonQuery < 0 Then ' a form may have no goal categories (the designer's button for them is hidden)
                 Err.Raise(100, , "Fail to delete table [FormGoalCategories]")
             End If
 

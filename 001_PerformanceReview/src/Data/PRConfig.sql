@@ -93,8 +93,8 @@ INSERT INTO Fields (FieldID, [Field]) VALUES
  (12, 'Salary Grade'), (13, 'Tax Status'), (14, 'Review Type'), (15, 'Start Date'), (16, 'End Date'),
  (17, 'Last Review'), (18, 'Next Review'), (19, 'UDF1'), (20, 'UDF2'), (21, 'UDF3'), (22, 'UDF4');
 INSERT INTO Ratings VALUES
- (1, 'Outstanding', 1), (2, 'Exceeds Expectations', 1), (3, 'Meets Expectations', 1), (4, 'Needs Improvement', 1),
- (5, 'Unsatisfactory', 1), (6, 'Poor', 1), (7, 'Not Rated', 1);
+ (1, 'Unsatisfactory', 1), (2, 'Needs Improvement', 1), (3, 'Meets Expectations', 1), (4, 'Exceeds Expectations', 1),
+ (5, 'Outstanding', 1), (6, 'Poor', 1), (7, 'Not Rated', 1);
 
 -- the supplied 'STD' competency library, version '1' (copied to '2' below)
 INSERT INTO Elements VALUES (1, 'STD', '1', 'Communication', 5), (2, 'STD', '1', 'Teamwork', 5), (3, 'STD', '1', 'Job Knowledge', 5);
