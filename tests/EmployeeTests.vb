@@ -245,6 +245,14 @@ Public Class EmployeeTests
             Assert.Equal({"frmEvalMsgBox"}, Driving(Sub() f.employeeCut.PerformClick(), Sub(m) m.Close()))
             f.tvEmp.SelectedNode = Find(f.tvEmp.Nodes, "Sales")
             Assert.Equal({"frmEvalMsgBox"}, Driving(Sub() f.GroupPaste.PerformClick(), Sub(m) m.Close()))
+            ' a drag: nothing while it runs, the notice once the node is dropped
+            Dim query = GetType(FrmEmployeeList).GetMethod("tvEmp_QueryContinueDrag", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Assert.Equal({"frmEvalMsgBox"}, Driving(Sub()
+                                                        For Each a In {DragAction.Continue, DragAction.Continue, DragAction.Drop}
+                                                            query.Invoke(f, {f.tvEmp, New QueryContinueDragEventArgs(0, False, a)})
+                                                        Next
+                                                        Application.DoEvents()
+                                                    End Sub, Sub(m) m.Close()))
             Assert.Same(f.tvEmp.Nodes(0), Find(f.tvEmp.Nodes, "Ant, Sam").Parent)
         End Using
         ' the move the full version makes, and the rule it rests on

@@ -81,11 +81,11 @@ Public Class FrmCompactDB
             My.Application.SetApplicationObject()
 
 
-            ' Rebuilds oUser and logs the saved id on with the password taken from the ADMIN row
-            ' that GetUserInfo fills.
+            ' Rebuilds oUser and logs the saved id on with the password from that user's own row (it
+            ' read the ADMIN row, so any other user was refused and the program ended).
             Dim odtUser As New DataTable
             GlobalVariable.oUser = New CompPerformanceReview.UserAuthorization(GlobalVariable.gstrDBConfig, GlobalVariable.gstrDBEmpTree, GlobalVariable.gstrDBEmpPR)
-            GlobalVariable.oUser.GetUserInfo("ADMIN", odtUser)
+            GlobalVariable.oUser.GetUserInfo(strUserid, odtUser)
             ' A failed logon shows the reason and then stops the whole program with End.
             If Not GlobalVariable.oUser.Logon(strUserid, odtUser.Rows(0).Item("UserPwd")) Then
                 MsgBox("Program will now be closed." & vbCrLf & GlobalVariable.oUser.errMsg)
@@ -100,7 +100,7 @@ Public Class FrmCompactDB
         Catch ex As Exception
             '--- reload Config
             My.Application.SetApplicationObject()
-            ' Here the password is read from the saved user's own row rather than the ADMIN row.
+            ' As above, the password is read from the saved user's own row.
             Dim odtUser As New DataTable
             GlobalVariable.oUser = New CompPerformanceReview.UserAuthorization(GlobalVariable.gstrDBConfig, GlobalVariable.gstrDBEmpTree, GlobalVariable.gstrDBEmpPR)
             GlobalVariable.oUser.GetUserInfo(strUserid, odtUser)

@@ -151,18 +151,15 @@ Partial Public Class FrmEmployeeList
 
     Private Sub tvEmp_QueryContinueDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.QueryContinueDragEventArgs) Handles tvEmp.QueryContinueDrag
         ' A drop only arms the timer when a node was captured. A trial copy never captures
-        ' one, so its drops do nothing.
+        ' one, so its drops do nothing but show the notice, once the drag is over (under Mono a
+        ' dialog shown while the drag runs takes the mouse, and the drag never ends).
         If e.Action = DragAction.Drop Then
+            If ActivationInst.MyProdInfo.IsDemoVersion Then BeginInvoke(New MethodInvoker(Sub() Call New frmEvalMsgBox().ShowDialog()))
             If oNodeDrag Is Nothing Then Exit Sub
             TimerDragDrop.Enabled = True
         ElseIf e.Action = DragAction.Continue Then
-            ' QueryContinueDrag keeps firing while the drag goes on. In a trial copy each call
-            ' shows the notice and skips capture.
+            ' QueryContinueDrag keeps firing while the drag goes on. A trial copy skips capture.
             If ActivationInst.MyProdInfo.IsDemoVersion Then
-                ' The drag ends here and the notice shows once it has (under Mono a dialog inside the running
-                ' drag is re-entered on every move and the program hangs or crashes).
-                e.Action = DragAction.Cancel : IO.File.AppendAllText("/tmp/employees-qcd.log", "QCD " & Now.ToString("HH:mm:ss.fff") & vbLf) 'TEMPDEBUG
-                BeginInvoke(New MethodInvoker(Sub() Call New frmEvalMsgBox().ShowDialog()))
                 Return
             End If
             ' Only the first Continue sets the dragged node. Hovering later changes

@@ -92,7 +92,8 @@ Public Class FrmGoalRating
             ' CDate throws if DueDate is DBNull; Title, Description, Measurement, Weight and
             ' Result are also read with no null check.
             dtpickDue.Value = CDate(.Item("DueDate"))
-            cboCategory.SelectedValue = .Item("Category")
+            ' Category holds the goal's text code; Mono matches SelectedValue by Equals, so it is given the CODE's Integer.
+            cboCategory.SelectedValue = CInt(Val(.Item("Category").ToString))
             txtDescription.Text = .Item("Description")
             txtMeasurement.Text = .Item("Measurement")
 

@@ -188,6 +188,8 @@ Public Class FrmListFinalAppraisal
         oNode = CType(tv.SelectedNode, MyAppraisalNodeList)
         Dim oFrm As New FrmPreviewDocReview
         Try
+            ' The admin's unlock in the preview and the status read below act on oDoc: load this review into it, as EditDocAppraisal does.
+            If GlobalVariable.oDoc.GetReviewDoc(oNode.ReviewID, CByte(oNode.Seq), GlobalVariable.oUser.UserID) Then GlobalVariable.oDoc.ReleaseLockReviewDocument(oNode.ReviewID, CByte(oNode.Seq))
             oFrm.ReviewID = oNode.ReviewID
             oFrm.Seq = oNode.Seq
             oFrm.sMode = sMode

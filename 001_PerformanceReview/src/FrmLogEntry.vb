@@ -398,6 +398,8 @@ Public Class FrmLogEntry
 
             Dim pr As New Process()
             Dim psi As New ProcessStartInfo(sPath)
+            ' Mono's shell execute runs only executables; on Linux the desktop's xdg-open opens the document.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then psi = New ProcessStartInfo("xdg-open", """" & sPath & """")
             ' Shell execution opens the file with the program associated with its extension rather
             ' than running it as a process image.
             psi.UseShellExecute = True

@@ -181,11 +181,13 @@ Partial Public Class FrmReviewDesigner
     ''' weighting with neither box ticked leaves rbPCT checked.
     ''' </summary>
     Private Sub rbPCT_EnabledChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbPCT.EnabledChanged
+        ' Mono disables and re-enables the whole form around every dialog it shows: those passes change nothing.
+        If Not Me.Enabled Then Exit Sub
         If rbPCT.Enabled = False Then
             rbPCT.Checked = False
             rbNumber.Checked = False
         Else
-            rbPCT.Checked = True
+            If Not rbNumber.Checked Then rbPCT.Checked = True
         End If
     End Sub
     ''' <summary>

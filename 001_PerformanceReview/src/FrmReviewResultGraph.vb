@@ -646,6 +646,8 @@ Public Class FrmReviewResultGraph
         ws.ProtectContents = True
         wbv.ReleaseLock()
 
+        ' Mono's grid rebuilds its columns when its handle is created (the tab's first showing), which would undo the settings below.
+        Dim hGrid As IntPtr = dgvSum.Handle
         dgvSum.DataSource = dtWS
         ' ElementID is hidden and the competency name column is given a fixed width.
         dgvSum.Columns(0).Visible = False

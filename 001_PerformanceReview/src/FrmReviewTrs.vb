@@ -323,6 +323,7 @@ Public Class FrmReviewTrs
         End If
         ' From here on, the employee of the loaded review replaces the caller's idEmployee.
         idEmployee = oDoc.EmployeeTreeID
+        oEmp.GetEmployeeTreeData(idEmployee, rec) ' rec was read for the caller's id (the user); the entry form needs the reviewee's
 
         If Not oForm.GetForm(oDoc.ReviewFormID) Then
             MsgBox("Fail to load Form Designer configuration." & vbCrLf & oForm.ErrMessage, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)

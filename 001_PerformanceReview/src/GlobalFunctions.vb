@@ -469,7 +469,8 @@ Module GlobalFunctions
             oFrm.ShowDialog()
         Catch ex As Exception
             MsgBox(ex.Message, pMsgInfo, MsgBoxTitle)
-            oDoc.ReleaseLockReviewDocument(CLng(ReviewID), CByte(Seq))
+            ' oDoc's ids, as in EditingAppraisal: after a refused GetReviewDoc they are -1, so another user's lock stays.
+            oDoc.ReleaseLockReviewDocument(oDoc.ReviewID, oDoc.Seq)
         End Try
         oFrm = Nothing
     End Sub

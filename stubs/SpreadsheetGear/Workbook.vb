@@ -109,8 +109,8 @@ Namespace SpreadsheetGear
         ' Sizes in pixels, as the view draws them: Excel's character-width units and a row as tall as its largest font.
         Friend Function ColumnPixels(col As Integer) As Integer
             If Hidden.Contains(col) Then Return 0
-            Dim w As Double = 8.43
-            Widths.TryGetValue(col, w)
+            Dim w As Double
+            If Not Widths.TryGetValue(col, w) Then w = 8.43
             Return CInt(w * 7 + 5)
         End Function
 

@@ -1,0 +1,328 @@
+Imports CompPerformanceReview
+Imports PerformanceReview
+
+''' <summary>Annual Goal and Employee Log (jobs 31–38): FrmGoalByEmployee3, FrmLogByEmployee3 and their dialogs driven through their own handlers.</summary>
+Public Class GoalLogTests
+
+    ''' <summary>Tree ids of the people Program() seeds: a manager, her report and a third employee, each with a logon.</summary>
+    Private Shared mary, ed, olga As Integer
+
+    ''' <summary>A new data folder with the objects set the way SetApplicationObject sets them, and three people with logons.</summary>
+    Private Shared Sub Program()
+        Dim bin = Path.GetDirectoryName(GetType(GoalLogTests).Assembly.Location)
+        Dim dir = Path.Combine(Path.GetTempPath(), "prgoal-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        For Each f In Directory.GetFiles(Path.Combine(bin, "template"))
+            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
+        Next
+        gstrDBConfig = dir & "\PRConfig.kpd" : gstrDBEmpTree = dir & "\EmployeeList.kpd" : gstrDBEmpPR = dir & "\EmployeeDetail.kpd"
+        gstrDBPRTrans = dir & "\PRTrans.kpd"
+        oConfig = New Configuration(gstrDBConfig)
+        oEmpGoal = New EmpGoal(gstrDBPRTrans)
+        oEmp = New Employee(gstrDBEmpTree, gstrDBEmpPR, gstrDBConfig)
+        oEmpLog = New EmpLog(gstrDBPRTrans)
+        Assert.True(oConfig.GetConfiguration(), oConfig.ErrMessage)
+        gstrFormatDate = oConfig.Configuration.FormatDate
+        pMsgInfo = MsgBoxStyle.OkOnly + MsgBoxStyle.Information
+        oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
+        Assert.True(oUser.Logon("ADMIN", "0"), oUser.errMsg)
+        Dim app = PerformanceReview.My.MyProject.Application
+        For Each ev In app.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
+            If GetType([Delegate]).IsAssignableFrom(ev.FieldType) Then ev.SetValue(app, Nothing)
+        Next
+        mary = Person("Manager", "mary", True, 0) : ed = Person("Employee", "ed", False, mary) : olga = Person("Other", "olga", False, 0)
+    End Sub
+
+    ''' <summary>An employee with a logon, saved the way FrmEmployee saves one; manager is her MANAGER reviewer (0: none).</summary>
+    Private Shared Function Person(ByVal last As String, ByVal user As String, ByVal isManager As Boolean, ByVal manager As Integer) As Integer
+        Dim tree As New Employee.RecEmpTree With {.EmployeeTreeId = -1, .EmployeeID = user.ToUpper, .FirstName = "Sam", .LastName = last,
+            .Email = "", .DateOfBirth = #1/1/1990#, .Gender = True, .PNodeID = 1, .NodeType = "Employee"}
+        Dim add As New Employee.RecEmpAdd With {.ReviewForm = 24, .JobTitle = "", .JobCode = "", .SalaryGrade = "", .SalaryCur = "",
+            .PayFreq = "", .taxstatus = "", .department = "", .division = "", .LastReviewDate = #1/1/1900#, .NextReviewDate = Today,
+            .UDF1 = "", .UDF2 = "", .UDF3 = "", .UDF4 = "", .ReviewerTitle = ""}
+        Dim reviewers As New DataTable
+        reviewers.Columns.Add("ReviewType") : reviewers.Columns.Add("EmployeeTreeID", GetType(Integer))
+        If manager > 0 Then reviewers.Rows.Add("MANAGER", manager)
+        Assert.True(oEmp.SaveEmployee(tree, add, reviewers), oEmp.ErrMessage)
+        Dim logon As New DataTable
+        For Each c In {"UserID", "OldID", "EmpID", "Active", "IsAdmin", "Pwd"} : logon.Columns.Add(c) : Next
+        logon.Columns("Active").DataType = GetType(Boolean) : logon.Columns("IsAdmin").DataType = GetType(Boolean)
+        logon.Rows.Add(user, "-1", tree.EmployeeTreeId, True, False, "pw")
+        Assert.True(oUser.SaveUser(logon), oUser.errMsg)
+        Assert.True(oUser.SaveUserConfiguration(2, If(isManager, "1", "0"), "Is employee Manager ?", user))
+        Return tree.EmployeeTreeId
+    End Function
+
+    ''' <summary>A fresh logon object, as frmLogon makes one.</summary>
+    Private Shared Sub LogOn(ByVal user As String)
+        oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
+        Assert.True(oUser.Logon(user, If(user = "ADMIN", "0", "pw")), oUser.errMsg)
+    End Sub
+
+    Private Shared Function Goal(ByVal emp As Integer, ByVal title As String, ByVal status As Integer, ByVal category As Integer) As Integer
+        Dim g As New EmpGoal.recGoal With {.GoalID = -1, .employeeTreeID = emp, .GoalTitle = title, .ReviewByDate = Today, .GoalWeight = "10",
+            .GoalCategory = category, .GoalDescription = "", .GoalMeasurement = "", .GoalStatus = status, .GoalTarget = 4, .GoalAchieve = 1, .GoalPct = 25}
+        Assert.True(oEmpGoal.SaveEmpGoal(g), oEmpGoal.ErrMessage)
+        Return g.GoalID
+    End Function
+
+    Private Shared Function Log(ByVal emp As Integer, ByVal title As String, ByVal group As Integer) As Integer
+        Dim l As New EmpLog.recLog With {.LogEntryID = -1, .EmpTreeID = emp, .EventTitle = title, .CategoryName = "1", .EventDate = Today,
+            .EventText = "", .DiscussionDate = Today, .DiscussionText = "", .LastModifiedByUserID = "mary", .LastModifiedDateTime = Now,
+            .CreationDate = Now, .CreationUserID = "mary", .LogStatus = 1, .LogGroup = group, .ActionPlan = "", .EmpComment = "", .MgrComment = ""}
+        Assert.True(oEmpLog.SaveLog(l), oEmpLog.ErrMessage)
+        Return l.LogEntryID
+    End Function
+
+    ''' <summary>Runs act while a timer hands each modal dialog that comes to the top to the next step; returns what each showed.</summary>
+    Private Shared Function Driving(ByVal act As Action, ParamArray steps() As Action(Of Form)) As List(Of String)
+        Dim seen As New List(Of String), n = 0, last As Form = Nothing
+        Using t As New Timer With {.Interval = 150}
+            AddHandler t.Tick,
+                Sub()
+                    Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                    If top Is Nothing OrElse top Is last Then Return
+                    last = top
+                    Dim msg = top.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    seen.Add(If(msg IsNot Nothing, CStr(msg.GetValue(top)), top.GetType().Name))
+                    Dim stepNow = If(n < steps.Length, steps(n), Sub(x As Form) x.Close())
+                    n += 1
+                    top.BeginInvoke(Sub() stepNow(top))
+                End Sub
+            t.Start()
+            act()
+        End Using
+        Return seen
+    End Function
+
+    Private Shared Function Press(ByVal caption As String) As Action(Of Form)
+        Return Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "").Contains(caption)).PerformClick()
+    End Function
+
+    ''' <summary>The employee rows of a list tree (the header row has id -1) with the titles of their children.</summary>
+    Private Shared Function Rows(ByVal tv As TreeView) As Dictionary(Of Integer, String())
+        Return tv.Nodes.Cast(Of MyNodeEmpName)().Where(Function(n) n.EmployeeTreeID > 0).ToDictionary(
+            Function(n) CInt(n.EmployeeTreeID),
+            Function(n) n.Nodes.Cast(Of TreeNode)().Select(Function(c) If(TypeOf c Is MyGoalNodeList, CType(c, MyGoalNodeList).Title, CType(c, MyLogNodeList).Title)).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub GoalListsShowWhatEachRoleMaySee()
+        Program()
+        Goal(ed, "Close in 5 days", 2, 2) : Goal(olga, "Learn the ledger", 1, 1) : Goal(mary, "Coach the team", 1, 1)
+        LogOn("mary")
+        Using f As New FrmGoalByEmployee3
+            f.Show()
+            Assert.Equal({"Coach the team"}, f.lvList.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+            f.btnSub.PerformClick()
+            Assert.Equal({"Close in 5 days"}, Rows(f.tv)(ed))
+            Assert.Equal(1, Rows(f.tv).Count)
+            f.cboGoalStatus.SelectedIndex = 1
+            Assert.Empty(Rows(f.tv)(ed))
+            f.cboGoalStatus.SelectedIndex = 0
+            f.btnOther.PerformClick()
+            Assert.Equal({olga}, Rows(f.tv).Keys)
+            f.btnALL.PerformClick()
+            Assert.Equal({mary, ed, olga}, Rows(f.tv).Keys)
+        End Using
+        LogOn("ed")
+        Using f As New FrmGoalByEmployee3
+            f.Show()
+            Assert.False(f.btnSub.Visible)
+            f.btnOther.PerformClick()
+            Assert.Equal({mary, olga}, Rows(f.tv).Keys.OrderBy(Function(k) k))
+        End Using
+        ' an admin who is not a manager keeps the all-employee tree when a filter changes
+        LogOn("ADMIN")
+        Using f As New FrmGoalByEmployee3
+            f.Show()
+            Assert.Equal("ALL EMPLOYEE", f.btnMy.Text)
+            f.cboGoalStatus.SelectedIndex = 2
+            Assert.Equal({"Close in 5 days"}, Rows(f.tv)(ed))
+            Assert.Empty(Rows(f.tv)(olga))
+            Assert.Equal(3, Rows(f.tv).Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GoalAddedAndEditedReopensWithWhatWasSaved()
+        Program()
+        LogOn("mary")
+        Using f As New FrmGoalByEmployee3
+            f.Show()
+            Dim seen = Driving(Sub() f.NewGoal.PerformClick(),
+                Sub(g) CType(g, FrmGoalEntry).btnSave.PerformClick(), Press("OK"),
+                Sub(g)
+                    Dim e = CType(g, FrmGoalEntry)
+                    e.txtTitle.Text = "Coach the team" : e.cboCategory.SelectedValue = 2 : e.numGoalWeight.Value = 20
+                    e.NumTarget.Text = "4" : e.NumAchieve.Text = "3" : e.txtDescription.Text = "Weekly one-to-ones"
+                    e.btnSave.PerformClick()
+                End Sub)
+            Assert.Equal("Please choose one of available categories from the list.", seen(1))
+            Assert.Equal("Coach the team", f.lvList.SelectedItems(0).Text)
+            Dim reopened = ""
+            Driving(Sub() f.EditGoal.PerformClick(),
+                Sub(g)
+                    Dim e = CType(g, FrmGoalEntry)
+                    reopened = e.cboCategory.SelectedValue & "|" & e.NumPct.Text & "|" & e.txtDescription.Text
+                    e.cboStatus.SelectedValue = 2 : e.NumAchieve.Text = "4"
+                    e.btnSave.PerformClick()
+                End Sub)
+            Assert.Equal("2|75|Weekly one-to-ones", reopened)
+            ' a report's goal, added from the tree's menu, is shown under her in Subordinate Goal
+            f.btnSub.PerformClick()
+            f.tv.SelectedNode = f.tv.Nodes.Cast(Of MyNodeEmpName)().First(Function(n) n.EmployeeTreeID = ed)
+            Driving(Sub() f.AddNewGoalToolStripMenuItem.PerformClick(),
+                Sub(g)
+                    Dim e = CType(g, FrmGoalEntry)
+                    e.txtTitle.Text = "Close in 5 days" : e.cboCategory.SelectedValue = 1 : e.btnSave.PerformClick()
+                End Sub)
+            Assert.True(f.btnSub.Pushed)
+            Assert.Equal({"Close in 5 days"}, Rows(f.tv)(ed))
+        End Using
+        Dim t As DataTable = Nothing
+        Assert.True(oEmpGoal.GetGoalList(mary, t))
+        Assert.Equal({"Coach the team|2|2|100"}, t.Rows.Cast(Of DataRow)().Select(Function(r) r("GoalTitle") & "|" & r("GoalCategory") & "|" & r("GoalStatus") & "|" & r("GoalPct")))
+    End Sub
+
+    <Fact>
+    Public Sub GoalDeletedFromTheTreeIsGone()
+        Program()
+        Dim id = Goal(ed, "Close in 5 days", 1, 1)
+        LogOn("mary")
+        Using f As New FrmGoalByEmployee3
+            f.Show()
+            f.btnSub.PerformClick()
+            Dim row = f.tv.Nodes.Cast(Of MyNodeEmpName)().First(Function(n) n.EmployeeTreeID = ed)
+            row.Expand()
+            f.tv.SelectedNode = row.Nodes(0)
+            Dim seen = Driving(Sub() f.RemoveGoal.PerformClick(), Press("Yes"))
+            Assert.StartsWith("Are you sure want to delete the goal Titled 'Close in 5 days'", seen(0))
+            Assert.Empty(Rows(f.tv)(ed))
+        End Using
+        Dim t As DataTable = Nothing
+        Assert.True(oEmpGoal.GetEmpGoal(id, t))
+        Assert.Equal(0, t.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LogListsKeepConfidentialEntriesFromThoseWhoMayNotSee()
+        Program()
+        Log(ed, "Open to all", 1) : Log(ed, "Between us", 2) : Log(ed, "Manager only", 3)
+        LogOn("mary")
+        Using f As New FrmLogByEmployee3
+            f.Show()
+            f.btnSub.PerformClick()
+            Assert.Equal({"Open to all", "Between us", "Manager only"}, Rows(f.tv)(ed))
+            f.btnALL.PerformClick()
+            Assert.Equal({"Open to all"}, Rows(f.tv)(ed))
+        End Using
+        LogOn("ed")
+        Using f As New FrmLogByEmployee3
+            f.Show()
+            Assert.Equal({"Open to all", "Between us"}, f.lvList.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+        End Using
+        LogOn("olga")
+        Using f As New FrmLogByEmployee3
+            f.Show()
+            f.btnOther.PerformClick()
+            Assert.Equal({"Open to all"}, Rows(f.tv)(ed))
+        End Using
+        LogOn("ADMIN")
+        Using f As New FrmLogByEmployee3
+            f.Show()
+            f.cboCategory.SelectedIndex = 1
+            Assert.Equal(3, Rows(f.tv)(ed).Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LogWithAttachmentsReopensWithWhatWasSaved()
+        Program()
+        Dim doc = Path.GetTempFileName(), memo = Path.GetTempFileName()
+        LogOn("mary")
+        Using f As New FrmLogByEmployee3
+            f.Show()
+            f.btnSub.PerformClick()
+            f.tv.SelectedNode = f.tv.Nodes.Cast(Of MyNodeEmpName)().First(Function(n) n.EmployeeTreeID = ed)
+            Dim attach = Function(title As String, file As String) As Action(Of Form)
+                             Return Sub(a)
+                                        CType(a, FrmAttachmentInfo).txtTitle.Text = title : CType(a, FrmAttachmentInfo).txtSrc.Text = file
+                                        CType(a, FrmAttachmentInfo).btnOK.PerformClick()
+                                    End Sub
+                         End Function
+            Dim entry As FrmLogEntry = Nothing
+            Dim addFile = Sub(x As Form)
+                              entry.TabControl1.SelectedIndex = 1
+                              entry.btnAdd.PerformClick()
+                          End Sub
+            Dim seen = Driving(Sub() f.AddNewLogToolStripMenuItem.PerformClick(),
+                Sub(l)
+                    entry = CType(l, FrmLogEntry)
+                    entry.btnSave.PerformClick()
+                End Sub, Press("OK"),
+                addFile, attach("", doc), Press("OK"), attach("Call notes", doc), addFile, attach("Memo", memo),
+                Sub(x)
+                    entry.txtTitle.Text = "Client praise" : entry.cboCategory.SelectedValue = 2 : entry.cboConfidential.SelectedValue = 3
+                    entry.cboStatus.SelectedValue = 1 : entry.txtEvent.Text = "Thanked by the client" : entry.txtMgrComment.Text = "Well done"
+                    entry.btnSave.PerformClick()
+                End Sub)
+            Assert.Equal("Please choose one of available categories from the list in General Tab.", seen(1))
+            Assert.Equal("Attachment title must be filled.", seen(4))
+            Assert.Equal({"Client praise"}, Rows(f.tv)(ed))
+
+            ' reopen: everything is back; rename one attachment, unattach the other
+            Dim row = f.tv.Nodes.Cast(Of MyNodeEmpName)().First(Function(n) n.EmployeeTreeID = ed)
+            row.Expand()
+            f.tv.SelectedNode = row.Nodes(0)
+            Dim reopened As String() = Nothing
+            Driving(Sub() f.EditLog.PerformClick(),
+                Sub(l)
+                    entry = CType(l, FrmLogEntry)
+                    reopened = {entry.txtTitle.Text, CStr(entry.cboCategory.SelectedValue), CStr(entry.cboConfidential.SelectedValue), entry.txtEvent.Text,
+                                entry.txtMgrComment.Text, String.Join(",", entry.dgAttach.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)))}
+                    entry.TabControl1.SelectedIndex = 1
+                    entry.dgAttach.CurrentCell = entry.dgAttach.Rows(0).Cells(1)
+                    entry.btnEditInfo.PerformClick()
+                End Sub, attach("Call notes (12 Dec)", doc),
+                Sub(x)
+                    entry.dgAttach.CurrentCell = entry.dgAttach.Rows(1).Cells(1)
+                    entry.btnUnattach.PerformClick()
+                End Sub, Press("Yes"), Sub(x) entry.btnSave.PerformClick())
+            Assert.Equal({"Client praise", "2", "3", "Thanked by the client", "Well done", "Call notes,Memo"}, reopened)
+        End Using
+        Dim logs As DataTable = Nothing, files As DataTable = Nothing
+        Assert.True(oEmpLog.GetListLog(ed, logs))
+        Assert.True(oEmpLog.GetListAttachments(CInt(logs.Rows(0)("LogEntryID")), files))
+        Assert.Equal({"Call notes (12 Dec)|" & doc}, files.Rows.Cast(Of DataRow)().Select(Function(r) r("AttachmentTitle") & "|" & r("AttachmentPath")))
+        Assert.True(File.Exists(memo))
+    End Sub
+
+    <Fact>
+    Public Sub ClosedLogOpensReadOnlyAndDeletedLogIsGone()
+        Program()
+        Dim id = Log(ed, "Late report", 1)
+        Dim rec As EmpLog.recLog
+        Assert.True(oEmpLog.GetLog(id, rec))
+        rec.LogStatus = 2
+        Assert.True(oEmpLog.SaveLog(rec))
+        LogOn("ed")
+        Using f As New FrmLogByEmployee3
+            f.Show()
+            f.lvList.Items(0).Selected = True
+            Dim canSave = True
+            Driving(Sub() f.EditLog.PerformClick(),
+                    Sub(l)
+                        canSave = CType(l, FrmLogEntry).btnSave.Enabled
+                        l.Close()
+                    End Sub)
+            Assert.False(canSave)
+            Assert.StartsWith("Are you sure want to delete the log Titled 'Late report'", Driving(Sub() f.RemoveLog.PerformClick(), Press("Yes"))(0))
+            Assert.Equal(0, f.lvList.Items.Count)
+        End Using
+        Dim logs As DataTable = Nothing
+        Assert.True(oEmpLog.GetListLog(ed, logs))
+        Assert.Equal(0, logs.Rows.Count)
+    End Sub
+
+End Class
