@@ -3,16 +3,6 @@ Imports CompPerformanceReview
 ''' <summary>The data files of a new data folder (copied from template/), through part 002's own classes.</summary>
 Public Class DataTests
 
-    ''' <summary>A new data folder, copied from template/ as the program makes one; returned the way the program names it.</summary>
-    Private Shared Function NewDataFolder() As String
-        Dim dir = Path.Combine(Path.GetTempPath(), "prdata-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f In Directory.GetFiles(Path.Combine(Path.GetDirectoryName(GetType(DataTests).Assembly.Location), "template"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        Return dir
-    End Function
-
     <Fact>
     Public Sub StartupChecksFindNothingToUpgradeAndConfigurationLoads()
         Dim dir = NewDataFolder()

@@ -4,60 +4,6 @@ Imports PerformanceReview
 ''' <summary>The Form Review Designer and its blank form (jobs 39–40), driven through FrmReviewDesigner's own controls on a data folder copied from template/.</summary>
 Public Class DesignerTests
 
-    ''' <summary>A new data folder with the business objects set the way SetApplicationObject sets them.</summary>
-    Private Shared Sub Program()
-        Dim dir = Path.Combine(Path.GetTempPath(), "prdesign-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f In Directory.GetFiles(Path.Combine(Path.GetDirectoryName(GetType(DesignerTests).Assembly.Location), "template"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        gstrDBConfig = dir & "\PRConfig.kpd" : gstrDBForms = dir & "\Forms.kpd" : gstrDBEmpTree = dir & "\EmployeeList.kpd"
-        gstrDBEmpPR = dir & "\EmployeeDetail.kpd" : gstrDBPRTrans = dir & "\PRTrans.kpd"
-        oConfig = New Configuration(gstrDBConfig)
-        oEmp = New Employee(gstrDBEmpTree, gstrDBEmpPR, gstrDBConfig)
-        oForm = New FormReviewDesigner(gstrDBForms, gstrDBConfig)
-        oDoc = New clsDocReview(New SubSystems.TE.Tern, oForm, gstrDBPRTrans)
-        Assert.True(oConfig.GetConfiguration(), oConfig.ErrMessage)
-    End Sub
-
-    ''' <summary>
-    ''' Runs act while a timer answers each dialog: a message box is recorded (and, when the next answer
-    ''' names one of its buttons, that button is pressed), an InputBox gets the next answer. Returns the texts met.
-    ''' </summary>
-    Private Shared Function Answering(ByVal act As Action, ParamArray answers() As String) As List(Of String)
-        Dim seen As New List(Of String), n = 0
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick,
-                Sub()
-                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                        Dim msg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                        Dim pick As Button = Nothing
-                        If msg IsNot Nothing Then
-                            seen.Add(CStr(msg.GetValue(f)))
-                            pick = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) n < answers.Length AndAlso b.Text.Replace("&", "") = answers(n))
-                            If pick IsNot Nothing Then n += 1
-                        Else
-                            seen.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                            f.Controls.OfType(Of TextBox)().First().Text = answers(n) : n += 1
-                        End If
-                        If pick Is Nothing Then pick = CType(f.AcceptButton, Button)
-                        If pick IsNot Nothing Then pick.PerformClick() Else f.Close()
-                    Next
-                End Sub
-            t.Start()
-            act()
-        End Using
-        Return seen
-    End Function
-
-    ''' <summary>Brings the tab page holding c to the front, as the user does before using it.</summary>
-    Private Shared Sub Front(ByVal c As Control)
-        While c IsNot Nothing AndAlso Not TypeOf c Is TabPage
-            c = c.Parent
-        End While
-        If c IsNot Nothing Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-    End Sub
-
     ''' <summary>Picks the grid row whose first cell is id and presses b (select or deselect).</summary>
     Private Shared Sub Pick(ByVal g As DataGridView, ByVal id As Integer, ByVal b As Button)
         Front(g)

@@ -5,67 +5,6 @@ Imports Crownwood.DotNetMagic.Controls
 ''' <summary>Employee Setup (jobs 12–14, 24–30, 57): FrmEmployeeList and its dialogs driven through their own handlers.</summary>
 Public Class EmployeeTests
 
-    ''' <summary>A new data folder with the objects set the way SetApplicationObject sets them, ADMIN logged on.</summary>
-    Private Shared Sub Program()
-        Dim bin = Path.GetDirectoryName(GetType(EmployeeTests).Assembly.Location)
-        Dim dir = Path.Combine(Path.GetTempPath(), "premp-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f In Directory.GetFiles(Path.Combine(bin, "template"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        gstrDBConfig = dir & "\PRConfig.kpd" : gstrDBForms = dir & "\Forms.kpd" : gstrDBEmpTree = dir & "\EmployeeList.kpd"
-        gstrDBEmpPR = dir & "\EmployeeDetail.kpd" : gstrDBPRTrans = dir & "\PRTrans.kpd"
-        oConfig = New Configuration(gstrDBConfig)
-        oEmpGoal = New EmpGoal(gstrDBPRTrans)
-        oEmp = New Employee(gstrDBEmpTree, gstrDBEmpPR, gstrDBConfig)
-        oEmpLog = New EmpLog(gstrDBPRTrans)
-        oForm = New FormReviewDesigner(gstrDBForms, gstrDBConfig)
-        oDoc = New clsDocReview(New SubSystems.TE.Tern, oForm, gstrDBPRTrans)
-        Assert.True(oConfig.GetConfiguration(), oConfig.ErrMessage)
-        gstrFormatDate = oConfig.Configuration.FormatDate
-        pMsgYesNo = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
-        pMsgInfo = MsgBoxStyle.OkOnly + MsgBoxStyle.Information
-        ActivationInst = New BRADANOR_Product_Activation.clsActivation(bin, "NPSettings_PR.ini")
-        ActivationInst.InitializeProductInfo(Nothing)
-        oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
-        Assert.True(oUser.Logon("ADMIN", "0"), oUser.errMsg)
-        ' a fresh program: no handlers left by the embedded forms of earlier tests
-        Dim app = PerformanceReview.My.MyProject.Application
-        For Each ev In app.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
-            If GetType([Delegate]).IsAssignableFrom(ev.FieldType) Then ev.SetValue(app, Nothing)
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Runs act while a timer hands each modal dialog that comes to the top to the next step (posted, so a step
-    ''' may open further dialogs). Returns what each dialog showed: a message box's text, else the form's type name.
-    ''' Once the steps run out, a dialog left open is closed.
-    ''' </summary>
-    Private Shared Function Driving(ByVal act As Action, ParamArray steps() As Action(Of Form)) As List(Of String)
-        Dim seen As New List(Of String), n = 0, last As Form = Nothing
-        Using t As New Timer With {.Interval = 150}
-            AddHandler t.Tick,
-                Sub()
-                    Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                    If top Is Nothing OrElse top Is last Then Return
-                    last = top
-                    Dim msg = top.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    seen.Add(If(msg IsNot Nothing, CStr(msg.GetValue(top)), top.GetType().Name))
-                    Dim stepNow = If(n < steps.Length, steps(n), Sub(x As Form) x.Close())
-                    n += 1
-                    top.BeginInvoke(Sub() stepNow(top))
-                End Sub
-            t.Start()
-            act()
-        End Using
-        Return seen
-    End Function
-
-    ''' <summary>Presses the button whose caption contains the text (message boxes: "OK", "Yes", "No").</summary>
-    Private Shared Function Press(ByVal caption As String) As Action(Of Form)
-        Return Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "").Contains(caption)).PerformClick()
-    End Function
-
     Private Shared Function NewGroup(ByVal name As String) As Action(Of Form)
         Return Sub(f)
                    CType(f, FrmMstGroup).txtGroup.Text = name
@@ -106,7 +45,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub GroupsAreAddedRenamedRemovedAndReactivatedInTheTree()
-        Program()
+        Program(admin:=True)
         Using f As New FrmEmployeeList
             f.Show()
             f.tvEmp.SelectedNode = Nothing
@@ -138,7 +77,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub NewManagerWithReviewersAndRightsIsSavedAndCanLogOn()
-        Program()
+        Program(admin:=True)
         Assert.True(oEmp.AddGroup("Sales", 1))
         Dim sales = oEmp.GetGroupID("Sales")
         Dim boss = Staff("B-1", "Boss", 1), ann = Staff("S-1", "Ant", sales), bob = Staff("S-2", "Bee", sales)
@@ -182,7 +121,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub DuplicateEmployeeIdAndUserIdAreRefused()
-        Program()
+        Program(admin:=True)
         Using f As New FrmEmployeeList
             f.Show()
             Driving(Sub() f.NewToolStripButton.PerformClick(), Fill("M-1", "Major", "mary"))
@@ -196,7 +135,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub EmployeeEditedByDoubleClickReopensWithWhatWasSaved()
-        Program()
+        Program(admin:=True)
         Using f As New FrmEmployeeList
             f.Show()
             Driving(Sub() f.NewToolStripButton.PerformClick(), Fill("M-1", "Major", "mary", admin:=True))
@@ -222,7 +161,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub DeletedEmployeeLeavesTheTreeAndShowsRedUnderAll()
-        Program()
+        Program(admin:=True)
         Dim ann = Staff("S-1", "Ant", 1)
         Using f As New FrmEmployeeList
             f.Show()
@@ -236,7 +175,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub EvaluationShowsItsMessageInsteadOfMoving()
-        Program()
+        Program(admin:=True)
         Assert.True(oEmp.AddGroup("Sales", 1))
         Dim ann = Staff("S-1", "Ant", 1)
         Using f As New FrmEmployeeList
@@ -263,7 +202,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub BusinessIsRenamedAtTheRoot()
-        Program()
+        Program(admin:=True)
         Using f As New FrmEmployeeList
             f.Show()
             f.tvEmp.SelectedNode = f.tvEmp.Nodes(0)
@@ -282,7 +221,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub ManagerSeesHisRevieweesTickedWithoutSave()
-        Program()
+        Program(admin:=True)
         Dim ann = Staff("S-1", "Ant", 1), bob = Staff("S-2", "Bee", 1)
         Using f As New FrmEmployeeList
             f.Show()
@@ -302,7 +241,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub NewActivityAddsAnEmployeeForAdminsOnly()
-        Program()
+        Program(admin:=True)
         Using f As New FrmEmployeeList, n As New FrmCreateNewItem
             f.Show()
             Driving(Sub() n.ShowDialog(), Sub(d) CType(d, FrmCreateNewItem).btnEmployee.PerformClick(), Fill("N-1", "Newman", "nina"))

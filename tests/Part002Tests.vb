@@ -3,15 +3,6 @@ Imports CompPerformanceReview
 ''' <summary>Part 002's goals, logs, review forms and review document, on a data folder copied from template/.</summary>
 Public Class Part002Tests
 
-    Private Shared Function NewDataFolder() As String
-        Dim dir = Path.Combine(Path.GetTempPath(), "pr002-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f In Directory.GetFiles(Path.Combine(Path.GetDirectoryName(GetType(Part002Tests).Assembly.Location), "template"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        Return dir
-    End Function
-
     <Fact>
     Public Sub SavedGoalAndLogReadBack()
         Dim dir = NewDataFolder()

@@ -4,75 +4,9 @@ Imports PerformanceReview
 ''' <summary>Tools → Setup (jobs 17–23): the setup dialogs driven through their own handlers, on a data folder copied from template/.</summary>
 Public Class SetupTests
 
-    ''' <summary>A new data folder with the business objects set the way SetApplicationObject and the splash set them.</summary>
-    Private Shared Function Program() As String
-        Dim bin = Path.GetDirectoryName(GetType(SetupTests).Assembly.Location)
-        Dim dir = Path.Combine(Path.GetTempPath(), "prsetup-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f In Directory.GetFiles(Path.Combine(bin, "template"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        gstrDBConfig = dir & "\PRConfig.kpd" : gstrDBForms = dir & "\Forms.kpd" : gstrDBEmpTree = dir & "\EmployeeList.kpd"
-        gstrDBEmpPR = dir & "\EmployeeDetail.kpd" : gstrDBPRTrans = dir & "\PRTrans.kpd"
-        oConfig = New Configuration(gstrDBConfig)
-        oEmpGoal = New EmpGoal(gstrDBPRTrans)
-        oEmp = New Employee(gstrDBEmpTree, gstrDBEmpPR, gstrDBConfig)
-        oEmpLog = New EmpLog(gstrDBPRTrans)
-        oForm = New FormReviewDesigner(gstrDBForms, gstrDBConfig)
-        oDoc = New clsDocReview(New SubSystems.TE.Tern, oForm, gstrDBPRTrans)
-        Assert.True(oConfig.GetConfiguration(), oConfig.ErrMessage)
-        gstrFormatDate = oConfig.Configuration.FormatDate
-        ActivationInst = New BRADANOR_Product_Activation.clsActivation(bin, "NPSettings_PR.ini")
-        ActivationInst.InitializeProductInfo(Nothing)
-        Return dir
-    End Function
-
-    ''' <summary>
-    ''' Runs act (a click that opens modal dialogs) while a timer answers each dialog that comes up: a
-    ''' message box is recorded, an InputBox gets the next answer (a string), any other dialog is handed to
-    ''' the next answer (an Action); then the dialog's default button is pressed or it is closed. Returns
-    ''' the text of each dialog met (a message box's message, an InputBox's prompt, a dialog's title).
-    ''' </summary>
-    Private Shared Function Answering(ByVal act As Action, ParamArray answers() As Object) As List(Of String)
-        Dim seen As New List(Of String), n = 0
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick,
-                Sub()
-                    t.Stop()
-                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                        Dim msg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                        If msg IsNot Nothing Then
-                            seen.Add(CStr(msg.GetValue(f)))
-                        ElseIf TypeOf answers(n) Is String Then
-                            seen.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                            f.Controls.OfType(Of TextBox)().First().Text = CStr(answers(n)) : n += 1
-                        Else
-                            seen.Add(f.Text)
-                            CType(answers(n), Action(Of Form))(f) : n += 1
-                        End If
-                        If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
-                    Next
-                    t.Start()
-                End Sub
-            t.Start()
-            act()
-        End Using
-        Return seen
-    End Function
-
-    ''' <summary>Clicks a button the way the user does: its tab page is brought to the front first.</summary>
-    Private Shared Sub Click(ByVal b As Button)
-        Dim p As Control = b.Parent
-        While p IsNot Nothing AndAlso Not TypeOf p Is TabPage
-            p = p.Parent
-        End While
-        If p IsNot Nothing Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
-        b.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub SystemConfigurationSavesAndTellsTheOtherScreens()
-        Dim dir = Program()
+        Program()
         Dim raised As New List(Of String)
         Dim app = PerformanceReview.My.MyProject.Application
         Dim onName As PerformanceReview.My.MyApplication.ChangeBusinessNameEventHandler = Sub() raised.Add("name")
@@ -239,12 +173,13 @@ Public Class SetupTests
             Click(f.btnSaveInteli)
             ' Test Intelli-Text on it: rate factor 1 at 1
             Dim support = ""
-            Answering(Sub() Click(f.btnTestInteli),
-                      New Action(Of Form)(Sub(t)
-                                              CType(t, FrmTestInteliText).txtName.Text = "Ann"
-                                              t.Controls.Find("Slider0", True).OfType(Of MB.Controls.ColorSlider)().Single().Value = 1
-                                              support = CType(t, FrmTestInteliText).txtSupport.Text
-                                          End Sub))
+            Driving(Sub() Click(f.btnTestInteli),
+                    Sub(t)
+                        CType(t, FrmTestInteliText).txtName.Text = "Ann"
+                        t.Controls.Find("Slider0", True).OfType(Of MB.Controls.ColorSlider)().Single().Value = 1
+                        support = CType(t, FrmTestInteliText).txtSupport.Text
+                        t.Close()
+                    End Sub)
             Assert.Contains("Ann waits to be told", support)
         End Using
         Dim desc = ""

@@ -4,32 +4,6 @@ Imports PerformanceReview
 ''' <summary>Start, sign-in, passwords, data folders and the database chores (jobs 1–11, 58–61), through the program's own forms and calls.</summary>
 Public Class StartupTests
 
-    ''' <summary>
-    ''' A settings folder whose PR.ini names a data folder copied from template/, opened by the program's own
-    ''' SetApplicationObject after the splash's globals are set; returns the data folder.
-    ''' </summary>
-    Private Shared Function Program() As String
-        Dim bin = Path.GetDirectoryName(GetType(StartupTests).Assembly.Location)
-        Dim dir = Path.Combine(Path.GetTempPath(), "prstart-" & Guid.NewGuid().ToString("N"))
-        Dim data = NewFolder(dir & "/Database")
-        File.WriteAllText(dir & "/PR.ini", "[Applications]" & vbLf & "ActiveDir=" & data & vbLf)
-        CommonAppDataProductDir = dir : SettingsINIFileName = "PR.ini" : ProdFileExt = ".KPD"
-        ActivationInst = New BRADANOR_Product_Activation.clsActivation(bin, "NPSettings_PR.ini")
-        ActivationInst.InitializeProductInfo(Nothing)
-        oUser = Nothing
-        PerformanceReview.My.MyProject.Application.SetApplicationObject()
-        Return data
-    End Function
-
-    ''' <summary>A folder holding fresh copies of the five template files.</summary>
-    Private Shared Function NewFolder(ByVal dir As String) As String
-        Directory.CreateDirectory(dir)
-        For Each f In Directory.GetFiles(Path.Combine(Path.GetDirectoryName(GetType(StartupTests).Assembly.Location), "template"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        Return dir
-    End Function
-
     ''' <summary>Adds the employee Jane Doe (tree id 3) with the plain logon JANE / jpass.</summary>
     Private Shared Sub AddJane(ByVal data As String)
         Assert.True(New clsDatabase(data & "\EmployeeList.kpd", "ADMIN", "", "").ExecuteNonQuery(
@@ -37,42 +11,6 @@ Public Class StartupTests
         Assert.True(New clsDatabase(data & "\PRConfig.kpd", "ADMIN", "", "").ExecuteNonQuery(
             "insert into MstUserID (UserID, UserPwd, EmployeeTreeID, Active, IsAdmin) values ('JANE', 'jpass', 3, True, False)"))
     End Sub
-
-    ''' <summary>
-    ''' Runs act while a timer closes each message box that comes up (keeping its text) and, once, hands the
-    ''' first other dialog to fill; a dialog still open after that is closed as the user's Cancel would.
-    ''' </summary>
-    Private Shared Function Answering(ByVal act As Action, Optional ByVal fill As Action = Nothing) As List(Of String)
-        Dim seen As New List(Of String), filled = (fill Is Nothing), busy = False
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick,
-                Sub()
-                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                        Dim msg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                        If msg IsNot Nothing Then
-                            seen.Add(CStr(msg.GetValue(f))) : f.Close()
-                        ElseIf Not filled Then
-                            ' posted, so it runs after this tick: a timer does not tick inside its own handler
-                            filled = True : busy = True
-                            f.BeginInvoke(New MethodInvoker(Sub()
-                                                                fill() : busy = False
-                                                            End Sub))
-                        ElseIf Not busy AndAlso f.Visible Then
-                            f.Close()
-                        End If
-                    Next
-                End Sub
-            t.Start()
-            act()
-        End Using
-        Return seen
-    End Function
-
-    Private Shared Function Logon(ByVal id As String, ByVal pwd As String) As UserAuthorization
-        Dim u As New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
-        Assert.True(u.Logon(id, pwd), u.errMsg)
-        Return u
-    End Function
 
     <Fact>
     Public Sub StartupOpensTheDataFolderNamedInPRini()
@@ -95,7 +33,7 @@ Public Class StartupTests
         Assert.Equal("0", dt.Rows(0)("UserPwd").ToString.Trim)
         Assert.True(oUser.Logon("ADMIN", dt.Rows(0)("UserPWD")))
         Dim frm As New FrmChangePassword With {.isInitiateAdminPassword = True, .oldAdminPassword = dt.Rows(0)("UserPwd")}
-        Dim seen = Answering(Sub() frm.ShowDialog(), Sub()
+        Dim seen = Messages(Sub() frm.ShowDialog(), Sub(d)
                                                          frm.txtNew1.Text = "adm1n" : frm.txtNew2.Text = "adm1n"
                                                          frm.btnOK.PerformClick()
                                                      End Sub)
@@ -107,22 +45,22 @@ Public Class StartupTests
     <Fact>
     Public Sub NewPasswordMustMatchItsConfirmation()
         Program()
-        oUser = Logon("ADMIN", "0")
+        oUser = LogOn("ADMIN", "0")
         Dim frm As New FrmChangePassword With {.isInitiateAdminPassword = True, .oldAdminPassword = "0"}
-        Dim seen = Answering(Sub() frm.ShowDialog(), Sub()
+        Dim seen = Messages(Sub() frm.ShowDialog(), Sub(d)
                                                          frm.txtNew1.Text = "adm1n" : frm.txtNew2.Text = "admin"
                                                          frm.btnOK.PerformClick()
                                                      End Sub)
         Assert.Equal(DialogResult.Cancel, frm.DialogResult)
         Assert.Equal({"New Password and Confirm New Password are not the same."}, seen.ToArray())
-        Logon("ADMIN", "0")
+        LogOn("ADMIN", "0")
     End Sub
 
     <Fact>
     Public Sub LogonSetsTheUserOnlyForTheRightPassword()
         Program()
         Dim frm As New frmLogon
-        Dim seen = Answering(Sub() frm.ShowDialog(), Sub()
+        Dim seen = Messages(Sub() frm.ShowDialog(), Sub(d)
                                                          frm.txtUserID.Text = "admin" : frm.txtPassword.Text = "wrong"
                                                          frm.btnOK.PerformClick()
                                                      End Sub)
@@ -130,7 +68,7 @@ Public Class StartupTests
         Assert.StartsWith("Fail logon.", seen.Single())
         Assert.Null(oUser)
         frm = New frmLogon
-        Answering(Sub() frm.ShowDialog(), Sub()
+        Messages(Sub() frm.ShowDialog(), Sub(d)
                                               frm.txtUserID.Text = "admin" : frm.txtPassword.Text = "0"
                                               frm.btnOK.PerformClick()
                                           End Sub)
@@ -142,51 +80,51 @@ Public Class StartupTests
     <Fact>
     Public Sub ChangePasswordRefusesAWrongOldPassword()
         Program()
-        oUser = Logon("ADMIN", "0")
+        oUser = LogOn("ADMIN", "0")
         Dim frm As New FrmChangePassword
-        Dim seen = Answering(Sub() frm.ShowDialog(), Sub()
+        Dim seen = Messages(Sub() frm.ShowDialog(), Sub(d)
                                                          frm.txtOld.Text = "1" : frm.txtNew1.Text = "s3cret" : frm.txtNew2.Text = "s3cret"
                                                          frm.btnOK.PerformClick()
                                                      End Sub)
         Assert.Equal(DialogResult.Cancel, frm.DialogResult)
         Assert.Contains("Wrong input old password", seen.Single())
         frm = New FrmChangePassword
-        Answering(Sub() frm.ShowDialog(), Sub()
+        Messages(Sub() frm.ShowDialog(), Sub(d)
                                               frm.txtOld.Text = "0" : frm.txtNew1.Text = "s3cret" : frm.txtNew2.Text = "s3cret"
                                               frm.btnOK.PerformClick()
                                           End Sub)
         Assert.Equal(DialogResult.OK, frm.DialogResult)
-        Logon("ADMIN", "s3cret")
+        LogOn("ADMIN", "s3cret")
     End Sub
 
     <Fact>
     Public Sub ResetPasswordSwitchMakesAdminPasswordPASSWORD()
         Program()
-        Assert.True(Logon("ADMIN", "0").ChangePassword("0", "forgotten"))
+        Assert.True(LogOn("ADMIN", "0").ChangePassword("0", "forgotten"))
         ' MyApplication_Startup with /resetpassword
         Dim dt1 As New DataTable
         oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
         oUser.GetUserInfo("ADMIN", dt1)
         Assert.True(oUser.Logon("ADMIN", dt1.Rows(0)("UserPwd")))
         Assert.True(oUser.ChangePassword(dt1.Rows(0)("UserPwd"), "PASSWORD"), oUser.errMsg)
-        Logon("ADMIN", "PASSWORD")
+        LogOn("ADMIN", "PASSWORD")
     End Sub
 
     <Fact>
     Public Sub AdminConfirmationAcceptsOnlyAnAdministrator()
         Dim data = Program()
         AddJane(data)
-        oUser = Logon("JANE", "jpass")
+        oUser = LogOn("JANE", "jpass")
         Assert.False(oUser.isAdmin)
         Dim frm As New frmAskConfirmationAdmin
-        Dim seen = Answering(Sub() frm.ShowDialog(), Sub()
+        Dim seen = Messages(Sub() frm.ShowDialog(), Sub(d)
                                                          frm.txtUserID.Text = "JANE" : frm.txtPassword.Text = "jpass"
                                                          frm.btnOK.PerformClick()
                                                      End Sub)
         Assert.Equal(DialogResult.Cancel, frm.DialogResult)
         Assert.Equal({"User ID 'JANE' has no administrator right."}, seen.ToArray())
         frm = New frmAskConfirmationAdmin
-        Answering(Sub() frm.ShowDialog(), Sub()
+        Messages(Sub() frm.ShowDialog(), Sub(d)
                                               frm.txtUserID.Text = "ADMIN" : frm.txtPassword.Text = "0"
                                               frm.btnOK.PerformClick()
                                           End Sub)
@@ -197,10 +135,10 @@ Public Class StartupTests
     <Fact>
     Public Sub ChangeDirectoryWantsAllFiveDataFiles()
         Dim data = Program()
-        Dim other = NewFolder(Path.GetDirectoryName(data) & "/other")
+        Dim other = NewDataFolder(Path.GetDirectoryName(data) & "/other")
         File.Delete(other & "/PRTrans.kpd")
         Dim ok As Boolean = True
-        Dim seen = Answering(Sub() ok = isValidDir(other))
+        Dim seen = Messages(Sub() ok = isValidDir(other))
         Assert.False(ok)
         Assert.Equal({"File PRTrans.KPD does not exist in " & other}, seen.ToArray())
         Assert.True(isValidDir(data))
@@ -209,9 +147,9 @@ Public Class StartupTests
     <Fact>
     Public Sub NewDataFolderKeepsTheAdminPassword()
         Dim data = Program()
-        Assert.True(Logon("ADMIN", "0").ChangePassword("0", "s3cret"))
+        Assert.True(LogOn("ADMIN", "0").ChangePassword("0", "s3cret"))
         ' NewSetupDatabase_Click after CreateWorkingDir made the folder
-        Dim newDir = NewFolder(Path.GetDirectoryName(data) & "/new")
+        Dim newDir = NewDataFolder(Path.GetDirectoryName(data) & "/new")
         Dim strEncData = oConfig.GetAdminPassword
         Dim ini As New BRADANOR_Product_Activation.INIAccess
         ini.INIWrite(CommonAppDataProductDir & "\" & SettingsINIFileName, "Applications", "ActiveDir", newDir)
@@ -219,16 +157,16 @@ Public Class StartupTests
         Assert.True(PerformanceReview.My.MyProject.Application.CheckConfigData())
         Assert.True(oConfig.SetAdminPassword(strEncData))
         Assert.Equal(newDir & "\PRConfig.kpd", gstrDBConfig)
-        Logon("ADMIN", "s3cret")
+        LogOn("ADMIN", "s3cret")
     End Sub
 
     <Fact>
     Public Sub CompactAndRepairKeepsAPlainUserLoggedOn()
         Dim data = Program()
         AddJane(data)
-        oUser = Logon("JANE", "jpass")
+        oUser = LogOn("JANE", "jpass")
         Dim frm As New FrmCompactDB
-        Dim seen = Answering(Sub() frm.ShowDialog(), Sub() frm.btnProcess.PerformClick())
+        Dim seen = Messages(Sub() frm.ShowDialog(), Sub(d) frm.btnProcess.PerformClick())
         Assert.Equal({"Finish"}, seen.ToArray())
         Assert.Equal("JANE", oUser.UserID)
         Assert.Equal(5, Directory.GetFiles(data).Length)
@@ -242,7 +180,7 @@ Public Class StartupTests
         Dim isAlreadyExist = GetType(FrmMainMenu).GetMethod("isAlreadyExist", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim main As New FrmMainMenu
         Dim found As Boolean
-        Dim seen = Answering(Sub() found = CBool(isAlreadyExist.Invoke(main, {data})))
+        Dim seen = Messages(Sub() found = CBool(isAlreadyExist.Invoke(main, {data})))
         Assert.True(found)
         Assert.Equal({"File EmployeeList.KPD is exist in " & data}, seen.ToArray())
         Assert.False(CBool(isAlreadyExist.Invoke(main, {empty})))
@@ -253,10 +191,10 @@ Public Class StartupTests
         Dim data = Program()
         AddJane(data)
         Assert.True(oDoc.DataBase.ExecuteNonQuery("insert into ReviewInfo (ReviewID, Seq, EmployeeTreeID, EmployeeName, ReviewInUseByUserID) values (7, 1, 3, 'Doe, Jane', 'JANE')"))
-        oUser = Logon("ADMIN", "0")
+        oUser = LogOn("ADMIN", "0")
         ' FrmReleaseLock's "..." button: FrmSearchUser lists the users found by employee name
         Dim search As New FrmSearchUser
-        Answering(Sub() search.ShowDialog(), Sub() search.btnOK.PerformClick())
+        Messages(Sub() search.ShowDialog(), Sub(d) search.btnOK.PerformClick())
         Assert.Equal("JANE", search.UserID)
         Assert.Equal("Doe, Jane", search.UserName)
         Dim locked As New DataTable
@@ -271,7 +209,7 @@ Public Class StartupTests
     Public Sub ProductActivationStaysInEvaluation()
         Program()
         Dim result As BRADANOR_Product_Activation.clsActivation.ActivationResultStatus
-        Dim seen = Answering(Sub() result = ActivationInst.CheckActivationStatus(True))
+        Dim seen = Messages(Sub() result = ActivationInst.CheckActivationStatus(True))
         Assert.NotEqual(BRADANOR_Product_Activation.clsActivation.ActivationResultStatus.ActivatedStatusOK, result)
         Assert.NotEqual(BRADANOR_Product_Activation.clsActivation.ActivationResultStatus.AlreadyActivated, result)
         ' FrmMainMenu_Load hides Check for Updates in the demo version
