@@ -121,6 +121,13 @@ Public Class AppraisalTests
         Return CType(GetType(FrmReviewTrs).GetField("frmEntry", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(trs), FrmReviewTrsEntry)
     End Function
 
+    ''' <summary>Closes FrmReviewTrs with its Close button (which releases the lock) and disposes its entry form.</summary>
+    Private Shared Sub Done(ByVal trs As FrmReviewTrs)
+        Dim en = Entry(trs)
+        trs.btnClose.PerformClick()
+        en.Dispose()
+    End Sub
+
     Private Shared Function Db(ByVal sql As String) As DataTable
         Return oDoc.DataBase.GetDataTable(sql)
     End Function
@@ -189,7 +196,7 @@ Public Class AppraisalTests
         Assert.Equal("mary", rows.Rows(0)("ReviewInUseByUserID")) ' Mary's review stays open in FrmReviewTrs
         Assert.Contains("Staff, Tom", CStr(rows.Rows(0)("ReviewDocument")))
         Assert.Contains("Tom's own view.", CStr(rows.Rows(0)("ReviewDocument")))
-        trs.btnClose.PerformClick()
+        Done(trs)
         Assert.Equal("", Db("select ReviewInUseByUserID from ReviewInfo where Seq = 0").Rows(0)(0))
     End Sub
 
@@ -202,7 +209,7 @@ Public Class AppraisalTests
         Assert.Contains("Record is in use by mary", Driving(Sub() GlobalFunctions.EditingAppraisal(id, 0)).Single())
         Assert.Contains("Record is in use by mary", Driving(Sub() GlobalFunctions.EditDocAppraisal(id, 0, "VIEW")).Single())
         Assert.Equal("mary", Db("select ReviewInUseByUserID from ReviewInfo where Seq = 0").Rows(0)(0))
-        mine.btnClose.PerformClick()
+        Done(mine)
         Assert.Equal({"You can not edit this appraisal."}, Driving(Sub() GlobalFunctions.EditingAppraisal(id, 0)))
         Assert.Equal({"You can not view this document."}, Driving(Sub() GlobalFunctions.EditDocAppraisal(id, 0, "VIEW")))
         ' Tom assesses his self review: the entry form shows him, not the user the window was opened for
@@ -214,7 +221,7 @@ Public Class AppraisalTests
         Assert.Equal({"Tom True"}, seen)
         Assert.Equal("ASSESS", trs.sMode)
         Assert.Equal("tom", Db("select ReviewInUseByUserID from ReviewInfo where Seq = 1").Rows(0)(0))
-        trs.btnClose.PerformClick()
+        Done(trs)
         Assert.Equal("", Db("select ReviewInUseByUserID from ReviewInfo where Seq = 1").Rows(0)(0))
     End Sub
 
@@ -247,7 +254,7 @@ Public Class AppraisalTests
         Assert.Equal(3.5, CDbl(el("Result")))
         Assert.Equal("43", el("FactorRatings"))
         Assert.Equal("3.5", CStr(Db("select ElementsSectionOverallRating from ReviewInfo where Seq = 0").Rows(0)(0)))
-        trs.btnClose.PerformClick()
+        Done(trs)
     End Sub
 
     <Fact>
@@ -280,7 +287,7 @@ Public Class AppraisalTests
         Dim rg = Db("select GoalResults, GoalRating, GoalCategory from ReviewRatings_Goals where Seq = 0").Rows(0)
         Assert.Equal("Closed in 6 days on average.", rg("GoalResults"))
         Assert.Equal("1", CStr(rg("GoalCategory")))
-        trs.btnClose.PerformClick()
+        Done(trs)
     End Sub
 
     <Fact>
@@ -302,7 +309,7 @@ Public Class AppraisalTests
         Dim doc = CStr(Db("select ReviewDocument from ReviewInfo where Seq = 0").Rows(0)(0))
         Assert.Contains("Learn the new ledger", doc)
         Assert.Contains("Agree a plan with the manager to improve: speaks clearly", doc)
-        trs.btnClose.PerformClick()
+        Done(trs)
     End Sub
 
     <Fact>
@@ -361,7 +368,9 @@ Public Class AppraisalTests
                     AllControls(d).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
                 End Sub)
         Assert.Contains("Tom sets the standard for his team.", File.ReadAllText(rtf))
+        Dim entryForm = Entry(trs)
         Assert.Equal({MsgMarkAsFinalDocument}, Driving(Sub() trs.FinalDocButton.PerformClick(), Press("Yes")))
+        entryForm.Dispose()
         Dim fin = Db("select isFinal, status, ReviewInUseByUserID from ReviewInfo where Seq = 0").Rows(0)
         Assert.True(CBool(fin("isFinal")))
         Assert.Equal(2, CInt(fin("status")))
@@ -371,9 +380,8 @@ Public Class AppraisalTests
     <Fact>
     Public Sub DocumentIsEditedSavedFinalReadOnlyAndUnlockedByAnAdmin()
         Program()
-        Dim id = Started(SaveUnrated).ReviewID
-        Dim trsClose = Sub() oDoc.ReleaseLockReviewDocument(id, 0)
-        trsClose()
+        Dim trs = Started(SaveUnrated), id = trs.ReviewID
+        Done(trs)
         ' Edit Document locks the row; text typed into the editor is saved with the document
         Dim locked = ""
         Driving(Sub() GlobalFunctions.EditDocAppraisal(id, 0, "EDIT"),
@@ -421,8 +429,8 @@ Public Class AppraisalTests
     <Fact>
     Public Sub AppraisalListsShowEachViewAndDeleteRemovesTheWholeReview()
         Program()
-        Dim id = Started(SaveUnrated).ReviewID
-        oDoc.ReleaseLockReviewDocument(id, 0)
+        Dim trs = Started(SaveUnrated), id = trs.ReviewID
+        Done(trs)
         Dim seqs = Function(f As FrmAppraisalByEmployee4) String.Join(",", Leaves(f.tv.Nodes).Select(Function(n) n.Seq).OrderBy(Function(x) x))
         LogOn("tom")
         Using f As New FrmAppraisalByEmployee4
@@ -479,8 +487,8 @@ Public Class AppraisalTests
     <Fact>
     Public Sub AdminCanNotStartOrOpenAnAppraisal()
         Program()
-        Dim id = Started(SaveUnrated).ReviewID
-        oDoc.ReleaseLockReviewDocument(id, 0)
+        Dim trs = Started(SaveUnrated), id = trs.ReviewID
+        Done(trs)
         LogOn("ADMIN")
         Using owner As New Form
             Assert.Equal({MsgAdminCannotExecuteFunction}, Driving(Sub() GlobalFunctions.ShowNewAppraisal(tom, owner)))

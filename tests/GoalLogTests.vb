@@ -7,29 +7,9 @@ Public Class GoalLogTests
     ''' <summary>Tree ids of the people Program() seeds: a manager, her report and a third employee, each with a logon.</summary>
     Private Shared mary, ed, olga As Integer
 
-    ''' <summary>A new data folder with the objects set the way SetApplicationObject sets them, and three people with logons.</summary>
+    ''' <summary>The program started with ADMIN logged on, and three people with logons.</summary>
     Private Shared Sub Program()
-        Dim bin = Path.GetDirectoryName(GetType(GoalLogTests).Assembly.Location)
-        Dim dir = Path.Combine(Path.GetTempPath(), "prgoal-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f In Directory.GetFiles(Path.Combine(bin, "template"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        gstrDBConfig = dir & "\PRConfig.kpd" : gstrDBEmpTree = dir & "\EmployeeList.kpd" : gstrDBEmpPR = dir & "\EmployeeDetail.kpd"
-        gstrDBPRTrans = dir & "\PRTrans.kpd"
-        oConfig = New Configuration(gstrDBConfig)
-        oEmpGoal = New EmpGoal(gstrDBPRTrans)
-        oEmp = New Employee(gstrDBEmpTree, gstrDBEmpPR, gstrDBConfig)
-        oEmpLog = New EmpLog(gstrDBPRTrans)
-        Assert.True(oConfig.GetConfiguration(), oConfig.ErrMessage)
-        gstrFormatDate = oConfig.Configuration.FormatDate
-        pMsgInfo = MsgBoxStyle.OkOnly + MsgBoxStyle.Information
-        oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
-        Assert.True(oUser.Logon("ADMIN", "0"), oUser.errMsg)
-        Dim app = PerformanceReview.My.MyProject.Application
-        For Each ev In app.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
-            If GetType([Delegate]).IsAssignableFrom(ev.FieldType) Then ev.SetValue(app, Nothing)
-        Next
+        TestProgram.Program(admin:=True)
         mary = Person("Manager", "mary", True, 0) : ed = Person("Employee", "ed", False, mary) : olga = Person("Other", "olga", False, 0)
     End Sub
 
@@ -55,8 +35,7 @@ Public Class GoalLogTests
 
     ''' <summary>A fresh logon object, as frmLogon makes one.</summary>
     Private Shared Sub LogOn(ByVal user As String)
-        oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
-        Assert.True(oUser.Logon(user, If(user = "ADMIN", "0", "pw")), oUser.errMsg)
+        TestProgram.LogOn(user, If(user = "ADMIN", "0", "pw"))
     End Sub
 
     Private Shared Function Goal(ByVal emp As Integer, ByVal title As String, ByVal status As Integer, ByVal category As Integer) As Integer
@@ -72,31 +51,6 @@ Public Class GoalLogTests
             .CreationDate = Now, .CreationUserID = "mary", .LogStatus = 1, .LogGroup = group, .ActionPlan = "", .EmpComment = "", .MgrComment = ""}
         Assert.True(oEmpLog.SaveLog(l), oEmpLog.ErrMessage)
         Return l.LogEntryID
-    End Function
-
-    ''' <summary>Runs act while a timer hands each modal dialog that comes to the top to the next step; returns what each showed.</summary>
-    Private Shared Function Driving(ByVal act As Action, ParamArray steps() As Action(Of Form)) As List(Of String)
-        Dim seen As New List(Of String), n = 0, last As Form = Nothing
-        Using t As New Timer With {.Interval = 150}
-            AddHandler t.Tick,
-                Sub()
-                    Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                    If top Is Nothing OrElse top Is last Then Return
-                    last = top
-                    Dim msg = top.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    seen.Add(If(msg IsNot Nothing, CStr(msg.GetValue(top)), top.GetType().Name))
-                    Dim stepNow = If(n < steps.Length, steps(n), Sub(x As Form) x.Close())
-                    n += 1
-                    top.BeginInvoke(Sub() stepNow(top))
-                End Sub
-            t.Start()
-            act()
-        End Using
-        Return seen
-    End Function
-
-    Private Shared Function Press(ByVal caption As String) As Action(Of Form)
-        Return Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "").Contains(caption)).PerformClick()
     End Function
 
     ''' <summary>The employee rows of a list tree (the header row has id -1) with the titles of their children.</summary>

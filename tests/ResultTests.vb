@@ -12,34 +12,6 @@ Public Class ResultTests
     Private Shared ReadOnly AnnByMary = {{4, 4}, {3, 2}, {5, 5}}, AnnByPete = {{3, 3}, {4, 4}, {2, 2}}
     Private Shared ReadOnly BobByMary = {{2, 2}, {3, 3}, {4, 4}}, BobByPete = {{5, 5}, {4, 4}, {3, 3}}
 
-    ''' <summary>The objects set the way SetApplicationObject sets them, on the data folder dir (a new one when empty).</summary>
-    Private Shared Sub Program(Optional ByVal dir As String = Nothing)
-        Dim bin = Path.GetDirectoryName(GetType(ResultTests).Assembly.Location), fresh = dir Is Nothing
-        If fresh Then
-            dir = Path.Combine(Path.GetTempPath(), "prres-" & Guid.NewGuid().ToString("N"))
-            Directory.CreateDirectory(dir)
-            For Each f In Directory.GetFiles(Path.Combine(bin, "template"))
-                File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-            Next
-        End If
-        gstrDBConfig = dir & "\PRConfig.kpd" : gstrDBForms = dir & "\Forms.kpd" : gstrDBEmpTree = dir & "\EmployeeList.kpd"
-        gstrDBEmpPR = dir & "\EmployeeDetail.kpd" : gstrDBPRTrans = dir & "\PRTrans.kpd"
-        oConfig = New Configuration(gstrDBConfig)
-        oEmpGoal = New EmpGoal(gstrDBPRTrans)
-        oEmp = New Employee(gstrDBEmpTree, gstrDBEmpPR, gstrDBConfig)
-        oEmpLog = New EmpLog(gstrDBPRTrans)
-        oForm = New FormReviewDesigner(gstrDBForms, gstrDBConfig)
-        oDoc = New clsDocReview(New SubSystems.TE.Tern, oForm, gstrDBPRTrans)
-        oDoc.dbConfigPath = gstrDBConfig
-        Assert.True(oConfig.GetConfiguration(), oConfig.ErrMessage)
-        gstrFormatDate = oConfig.Configuration.FormatDate
-        pMsgInfo = MsgBoxStyle.OkOnly + MsgBoxStyle.Information
-        ActivationInst = New BRADANOR_Product_Activation.clsActivation(bin, "NPSettings_PR.ini")
-        ActivationInst.InitializeProductInfo(Nothing)
-        oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
-        Assert.True(oUser.Logon("ADMIN", "0") OrElse Not fresh, oUser.errMsg)
-    End Sub
-
     ''' <summary>An employee with a logon (password pw1) as FrmEmployee saves one; returns the tree id.</summary>
     Private Shared Function Person(ByVal first As String, ByVal last As String, ByVal manager As Boolean, ByVal nextReview As Date, ParamArray reviewers() As Object) As Integer
         Dim tree As New Employee.RecEmpTree With {.EmployeeTreeId = -1, .EmployeeID = first.Substring(0, 1) & "-1", .FirstName = first, .LastName = last,
@@ -112,6 +84,8 @@ Public Class ResultTests
     ''' </summary>
     Public Shared Function Appraisals(Optional ByVal dir As String = Nothing) As Long()
         Program(dir)
+        oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
+        Assert.True(oUser.Logon("ADMIN", "0") OrElse dir IsNot Nothing, oUser.errMsg)
         Dim mary = Person("Mary", "Major", True, Today.AddMonths(6))
         Dim pete = Person("Pete", "Peer", False, Today.AddMonths(6))
         Dim ann = Person("Ann", "Ant", False, Today, "MANAGER", mary, "PEER", pete)
@@ -134,34 +108,10 @@ Public Class ResultTests
         Return {annId, bobId}
     End Function
 
-    ''' <summary>Logs user on (password pw1) the way the program does, with no handlers left by the forms of earlier tests.</summary>
+    ''' <summary>Logs user on (password pw1) the way the program does.</summary>
     Private Shared Sub LogOn(ByVal user As String)
-        Assert.True(oUser.Logon(user, If(user = "ADMIN", "0", "pw1")), oUser.errMsg)
-        isShowPeerName = False
-        Dim app = PerformanceReview.My.MyProject.Application
-        For Each ev In app.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
-            If GetType([Delegate]).IsAssignableFrom(ev.FieldType) Then ev.SetValue(app, Nothing)
-        Next
+        TestProgram.LogOn(user, If(user = "ADMIN", "0", "pw1"))
     End Sub
-
-    ''' <summary>Runs act and returns what each modal dialog it opens showed: a message box's text, else the form's type name (each is closed at once).</summary>
-    Private Shared Function Dialogs(ByVal act As Action) As List(Of String)
-        Dim seen As New List(Of String), last As Form = Nothing
-        Using t As New Timer With {.Interval = 150}
-            AddHandler t.Tick,
-                Sub()
-                    Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                    If top Is Nothing OrElse top Is last Then Return
-                    last = top
-                    Dim msg = top.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    seen.Add(If(msg IsNot Nothing, CStr(msg.GetValue(top)), top.GetType().Name))
-                    top.BeginInvoke(Sub() top.Close())
-                End Sub
-            t.Start()
-            act()
-        End Using
-        Return seen
-    End Function
 
     Private Shared Function ReadXls(ByVal file As String) As NPOI.SS.UserModel.IWorkbook
         Using fs = IO.File.OpenRead(file)
@@ -193,9 +143,9 @@ Public Class ResultTests
             Dim grid = f.wbv.ActiveWorkbook.Sheets(1)
             Assert.Equal({"Competency", "Average", "Major, Mary", "PEER - 1"}, {grid.Cells(4, 1).Value, grid.Cells(4, 2).Value, grid.Cells(4, 5).Value, grid.Cells(4, 8).Value})
             Assert.Equal({"Teamwork", 3.25, 2.5, 4.0}, {grid.Cells(7, 1).Value, grid.Cells(7, 3).Value, grid.Cells(7, 6).Value, grid.Cells(7, 9).Value})
-            Assert.Equal({"frmEvalMsgBox"}, Dialogs(Sub() f.ExportResult.PerformClick()))
+            Assert.Equal({"frmEvalMsgBox"}, Driving(Sub() f.ExportResult.PerformClick()))
             ' PrintToolStripButton_Click and ExportResult_Click past their evaluation checks
-            Assert.Equal({"PrintPreviewDialog"}, Dialogs(Sub() f.wbv.PrintPreview()))
+            Assert.Equal({"PrintPreviewDialog"}, Driving(Sub() f.wbv.PrintPreview()))
             Dim xls = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
             f.wbv.ActiveWorkbook.SaveAs(xls, SpreadsheetGear.FileFormat.Excel8)
             Dim row = ReadXls(xls).GetSheetAt(1).GetRow(7)
@@ -230,7 +180,7 @@ Public Class ResultTests
             Assert.Equal("Teamwork", f.cboCompetency.Text)
             Assert.Equal({"Helps colleagues", "Shares information"}, f.Chart2.Series(0).Points.Cast(Of Dundas.Charting.WinControl.DataPoint).Select(Function(p) p.AxisLabel))
             Assert.Equal({4.0, 4.0}, f.Chart2.Series(0).Points.Cast(Of Dundas.Charting.WinControl.DataPoint).Select(Function(p) p.YValues(0)))
-            Assert.Equal({"frmEvalMsgBox"}, Dialogs(Sub() f.PrintGraph.PerformClick()))
+            Assert.Equal({"frmEvalMsgBox"}, Driving(Sub() f.PrintGraph.PerformClick()))
             ' PrintExportGraph("EXPORT") and ("PRINT") past the evaluation check
             Dim jpg = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".jpg"), rtf = Path.ChangeExtension(jpg, ".rtf")
             f.Chart2.SaveAsImage(jpg, Dundas.Charting.WinControl.ChartImageFormat.Jpeg)
@@ -238,7 +188,7 @@ Public Class ResultTests
                 tern.TerInsertPictureFile(jpg, True, 2, True)
                 tern.TerAppendText("Name : " & f.lblName.Text, -1, -1, True)
                 tern.SaveTerFile(rtf)
-                Assert.Equal({"PrintPreviewDialog"}, Dialogs(Sub() tern.TerPrintPreviewDlg()))
+                Assert.Equal({"PrintPreviewDialog"}, Driving(Sub() tern.TerPrintPreviewDlg()))
             End Using
             Dim text = File.ReadAllText(rtf)
             Assert.Contains("\pict", text)
@@ -289,7 +239,7 @@ Public Class ResultTests
             Dim node = f.tv.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.OfType(Of MyAppraisalNodeList)).Single()
             f.tv.SelectedNode = node
             ' the preview's notice comes from its timer, which may tick once the preview is closed: wait for it
-            Dim seen = Dialogs(Sub()
+            Dim seen = Driving(Sub()
                                    f.ViewDocument.PerformClick()
                                    Dim until = Now.AddSeconds(1)
                                    Do While Now < until : Application.DoEvents() : Loop
@@ -351,7 +301,7 @@ Public Class ResultTests
     ''' <summary>Issue 6: the competency chart FrmReviewTrsEntry draws for a form with section 30 reaches the appraisal document.</summary>
     <Fact>
     Public Sub CompetencyChartPictureReachesTheDocument()
-        Program()
+        Program(admin:=True)
         Assert.True(oForm.GetForm(24), oForm.ErrMessage)
         Dim sections = oForm.FormSections
         sections.Rows.Add(30, "Competency Graph", "", "", "")

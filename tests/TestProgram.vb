@@ -68,7 +68,7 @@ Friend Module TestProgram
     ''' further dialogs); a dialog left on top, idle, after its step gets the next one. Past the last step a message box
     ''' gets its default button and any other dialog is closed. Returns what each dialog showed: a message box's text,
     ''' an InputBox's prompt, else the form's type name. A step's exception fails the test once act returns; so does the
-    ''' deadline, after which every dialog is closed.
+    ''' deadline, after which every dialog is closed (disposed if it stays).
     ''' </summary>
     Friend Function Driving(ByVal act As Action, ParamArray steps() As Action(Of Form)) As List(Of String)
         Return Drive(act, steps, False)
@@ -90,7 +90,7 @@ Friend Module TestProgram
                         Dim open = Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso Not before.Contains(x)).ToList()
                         If Now - start > Deadline Then
                             If timedOut Is Nothing Then timedOut = String.Join(" | ", open.Select(AddressOf Shown))
-                            open.ForEach(Sub(x) x.Close())
+                            open.ForEach(Sub(x) If Now - start > Deadline + TimeSpan.FromSeconds(2) Then x.Dispose() Else x.Close())
                             Return
                         End If
                         Dim top = open.LastOrDefault()

@@ -95,7 +95,11 @@ Namespace Dundas.Charting.WinControl
             Dim hit As HitTestResult = HitTest(e.X, e.Y)
             Dim tip As String = If(hit.Series Is Nothing, "", hit.Series.Points(hit.PointIndex).ToolTip)
             If _tips Is Nothing Then _tips = New ToolTip
-            If _tips.GetToolTip(Me) <> If(tip, "") Then _tips.SetToolTip(Me, tip)
+            If _tips.GetToolTip(Me) <> If(tip, "") Then
+                _tips.SetToolTip(Me, tip)
+                ' Shown at once: Mono shows a tip set while the mouse is already inside only after the next MouseEnter.
+                If String.IsNullOrEmpty(tip) Then _tips.Hide(Me) Else _tips.Show(tip, Me, e.X + 12, e.Y + 20, 5000)
+            End If
         End Sub
 
         ''' <summary>Reads the bound table into every series that names its members, when the table or members changed.</summary>
