@@ -11,12 +11,7 @@ Public Class AppraisalTests
 
     ''' <summary>A new data folder with the objects set the way SetApplicationObject sets them; Mary and Tom with logons.</summary>
     Private Shared Sub Program()
-        Dim bin = Path.GetDirectoryName(GetType(AppraisalTests).Assembly.Location)
-        Dim dir = Path.Combine(Path.GetTempPath(), "prapr-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f In Directory.GetFiles(Path.Combine(bin, "template"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
+        Dim dir = NewDataFolder()
         gstrDBConfig = dir & "\PRConfig.kpd" : gstrDBForms = dir & "\Forms.kpd" : gstrDBEmpTree = dir & "\EmployeeList.kpd"
         gstrDBEmpPR = dir & "\EmployeeDetail.kpd" : gstrDBPRTrans = dir & "\PRTrans.kpd"
         oConfig = New Configuration(gstrDBConfig)
@@ -30,10 +25,9 @@ Public Class AppraisalTests
         gstrFormatDate = oConfig.Configuration.FormatDate
         pMsgInfo = MsgBoxStyle.OkOnly + MsgBoxStyle.Information
         pMsgYesNo = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
-        ActivationInst = New BRADANOR_Product_Activation.clsActivation(bin, "NPSettings_PR.ini")
+        ActivationInst = New BRADANOR_Product_Activation.clsActivation(Bin, "NPSettings_PR.ini")
         ActivationInst.InitializeProductInfo(Nothing)
-        oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
-        Assert.True(oUser.Logon("ADMIN", "0"), oUser.errMsg)
+        LogOn("ADMIN")
         Dim app = PerformanceReview.My.MyProject.Application
         For Each ev In app.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
             If GetType([Delegate]).IsAssignableFrom(ev.FieldType) Then ev.SetValue(app, Nothing)
@@ -61,54 +55,8 @@ Public Class AppraisalTests
         Return tree.EmployeeTreeId
     End Function
 
-    ''' <summary>Logs user on with a new UserAuthorization, as frmLogon does.</summary>
     Private Shared Sub LogOn(ByVal user As String)
-        oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
-        Assert.True(oUser.Logon(user, If(user = "ADMIN", "0", "pw")), oUser.errMsg)
-    End Sub
-
-    ''' <summary>Runs act while a timer hands each new modal dialog that comes to the top to the next step (past the last step: closes it); returns what each showed.</summary>
-    Private Shared Function Driving(ByVal act As Action, ParamArray steps() As Action(Of Form)) As List(Of String)
-        Dim seen As New List(Of String), n = 0, done As New HashSet(Of Form)
-        Using t As New Timer With {.Interval = 150}
-            AddHandler t.Tick,
-                Sub()
-                    Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                    If top Is Nothing OrElse Not done.Add(top) Then Return
-                    Dim msg = top.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    seen.Add(If(msg IsNot Nothing, CStr(msg.GetValue(top)), top.GetType().Name))
-                    Dim stepNow = If(n < steps.Length, steps(n), Sub(x As Form) x.Close())
-                    n += 1
-                    top.BeginInvoke(Sub()
-                                        Try
-                                            stepNow(top)
-                                        Catch ex As Exception
-                                            seen.Add("! " & ex.Message) : top.Close()
-                                        End Try
-                                    End Sub)
-                End Sub
-            t.Start()
-            act()
-        End Using
-        Return seen
-    End Function
-
-    Private Shared Function Press(ByVal caption As String) As Action(Of Form)
-        Return Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "").Contains(caption)).PerformClick()
-    End Function
-
-    ''' <summary>Clicks a button the way the user does: its tab page is brought to the front first.</summary>
-    Private Shared Sub Click(ByVal b As Button)
-        Front(b)
-        b.PerformClick()
-    End Sub
-
-    Private Shared Sub Front(ByVal c As Control)
-        Dim p As Control = c.Parent
-        While p IsNot Nothing AndAlso Not TypeOf p Is TabPage
-            p = p.Parent
-        End While
-        If p IsNot Nothing Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+        TestProgram.LogOn(user, If(user = "ADMIN", "0", "pw"))
     End Sub
 
     ''' <summary>Selects row i of a grid as a click on it does.</summary>

@@ -65,7 +65,7 @@ Friend Module TestProgram
 
     ''' <summary>
     ''' Runs act while a timer hands each modal dialog that comes to the top to the next step (posted, so a step may open
-    ''' further dialogs); a dialog left on top, idle, after its step gets the next one. Past the last step a message box
+    ''' further dialogs; its own dialog waits till the step ends); a dialog on top again, or still, after its step gets the next one. Past the last step a message box
     ''' gets its default button and any other dialog is closed. Returns what each dialog showed: a message box's text,
     ''' an InputBox's prompt, else the form's type name. A step's exception fails the test once act returns; so does the
     ''' deadline, after which every dialog is closed (disposed if it stays).
@@ -80,9 +80,9 @@ Friend Module TestProgram
     End Function
 
     Private Function Drive(ByVal act As Action, ByVal steps() As Action(Of Form), ByVal onlyMessages As Boolean) As List(Of String)
-        Dim seen As New List(Of String), n = 0, last As Form = Nothing, pending = 0, idleSince = Now, start = Now
+        Dim seen As New List(Of String), n = 0, last As Form = Nothing, busy As New HashSet(Of Form), idleSince = Now, start = Now
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible))  ' stale ones
-        Dim failure As ExceptionDispatchInfo = Nothing, timedOut As String = Nothing, met As New HashSet(Of Form)
+        Dim failure As ExceptionDispatchInfo = Nothing, timedOut As String = Nothing, seenAt As New Dictionary(Of Form, Date)
         Using t As New Timer With {.Interval = 100}
             AddHandler t.Tick,
                 Sub()
@@ -94,12 +94,14 @@ Friend Module TestProgram
                             Return
                         End If
                         Dim top = open.LastOrDefault()
-                        If top Is Nothing OrElse (top Is last AndAlso (pending > 0 OrElse Now - idleSince < TimeSpan.FromSeconds(1))) Then Return
-                        met.Add(top)
+                        If top Is Nothing OrElse busy.Contains(top) OrElse (top Is last AndAlso Now - idleSince < TimeSpan.FromSeconds(1)) Then Return
+                        ' not while its Load still runs (a Load may pump messages): once Shown, or 2 s after first met
+                        If Not seenAt.ContainsKey(top) Then seenAt(top) = Now
+                        If Not CBool(ShownRaised.GetValue(top)) AndAlso Now - seenAt(top) < TimeSpan.FromSeconds(2) Then Return
                         If top IsNot last AndAlso (Not onlyMessages OrElse IsMessageBox(top)) Then seen.Add(Shown(top))
                         last = top
                         Dim stepNow = If(n < steps.Length, steps(n), New Action(Of Form)(AddressOf Leave))
-                        n += 1 : pending += 1
+                        n += 1 : busy.Add(top)
                         top.BeginInvoke(New MethodInvoker(
                             Sub()
                                 Try
@@ -108,7 +110,7 @@ Friend Module TestProgram
                                     If failure Is Nothing Then failure = ExceptionDispatchInfo.Capture(ex)
                                     top.Close()
                                 Finally
-                                    pending -= 1 : idleSince = Now
+                                    busy.Remove(top) : idleSince = Now
                                 End Try
                             End Sub))
                     Catch ex As Exception
@@ -120,7 +122,7 @@ Friend Module TestProgram
                 act()
             Finally
                 t.Stop()
-                For Each f In met.Where(Function(x) Not x.IsDisposed)
+                For Each f In seenAt.Keys.Where(Function(x) Not x.IsDisposed)
                     f.Owner = Nothing
                 Next
             End Try
@@ -155,6 +157,8 @@ Friend Module TestProgram
     Private Sub Leave(ByVal f As Form)
         If IsMessageBox(f) AndAlso f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
     End Sub
+
+    Private ReadOnly ShownRaised As Reflection.FieldInfo = GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
 
     Private Function IsMessageBox(ByVal f As Form) As Boolean
         Return MessageText(f) IsNot Nothing
