@@ -21,7 +21,7 @@ trap 'kill $xvfb 2>/dev/null; rm -f "$dfile"' EXIT
 for i in $(seq 50); do [ -s "$dfile" ] && break; sleep 0.1; done
 export DISPLAY=:$(head -1 "$dfile")
 log=$(mktemp)
-timeout 2400 mono "$runner" "$dll" -noshadow -noappdomain -parallel none "$@" 2>&1 | tee "$log"
+timeout 900 mono "$runner" "$dll" -noshadow -noappdomain -parallel none "$@" 2>&1 | tee "$log"
 rc=${PIPESTATUS[0]}
 total=$(grep -E '^=== TEST EXECUTION SUMMARY ===' -A 20 "$log" | grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' | tail -1)
 rm -f "$log"

@@ -9,29 +9,9 @@ Public Class AppraisalTests
 
     Private Shared mary, tom As Integer
 
-    ''' <summary>A new data folder with the objects set the way SetApplicationObject sets them; Mary and Tom with logons.</summary>
+    ''' <summary>The program started with ADMIN logged on; Mary and Tom with logons.</summary>
     Private Shared Sub Program()
-        Dim dir = NewDataFolder()
-        gstrDBConfig = dir & "\PRConfig.kpd" : gstrDBForms = dir & "\Forms.kpd" : gstrDBEmpTree = dir & "\EmployeeList.kpd"
-        gstrDBEmpPR = dir & "\EmployeeDetail.kpd" : gstrDBPRTrans = dir & "\PRTrans.kpd"
-        oConfig = New Configuration(gstrDBConfig)
-        oEmpGoal = New EmpGoal(gstrDBPRTrans)
-        oEmp = New Employee(gstrDBEmpTree, gstrDBEmpPR, gstrDBConfig)
-        oEmpLog = New EmpLog(gstrDBPRTrans)
-        oForm = New FormReviewDesigner(gstrDBForms, gstrDBConfig)
-        oDoc = New clsDocReview(New SubSystems.TE.Tern, oForm, gstrDBPRTrans)
-        oDoc.dbConfigPath = gstrDBConfig
-        Assert.True(oConfig.GetConfiguration(), oConfig.ErrMessage)
-        gstrFormatDate = oConfig.Configuration.FormatDate
-        pMsgInfo = MsgBoxStyle.OkOnly + MsgBoxStyle.Information
-        pMsgYesNo = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
-        ActivationInst = New BRADANOR_Product_Activation.clsActivation(Bin, "NPSettings_PR.ini")
-        ActivationInst.InitializeProductInfo(Nothing)
-        LogOn("ADMIN")
-        Dim app = PerformanceReview.My.MyProject.Application
-        For Each ev In app.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
-            If GetType([Delegate]).IsAssignableFrom(ev.FieldType) Then ev.SetValue(app, Nothing)
-        Next
+        TestProgram.Program(admin:=True)
         mary = Person("Mary", "Boss", "mary", 0) : tom = Person("Tom", "Staff", "tom", mary)
     End Sub
 
