@@ -15,9 +15,11 @@ pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 runner="$pkgs/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 export MONO_IOMAP=all
 dfile=$(mktemp)
+# the tests' data folders and exported files go to a temporary folder removed at the end
+export TMPDIR=$(mktemp -d)
 Xvfb -displayfd 3 -screen 0 1280x1024x24 3>"$dfile" >/dev/null 2>&1 &
 xvfb=$!
-trap 'kill $xvfb 2>/dev/null; rm -f "$dfile"' EXIT
+trap 'kill $xvfb 2>/dev/null; rm -rf "$dfile" "$TMPDIR"' EXIT
 for i in $(seq 50); do [ -s "$dfile" ] && break; sleep 0.1; done
 export DISPLAY=:$(head -1 "$dfile")
 log=$(mktemp)

@@ -12,31 +12,7 @@ Public Class AppraisalTests
     ''' <summary>The program started with ADMIN logged on; Mary and Tom with logons.</summary>
     Private Shared Sub Program()
         TestProgram.Program(admin:=True)
-        mary = Person("Mary", "Boss", "mary", 0) : tom = Person("Tom", "Staff", "tom", mary)
-    End Sub
-
-    ''' <summary>An employee with a logon (password pw) saved the way FrmEmployee saves one; with no manager given she is a manager and admin.</summary>
-    Private Shared Function Person(ByVal first As String, ByVal last As String, ByVal user As String, ByVal manager As Integer) As Integer
-        Dim tree As New Employee.RecEmpTree With {.EmployeeTreeId = -1, .EmployeeID = user.ToUpper, .FirstName = first, .LastName = last,
-            .Email = "", .DateOfBirth = #1/1/1990#, .Gender = manager > 0, .PNodeID = 1, .NodeType = "Employee"}
-        Dim add As New Employee.RecEmpAdd With {.ReviewForm = 24, .JobTitle = If(manager > 0, "Clerk", "Manager"), .JobCode = "", .SalaryGrade = "",
-            .SalaryCur = "", .PayFreq = "", .taxstatus = "", .department = "Sales", .division = "", .LastReviewDate = #1/1/1900#,
-            .NextReviewDate = Today, .UDF1 = "", .UDF2 = "", .UDF3 = "", .UDF4 = "", .ReviewerTitle = ""}
-        Dim reviewers As New DataTable
-        reviewers.Columns.Add("ReviewType") : reviewers.Columns.Add("EmployeeTreeID", GetType(Integer))
-        If manager > 0 Then reviewers.Rows.Add("MANAGER", manager)
-        Assert.True(oEmp.SaveEmployee(tree, add, reviewers), oEmp.ErrMessage)
-        Dim logon As New DataTable
-        For Each c In {"UserID", "OldID", "EmpID", "Active", "IsAdmin", "Pwd"} : logon.Columns.Add(c) : Next
-        logon.Columns("Active").DataType = GetType(Boolean) : logon.Columns("IsAdmin").DataType = GetType(Boolean)
-        logon.Rows.Add(user, "-1", tree.EmployeeTreeId, True, manager = 0, "pw")
-        Assert.True(oUser.SaveUser(logon), oUser.errMsg)
-        Assert.True(oUser.SaveUserConfiguration(2, If(manager = 0, "1", "0"), "Is employee Manager ?", user))
-        Return tree.EmployeeTreeId
-    End Function
-
-    Private Shared Sub LogOn(ByVal user As String)
-        TestProgram.LogOn(user, If(user = "ADMIN", "0", "pw"))
+        mary = Person("Mary", "Boss", True, True, Today) : tom = Person("Tom", "Staff", False, False, Today, "MANAGER", mary)
     End Sub
 
     ''' <summary>Selects row i of a grid as a click on it does.</summary>

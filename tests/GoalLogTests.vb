@@ -10,32 +10,8 @@ Public Class GoalLogTests
     ''' <summary>The program started with ADMIN logged on, and three people with logons.</summary>
     Private Shared Sub Program()
         TestProgram.Program(admin:=True)
-        mary = Person("Manager", "mary", True, 0) : ed = Person("Employee", "ed", False, mary) : olga = Person("Other", "olga", False, 0)
-    End Sub
-
-    ''' <summary>An employee with a logon, saved the way FrmEmployee saves one; manager is her MANAGER reviewer (0: none).</summary>
-    Private Shared Function Person(ByVal last As String, ByVal user As String, ByVal isManager As Boolean, ByVal manager As Integer) As Integer
-        Dim tree As New Employee.RecEmpTree With {.EmployeeTreeId = -1, .EmployeeID = user.ToUpper, .FirstName = "Sam", .LastName = last,
-            .Email = "", .DateOfBirth = #1/1/1990#, .Gender = True, .PNodeID = 1, .NodeType = "Employee"}
-        Dim add As New Employee.RecEmpAdd With {.ReviewForm = 24, .JobTitle = "", .JobCode = "", .SalaryGrade = "", .SalaryCur = "",
-            .PayFreq = "", .taxstatus = "", .department = "", .division = "", .LastReviewDate = #1/1/1900#, .NextReviewDate = Today,
-            .UDF1 = "", .UDF2 = "", .UDF3 = "", .UDF4 = "", .ReviewerTitle = ""}
-        Dim reviewers As New DataTable
-        reviewers.Columns.Add("ReviewType") : reviewers.Columns.Add("EmployeeTreeID", GetType(Integer))
-        If manager > 0 Then reviewers.Rows.Add("MANAGER", manager)
-        Assert.True(oEmp.SaveEmployee(tree, add, reviewers), oEmp.ErrMessage)
-        Dim logon As New DataTable
-        For Each c In {"UserID", "OldID", "EmpID", "Active", "IsAdmin", "Pwd"} : logon.Columns.Add(c) : Next
-        logon.Columns("Active").DataType = GetType(Boolean) : logon.Columns("IsAdmin").DataType = GetType(Boolean)
-        logon.Rows.Add(user, "-1", tree.EmployeeTreeId, True, False, "pw")
-        Assert.True(oUser.SaveUser(logon), oUser.errMsg)
-        Assert.True(oUser.SaveUserConfiguration(2, If(isManager, "1", "0"), "Is employee Manager ?", user))
-        Return tree.EmployeeTreeId
-    End Function
-
-    ''' <summary>A fresh logon object, as frmLogon makes one.</summary>
-    Private Shared Sub LogOn(ByVal user As String)
-        TestProgram.LogOn(user, If(user = "ADMIN", "0", "pw"))
+        mary = Person("Mary", "Manager", True, False, Today) : ed = Person("Ed", "Employee", False, False, Today, "MANAGER", mary)
+        olga = Person("Olga", "Other", False, False, Today)
     End Sub
 
     Private Shared Function Goal(ByVal emp As Integer, ByVal title As String, ByVal status As Integer, ByVal category As Integer) As Integer

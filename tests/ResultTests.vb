@@ -12,26 +12,6 @@ Public Class ResultTests
     Private Shared ReadOnly AnnByMary = {{4, 4}, {3, 2}, {5, 5}}, AnnByPete = {{3, 3}, {4, 4}, {2, 2}}
     Private Shared ReadOnly BobByMary = {{2, 2}, {3, 3}, {4, 4}}, BobByPete = {{5, 5}, {4, 4}, {3, 3}}
 
-    ''' <summary>An employee with a logon (password pw1) as FrmEmployee saves one; returns the tree id.</summary>
-    Private Shared Function Person(ByVal first As String, ByVal last As String, ByVal manager As Boolean, ByVal nextReview As Date, ParamArray reviewers() As Object) As Integer
-        Dim tree As New Employee.RecEmpTree With {.EmployeeTreeId = -1, .EmployeeID = first.Substring(0, 1) & "-1", .FirstName = first, .LastName = last,
-            .Email = "", .DateOfBirth = #5/6/1985#, .Gender = False, .PNodeID = 1, .NodeType = "Employee"}
-        Dim add As New Employee.RecEmpAdd With {.ReviewForm = 24, .JobTitle = If(manager, "Team Lead", "Clerk"), .JobCode = "J1", .SalaryGrade = "",
-            .SalaryCur = "", .PayFreq = "", .taxstatus = "", .department = "Sales", .division = "", .LastReviewDate = #1/1/1900#,
-            .NextReviewDate = nextReview, .UDF1 = "", .UDF2 = "", .UDF3 = "", .UDF4 = "", .ReviewerTitle = ""}
-        Dim rv = oDoc.TblReviewer.Clone
-        For i = 0 To reviewers.Length - 1 Step 2
-            rv.Rows.Add(reviewers(i + 1), "", "", reviewers(i))
-        Next
-        Assert.True(oEmp.SaveEmployee(tree, add, rv), oEmp.ErrMessage)
-        Dim u As New DataTable
-        For Each c In {"OldID", "UserID", "Pwd", "EmpID", "Active", "IsAdmin"} : u.Columns.Add(c) : Next
-        u.Rows.Add("-1", first.ToLower, "pw1", tree.EmployeeTreeId, True, False)
-        Assert.True(oUser.SaveUser(u), oUser.errMsg)
-        If manager Then Assert.True(oUser.SaveUserConfiguration(2, "1", "MANAGER", first.ToLower), oUser.errMsg)
-        Return tree.EmployeeTreeId
-    End Function
-
     ''' <summary>Sets the factor rates, competency ratings and overall ratings as FrmCompetencyRating and the Summary tab do.</summary>
     Private Shared Sub Rate(ByVal rates(,) As Integer)
         Dim comp = oDoc.TblCompetency, fact = oDoc.TblFactorRating, total = 0.0
@@ -51,7 +31,7 @@ Public Class ResultTests
 
     ''' <summary>Mary starts a multi-reviewer appraisal of emp (FrmReviewTrs NEW → SaveReviewDoc), Pete assesses seq 1.</summary>
     Private Shared Function Review(ByVal emp As Integer, ByVal byMary(,) As Integer, ByVal byPete(,) As Integer, ByVal nextReview As Date) As Long
-        Assert.True(oUser.Logon("mary", "pw1"), oUser.errMsg)
+        Assert.True(oUser.Logon("mary", "pw"), oUser.errMsg)
         Assert.True(oForm.GetForm(24), oForm.ErrMessage)
         oDoc.NewDocReview(New SubSystems.TE.Tern, oForm)
         Dim rec As Employee.RecEmpTree, reviewers As DataTable = Nothing
@@ -70,7 +50,7 @@ Public Class ResultTests
         Dim id = oDoc.ReviewID
         oDoc.ReleaseLockReviewDocument(id, 0) ' FrmReviewTrs closing
 
-        Assert.True(oUser.Logon("pete", "pw1"), oUser.errMsg)
+        Assert.True(oUser.Logon("pete", "pw"), oUser.errMsg)
         Assert.True(oDoc.GetReviewDoc(id, 1, "pete"), oDoc.ErrMsg)
         Rate(byPete)
         Assert.True(oDoc.SaveAssessment("pete"), oDoc.ErrMsg)
@@ -86,14 +66,14 @@ Public Class ResultTests
         Program(dir)
         oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
         Assert.True(oUser.Logon("ADMIN", "0") OrElse dir IsNot Nothing, oUser.errMsg)
-        Dim mary = Person("Mary", "Major", True, Today.AddMonths(6))
-        Dim pete = Person("Pete", "Peer", False, Today.AddMonths(6))
-        Dim ann = Person("Ann", "Ant", False, Today, "MANAGER", mary, "PEER", pete)
-        Dim bob = Person("Bob", "Bee", False, Today, "MANAGER", mary, "PEER", pete)
+        Dim mary = Person("Mary", "Major", True, False, Today.AddMonths(6))
+        Dim pete = Person("Pete", "Peer", False, False, Today.AddMonths(6))
+        Dim ann = Person("Ann", "Ant", False, False, Today, "MANAGER", mary, "PEER", pete)
+        Dim bob = Person("Bob", "Bee", False, False, Today, "MANAGER", mary, "PEER", pete)
         Dim annId = Review(ann, AnnByMary, AnnByPete, New Date(Today.Year + 1, 3, 15))
         Dim bobId = Review(bob, BobByMary, BobByPete, Today.AddDays(-10))
         ' Mary saves her review of Ann as final (FrmPreviewDocReview " Save as Final Document")
-        Assert.True(oUser.Logon("mary", "pw1"), oUser.errMsg)
+        Assert.True(oUser.Logon("mary", "pw"), oUser.errMsg)
         Assert.True(oDoc.GetReviewDoc(annId, 0, "mary"), oDoc.ErrMsg)
         Assert.True(oDoc.SaveDocument(True, oDoc.ReviewDocument), oDoc.ErrMsg)
         oDoc.ReleaseLockReviewDocument(annId, 0)
@@ -107,11 +87,6 @@ Public Class ResultTests
         Assert.True(oEmpLog.SaveLog(l), oEmpLog.ErrMessage)
         Return {annId, bobId}
     End Function
-
-    ''' <summary>Logs user on (password pw1) the way the program does.</summary>
-    Private Shared Sub LogOn(ByVal user As String)
-        TestProgram.LogOn(user, If(user = "ADMIN", "0", "pw1"))
-    End Sub
 
     Private Shared Function ReadXls(ByVal file As String) As NPOI.SS.UserModel.IWorkbook
         Using fs = IO.File.OpenRead(file)

@@ -56,11 +56,37 @@ Friend Module TestProgram
         Return data
     End Function
 
-    ''' <summary>Logs user on with a new UserAuthorization, as frmLogon does, and makes it the program's user.</summary>
-    Friend Function LogOn(ByVal user As String, ByVal pwd As String) As UserAuthorization
+    ''' <summary>Logs user on with a new UserAuthorization, as frmLogon does, and makes it the program's user; the password is by default ADMIN's 0 or Person's pw.</summary>
+    Friend Function LogOn(ByVal user As String, Optional ByVal pwd As String = Nothing) As UserAuthorization
         oUser = New UserAuthorization(gstrDBConfig, gstrDBEmpTree, gstrDBEmpPR)
-        Assert.True(oUser.Logon(user, pwd), oUser.errMsg)
+        Assert.True(oUser.Logon(user, If(pwd, If(user = "ADMIN", "0", "pw"))), oUser.errMsg)
         Return oUser
+    End Function
+
+    ''' <summary>
+    ''' An employee under the root with a logon (the first name in lower case, password pw), saved the way FrmEmployee saves
+    ''' one on form 24 in Sales, a Manager or a Clerk; reviewers are pairs of review type and tree id. Returns the tree id.
+    ''' </summary>
+    Friend Function Person(ByVal first As String, ByVal last As String, ByVal isManager As Boolean, ByVal isAdmin As Boolean, ByVal nextReview As Date, ParamArray reviewers() As Object) As Integer
+        Dim user = first.ToLower
+        Dim tree As New Employee.RecEmpTree With {.EmployeeTreeId = -1, .EmployeeID = user.ToUpper, .FirstName = first, .LastName = last,
+            .Email = "", .DateOfBirth = #1/1/1990#, .Gender = Not isManager, .PNodeID = 1, .NodeType = "Employee"}
+        Dim add As New Employee.RecEmpAdd With {.ReviewForm = 24, .JobTitle = If(isManager, "Manager", "Clerk"), .JobCode = "", .SalaryGrade = "",
+            .SalaryCur = "", .PayFreq = "", .taxstatus = "", .department = "Sales", .division = "", .LastReviewDate = #1/1/1900#,
+            .NextReviewDate = nextReview, .UDF1 = "", .UDF2 = "", .UDF3 = "", .UDF4 = "", .ReviewerTitle = ""}
+        Dim rv As New DataTable
+        rv.Columns.Add("ReviewType") : rv.Columns.Add("EmployeeTreeID", GetType(Integer))
+        For i = 0 To reviewers.Length - 1 Step 2
+            rv.Rows.Add(reviewers(i), reviewers(i + 1))
+        Next
+        Assert.True(oEmp.SaveEmployee(tree, add, rv), oEmp.ErrMessage)
+        Dim logon As New DataTable
+        For Each c In {"UserID", "OldID", "EmpID", "Active", "IsAdmin", "Pwd"} : logon.Columns.Add(c) : Next
+        logon.Columns("Active").DataType = GetType(Boolean) : logon.Columns("IsAdmin").DataType = GetType(Boolean)
+        logon.Rows.Add(user, "-1", tree.EmployeeTreeId, True, isAdmin, "pw")
+        Assert.True(oUser.SaveUser(logon), oUser.errMsg)
+        Assert.True(oUser.SaveUserConfiguration(2, If(isManager, "1", "0"), "Is employee Manager ?", user), oUser.errMsg)
+        Return tree.EmployeeTreeId
     End Function
 
     ''' <summary>
