@@ -74,13 +74,31 @@ Public Class DesignerTests
         Using f As New FrmReviewDesigner With {.SelectedFormID = CStr(id)}
             f.Show()
             Assert.Equal("Two Section Review", f.txtFormName.Text)
-            Assert.Equal({22, 24}, Ids(f.dgSelectedSection).OrderBy(Function(x) x))
+            Assert.Equal({24, 22}, Ids(f.dgSelectedSection))
             Assert.Equal(3, f.dgSelectedCompetency.Rows.Count)
             Assert.Equal(3, f.dgCompetencyWeights.Rows.Count)
             Assert.Equal(5D, f.numLevel.Value)
             Assert.Equal("Outstanding", f.cboRate1.Text)
             Assert.Equal("60%", f.dgSectionWeight.Rows(0).Cells(1).Value)
+            ' objectives moved last and a four-level scale: both come back as saved, and again after a second save
+            Front(f.dgSelectedSection)
+            f.dgSelectedSection.CurrentCell = f.dgSelectedSection.Rows(0).Cells(1)
+            f.btnDown.PerformClick()
+            f.numLevel.Value = 4
+            Front(f.btnOK)
+            Assert.Equal({"Replace existing form review design ?"}, Answering(Sub() f.btnOK.PerformClick(), "Yes"))
         End Using
+        For Each pass In {1, 2}
+            Using f As New FrmReviewDesigner With {.SelectedFormID = CStr(id)}
+                f.Show()
+                Assert.Equal({22, 24}, Ids(f.dgSelectedSection))
+                Assert.Equal(4D, f.numLevel.Value)
+                Front(f.btnOK)
+                Assert.Equal({"Replace existing form review design ?"}, Answering(Sub() f.btnOK.PerformClick(), "Yes"))
+            End Using
+        Next
+        Assert.True(back.GetForm(id), back.ErrMessage)
+        Assert.Equal({1, 2, 3, 4}, back.FormRatings.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("RatingNumeric"))))
     End Sub
 
     <Fact>

@@ -540,7 +540,8 @@ Public Class FrmDownloadPAForm
         rowF = rowF + 1
         ' Every other section gets a three-row gap, a bold title, and its explanatory text when
         ' that is non-blank.
-        r = oForm.FormSections.Select("SectionID <> 22")
+        ' in the form's order (Mono's DataTable.Select sorts by the filter's column)
+        r = oForm.FormSections.Rows.Cast(Of DataRow)().Where(Function(x) x("SectionID") <> 22).ToArray()
         For Each r1 In r
             If r1("SubName").ToString.Trim <> "" Then
                 fld = r1("SubName")

@@ -228,7 +228,7 @@ Partial Public Class FrmReviewDesigner
         Select Case numLevel.Value
             Case 2 : Call Get_2_Rating_Levels()
             Case 3 : Call Get_3_Rating_Levels()
-            Case 4 : Call Get_3_Rating_Levels()
+            Case 4 : Call Get_4_Rating_Levels()
             Case 5 : Call Get_5_Rating_Levels()
             Case 6 : Call Get_6_Rating_Levels()
         End Select

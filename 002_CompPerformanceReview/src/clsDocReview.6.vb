@@ -422,7 +422,8 @@ Partial Public Class clsDocReview
             End If
 
             'Other Sections
-            Rows = _oForm.FormSections.Select("SectionID <> 22")
+            ' in the form's order (Mono's DataTable.Select sorts by the filter's column)
+            Rows = _oForm.FormSections.Rows.Cast(Of DataRow)().Where(Function(x) x("SectionID") <> 22).ToArray()
 
             subcnt = 0
             For Each subRow In Rows

@@ -195,7 +195,13 @@ Namespace SubSystems.TE
                     If dlg.ShowDialog() <> DialogResult.OK Then Return False
                 End Using
             End If
-            pd.Print()
+            ' a word processor does not end its host when there is no printer: it says so and the print fails
+            Try
+                pd.Print()
+            Catch ex As InvalidPrinterException
+                MessageBox.Show(ex.Message, pd.DocumentName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return False
+            End Try
             Return True
         End Function
 

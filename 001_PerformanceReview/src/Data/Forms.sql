@@ -11,8 +11,9 @@ CREATE TABLE FormElements (FormID INT, ElementID INT, ElementType TEXT(10) COLLA
 CREATE TABLE FormFields (FormID INT, FieldID INT, FieldAlias TEXT(255), Sequence INT, PRIMARY KEY (FormID, FieldID));
 CREATE TABLE FormRatings (FormID INT, RatingID INT, RatingNumeric INT, RatingText TEXT(255), BreakPointLower DOUBLE,
   BreakPointUpper DOUBLE, PRIMARY KEY (FormID, RatingID));
+-- FormSections has no key: GetForm reads a form's sections unordered, so they must come back in the order written
 CREATE TABLE FormSections (FormID INT, SectionID INT, SectionAlias TEXT(255), SectionExplanatoryText TEXT, SectionWeight DOUBLE,
-  Sequence INT, PRIMARY KEY (FormID, SectionID));
+  Sequence INT);
 CREATE TABLE SubSectionAlias (FormID INT, SectionID INT, SubSectionID INT, SubSectionAlias TEXT(255),
   PRIMARY KEY (FormID, SectionID, SubSectionID));
 CREATE TABLE FormGoalCategories (FormID INT, GoalCategoryName TEXT(255));
