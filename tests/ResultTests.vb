@@ -238,6 +238,19 @@ Public Class ResultTests
             Dim rows = f.lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "|" & i.SubItems(1).Text & "|" & i.SubItems(3).Text).ToArray()
             Assert.Equal({"Major, Mary|" & Format(Today.AddMonths(6), gstrFormatDate) & "|NO", "Ant, Ann|" & (Today.Year + 1) & "-03-15|NO",
                           "Bee, Bob|" & Format(Today.AddDays(-10), gstrFormatDate) & "|YES"}, rows)
+            ' Mary edits Bob from the list: the edit is saved and he stays in his group
+            Dim bob = f.lv.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Bee, Bob"), before, after As Employee.RecEmpTree
+            Assert.True(oEmp.GetEmployeeTreeData(CInt(bob.Name), before))
+            bob.Selected = True
+            Dim dbl = GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Driving(Sub() dbl.Invoke(f.lv, {EventArgs.Empty}),
+                    Sub(e)
+                        CType(e, FrmEmployee).txtFirstName.Text = "Bobby"
+                        CType(e, FrmEmployee).btnOK.PerformClick()
+                    End Sub)
+            Assert.True(oEmp.GetEmployeeTreeData(CInt(bob.Name), after))
+            Assert.Equal("Bobby", after.FirstName)
+            Assert.Equal(before.PNodeID, after.PNodeID)
         End Using
     End Sub
 

@@ -63,6 +63,7 @@ Public Class FrmList1
             item = New ListViewItem
             ' The tree ID stored in Name is what lv_DoubleClick reads back to open the editor.
             item.Name = rec.EmployeeTreeId
+            item.Tag = rec.PNodeID ' his group, which the editor saves back
             item.Text = rec.LastName.Trim & ", " & rec.FirstName
             nextReview = GlobalVariable.oEmp.GetNextReviewDate(empID, GlobalVariable.gstrFormatDate)
             item.SubItems.Add(nextReview)
@@ -101,6 +102,7 @@ Public Class FrmList1
         If GlobalVariable.oUser.isAdmin Or GlobalVariable.oUser.isManager Then
             frm.EmployeeTreeID = CInt(lv.SelectedItems(0).Name)
             frm.Method = "EDIT"
+            frm.GroupID = lv.SelectedItems(0).Tag
             frm.ShowDialog(Me)
         End If
         frm = Nothing
