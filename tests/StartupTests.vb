@@ -161,6 +161,43 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub NewDataFolderRefusesTheActiveOneAndAsksNothingMore()
+        Dim data = Program()
+        ' the first start stores the folder it made with backslashes; the folder dialog answers with slashes
+        Dim ini As New BRADANOR_Product_Activation.INIAccess
+        ini.INIWrite(CommonAppDataProductDir & "\" & SettingsINIFileName, "Applications", "ActiveDir", CommonAppDataProductDir & "\Database")
+        Dim dir = ""
+        Dim seen = Messages(Sub() CreateWorkingDir(False, dir), Sub(d)
+                                                                     Dim tree = d.Controls.OfType(Of TreeView)().Single()
+                                                                     ' the user picks it: the tree's selection sets the dialog's path
+                                                                     Dim dlg = tree.GetType().GetField("parentDialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(tree)
+                                                                     GetType(FolderBrowserDialog).GetField("selectedPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(dlg, data)
+                                                                     Press("OK")(d)
+                                                                 End Sub, Sub(m) Press(If(m.Controls.OfType(Of Button)().Count() > 1, "No", "OK"))(m)) ' any question answered No
+        Assert.Equal({"Can not create new database to active database."}, seen.ToArray())
+        Assert.Equal("", dir)
+    End Sub
+
+    <Fact>
+    Public Sub ChangeUserAfterTheFirstStartAddsTheApplicationHandlersOnce()
+        Dim data = Program()
+        AddJane(data)
+        oUser = LogOn("ADMIN", "0")   ' the first start logs ADMIN on while his new password is set
+        Using main As New FrmMainMenu
+            Messages(Sub() main.Show())
+            Messages(Sub() main.ChangeUserToolStripMenuItem.PerformClick(), Sub(d)
+                                                                               Dim f = CType(d, frmLogon)
+                                                                               f.txtUserID.Text = "JANE" : f.txtPassword.Text = "jpass"
+                                                                               f.btnOK.PerformClick()
+                                                                           End Sub)
+            Assert.Equal("JANE", oUser.UserID)
+            Dim app = PerformanceReview.My.MyProject.Application
+            Dim handlers = app.GetType().GetField("EditAppraisalEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Assert.Single(CType(handlers.GetValue(app), [Delegate]).GetInvocationList())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CompactAndRepairKeepsAPlainUserLoggedOn()
         Dim data = Program()
         AddJane(data)

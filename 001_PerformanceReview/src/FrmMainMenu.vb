@@ -120,7 +120,6 @@ Public Class FrmMainMenu
 
             ' Export and import is hidden here whatever the edition checks above decided.
             ExportAndImportToolStripMenuItem.Visible = False
-        Else
             isFirstLoad = False
         End If
         ' Paints the window before any logon dialog or administrator check blocks the thread.
@@ -352,8 +351,7 @@ Public Class FrmMainMenu
             _FormReview.ReviewID = ReviewID
             _FormReview.Seq = Seq
             _FormReview.sMode = sMode
-            ShowFormMenu(_FormReview)
-            _FormReview.ShowFocusEntry()
+            If ShowFormMenu(_FormReview) = True Then _FormReview.ShowFocusEntry()
             _FormReview = Nothing
             GC.Collect()
             My.Application.DoEvents()

@@ -372,10 +372,10 @@ Module GlobalFunctions
                 msg = "Set working directory to " & dirPath & " ?"
             Else
                 ' Only the call made outside start-up refuses the current active folder, and the
-                ' comparison is exact, including case.
-                If dirPath = activeDir Then
+                ' comparison is exact, including case, with either path separator alike.
+                If dirPath.Replace("\", "/") = activeDir.Replace("\", "/") Then
                     MsgBox("Can not create new database to active database.", pMsgInfo, MsgBoxTitle)
-                    Exit Sub
+                    dirPath = "" : Exit Sub
                 Else
                     msg = "Do you want to create a working directory at the following location " & vbCrLf & dirPath & " ?"
                 End If
