@@ -243,6 +243,34 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub HelpHandsTheShippedManualToTheDesktopOrSaysWhyNot()
+        Program()
+        gHelpFile = Bin & "\Performance Review Quickstart Guide & User Manual 2011.pdf"   ' as MyApplication sets it
+        ' an xdg-open of our own notes what it was handed
+        Dim opener = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "opener-" & Guid.NewGuid().ToString("N"))).FullName
+        File.WriteAllText(opener & "/xdg-open", "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > """ & opener & "/opened""" & vbLf)
+        Process.Start("chmod", "+x """ & opener & "/xdg-open""").WaitForExit()
+        Dim searchPath = Environment.GetEnvironmentVariable("PATH")
+        Try
+            Using f As New FrmCreateNewItem   ' File → New Activity → Help
+                f.Show()
+                Environment.SetEnvironmentVariable("PATH", opener & ":" & searchPath)
+                Assert.Empty(Messages(Sub() f.btnHelp.PerformClick()))
+                For i = 1 To 50
+                    If File.Exists(opener & "/opened") Then Exit For
+                    Threading.Thread.Sleep(100)
+                Next
+                Assert.StartsWith("%PDF", File.ReadAllText(File.ReadAllText(opener & "/opened")))
+                Environment.SetEnvironmentVariable("PATH", "/nonexistent")
+                Assert.StartsWith("Fail to open the help file.", Messages(Sub() f.btnHelp.PerformClick()).Single())
+                Assert.False(f.IsDisposed)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ProductActivationStaysInEvaluation()
         Program()
         Dim result As BRADANOR_Product_Activation.clsActivation.ActivationResultStatus

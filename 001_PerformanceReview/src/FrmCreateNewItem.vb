@@ -81,8 +81,8 @@ Public Class FrmCreateNewItem
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
-        ' Hands gHelpFile to the shell, which opens it with its associated program.
-        System.Diagnostics.Process.Start(gHelpFile)
+        ' Hands gHelpFile to the desktop, which opens it with its associated program.
+        OpenWithDesktop(gHelpFile)
     End Sub
 
     Private Sub TimerNewAppraisal_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerNewAppraisal.Tick

@@ -1170,13 +1170,8 @@ Public Class FrmMainMenu
     End Sub
 
     Private Sub DisplayHelpToolStripMnuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisplayHelpToolStripMnuItem.Click
-        ' Process.Start opens the help file with the program Windows associates with it. A missing file
-        ' or opener is reported here: under Mono an exception left in a menu handler ends the program.
-        Try
-            Process.Start(gHelpFile)
-        Catch ex As Exception
-            MsgBox("Fail to open the help file." & vbNewLine & ex.Message, pMsgInfo, MsgBoxTitle)
-        End Try
+        ' Opens the help file with the program the desktop associates with it; a failure is reported.
+        OpenWithDesktop(gHelpFile)
     End Sub
 
     Private Sub FeedBackMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeedBackMenuItem.Click
@@ -1189,10 +1184,9 @@ Public Class FrmMainMenu
             ToAddress = "support@product-vendor.example"
             strSubject = "Feedback to improve Performance Review"
             strBody = ""
-            ' Process.Start hands the mailto URI to the default mail handler, and a failure to
-            ' start one is reported.
+            ' The mailto URI goes to the default mail handler, and a failure to start one is reported.
             mailTo = "mailto:" & ToAddress & "?subject=" & strSubject & "&body=" & strBody
-            Process.Start(mailTo)
+            OpenWithDesktop(mailTo, "Fail to load mail application.")
         Catch ex As Exception
             MsgBox("Fail to load mail application." & vbNewLine & ex.Message)
         End Try

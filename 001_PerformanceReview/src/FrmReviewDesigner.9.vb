@@ -248,8 +248,8 @@ Partial Public Class FrmReviewDesigner
     End Sub
 
     Private Sub HelpToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles HelpToolStripMenuItem.Click
-        ' Opens the help file path with whatever program the shell associates with it.
-        Process.Start(GlobalVariable.gHelpFile)
+        ' Opens the help file path with whatever program the desktop associates with it.
+        OpenWithDesktop(GlobalVariable.gHelpFile)
     End Sub
 
     ''' <summary>

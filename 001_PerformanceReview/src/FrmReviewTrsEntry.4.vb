@@ -455,8 +455,8 @@ Partial Public Class FrmReviewTrsEntry
 
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
 
-        ' Process.Start opens the help file with whatever program the shell associates with it.
-        Process.Start(GlobalVariable.gHelpFile)
+        ' Opens the help file with whatever program the desktop associates with it.
+        OpenWithDesktop(GlobalVariable.gHelpFile)
 
     End Sub
 

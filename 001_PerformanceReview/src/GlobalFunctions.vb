@@ -412,6 +412,23 @@ Module GlobalFunctions
     End Sub
 
     ''' <summary>
+    ''' Opens a file (the manual) or a link (mailto) with the program the desktop associates with it: on Linux
+    ''' through xdg-open, since Mono's shell execute runs only executables. A failure is shown after failText and
+    ''' the program goes on.
+    ''' </summary>
+    Public Sub OpenWithDesktop(ByVal target As String, Optional ByVal failText As String = "Fail to open the help file.")
+        Try
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", """" & target.Replace("\", "/") & """")
+            Else
+                Process.Start(target)
+            End If
+        Catch ex As Exception
+            MsgBox(failText & vbNewLine & ex.Message, pMsgInfo, MsgBoxTitle)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Opens the chart dialog for one review and sequence; errors raised while the dialog runs are
     ''' shown instead of being passed up.
     ''' </summary>

@@ -727,8 +727,8 @@ Public Class FrmCompetencyRating
 
    
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
-        ' Opens the help file path with the program the shell associates with it.
-        System.Diagnostics.Process.Start(GlobalVariable.gHelpFile)
+        ' Opens the help file path with the program the desktop associates with it.
+        OpenWithDesktop(GlobalVariable.gHelpFile)
     End Sub
 
 End Class
