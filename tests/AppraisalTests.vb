@@ -158,6 +158,7 @@ Public Class AppraisalTests
         Assert.Equal(3.5, CDbl(el("Result")))
         Assert.Equal("43", el("FactorRatings"))
         Assert.Equal("3.5", CStr(Db("select ElementsSectionOverallRating from ReviewInfo where Seq = 0").Rows(0)(0)))
+        Assert.Equal("01.75", CStr(Db("select SummarySectionOverallRating from ReviewInfo where Seq = 0").Rows(0)(0))) ' the form's 50% of 3.50, goals unrated
         Done(trs)
     End Sub
 
@@ -264,6 +265,16 @@ Public Class AppraisalTests
         Assert.Equal("Keep it up.", info("RevComment"))
         Assert.Contains("2.40 Needs Improvement", CStr(info("ReviewDocument")))
         Assert.Contains("Tom sets the standard for his team.", CStr(info("ReviewDocument")))
+        ' reopened, it keeps the weights saved with it, not the form's 50/50, and OK stores the same rating
+        Dim id = CLng(Db("select ReviewID from ReviewInfo where Seq = 0").Rows(0)(0))
+        Done(trs)
+        trs = Opened(id, 0, Sub(f)
+                                Dim en = CType(f, FrmReviewTrsEntry)
+                                Assert.Equal({"60", "40"}, en.dtSummary.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Weight"))))
+                                Click(en.btnSave)
+                            End Sub)
+        info = Db("select SummarySectionOverallRating, ElementsSectionWeight, GoalsSectionWeight from ReviewInfo where Seq = 0").Rows(0)
+        Assert.Equal({"02.40", "60", "40"}, info.ItemArray.Select(Function(v) CStr(v)))
         ' Export As writes the document as .rtf; Save as Final Document (confirmed) makes it final and closes
         Dim rtf = Path.Combine(Path.GetTempPath(), "apr-" & Guid.NewGuid().ToString("N") & ".rtf")
         Driving(Sub() trs.SaveToolStripButton.PerformClick(),

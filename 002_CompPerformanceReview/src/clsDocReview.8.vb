@@ -164,6 +164,9 @@ Partial Public Class clsDocReview
             oNewRow("SectionID") = oSecRow.Item("SectionID")
             oNewRow("Weight") = IIf(IsDBNull(oSecRow.Item("SectionWeight")), 0, oSecRow.Item("SectionWeight"))
             oNewRow("WeightText") = IIf(IsDBNull(oSecRow.Item("SectionWeight")), 0, oSecRow.Item("SectionWeight")) & "%"
+            ' the weight saved with the review, where one was saved, stands over the form's
+            Dim savedWeight As String = IIf(oSecRow.Item("SectionID") = 22, ElementsSectionWeight, GoalsSectionWeight)
+            If savedWeight <> "" Then oNewRow("Weight") = savedWeight : oNewRow("WeightText") = savedWeight & "%"
             If oSecRow.Item("SectionID") = 22 Then
               oNewRow("RatingVal") = ElementsSectionOverallRating
               If oNewRow("RatingVal") = 0 Then

@@ -24,7 +24,7 @@ INSERT INTO FormElements VALUES (24, 1, 'STD', '', '', NULL, 1), (24, 2, 'STD', 
 INSERT INTO FormFields VALUES (24, 1, '', 1), (24, 3, '', 2), (24, 5, '', 3), (24, 8, '', 4), (24, 15, '', 5), (24, 16, '', 6);
 INSERT INTO FormRatings VALUES (24, 1, 1, 'Unsatisfactory', 0, 1.49), (24, 2, 2, 'Needs Improvement', 1.5, 2.49),
  (24, 3, 3, 'Meets Expectations', 2.5, 3.49), (24, 4, 4, 'Exceeds Expectations', 3.5, 4.49), (24, 5, 5, 'Outstanding', 4.5, 5);
-INSERT INTO FormSections VALUES (24, 22, '', '', NULL, 1), (24, 24, '', '', NULL, 2), (24, 2, '', '', NULL, 3),
+INSERT INTO FormSections VALUES (24, 22, '', '', 50, 1), (24, 24, '', '', 50, 2), (24, 2, '', '', NULL, 3),
  (24, 11, '', '', NULL, 4), (24, 23, '', '', NULL, 5), (24, 6, '', '', NULL, 6), (24, 4, '', '', NULL, 7);
 INSERT INTO SubSectionAlias VALUES (24, 0, 1, 'Development ideas'), (24, 0, 2, 'Improvement ideas');
 INSERT INTO FormGoalCategories VALUES (24, 'PERFORMANCE'), (24, 'DEVELOPMENT');
