@@ -185,12 +185,15 @@ Public Class StartupTests
         oUser = LogOn("ADMIN", "0")   ' the first start logs ADMIN on while his new password is set
         Using main As New FrmMainMenu
             Messages(Sub() main.Show())
+            Messages(Sub() main.btnEmployee.PerformClick())
+            Dim strip = main.Controls.Find("FrmEmployeeList_toolstrip1", True).Single()
             Messages(Sub() main.ChangeUserToolStripMenuItem.PerformClick(), Sub(d)
                                                                                Dim f = CType(d, frmLogon)
                                                                                f.txtUserID.Text = "JANE" : f.txtPassword.Text = "jpass"
                                                                                f.btnOK.PerformClick()
                                                                            End Sub)
             Assert.Equal("JANE", oUser.UserID)
+            Assert.True(strip.IsDisposed)   ' its combo boxes are not left to Mono's finaliser
             Dim app = PerformanceReview.My.MyProject.Application
             Dim handlers = app.GetType().GetField("EditAppraisalEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Assert.Single(CType(handlers.GetValue(app), [Delegate]).GetInvocationList())
@@ -261,6 +264,13 @@ Public Class StartupTests
                     Threading.Thread.Sleep(100)
                 Next
                 Assert.StartsWith("%PDF", File.ReadAllText(File.ReadAllText(opener & "/opened")))
+                File.WriteAllText(opener & "/xdg-open", "#!/bin/sh" & vbLf & "exit 1" & vbLf)   ' no viewer set up
+                Dim failed = Messages(Sub()
+                                          f.btnHelp.PerformClick()
+                                          Dim until = Now.AddSeconds(5)
+                                          Do While Now < until : Application.DoEvents() : Loop
+                                      End Sub)
+                Assert.Equal({"Fail to open the help file." & vbNewLine & "xdg-open exit status 1"}, failed.ToArray())
                 Environment.SetEnvironmentVariable("PATH", "/nonexistent")
                 Assert.StartsWith("Fail to open the help file.", Messages(Sub() f.btnHelp.PerformClick()).Single())
                 Assert.False(f.IsDisposed)

@@ -48,7 +48,7 @@ Public Class FrmDocReviewBlank
         ' the Refresh and DoEvents calls in the progress handlers.
         frmMsg.Show()
         oDoc.GenerateBlankForm(oConfig.CompanyName, oConfig)
-        frmMsg.Close() : frmMsg = Nothing
+        frmMsg.Dispose() : frmMsg = Nothing
         RemoveHandler oDoc.BlankDoc_DispSectionProgress, AddressOf DispProgress1
         RemoveHandler oDoc.BlankDoc_DispSection, AddressOf DispProgress2
 

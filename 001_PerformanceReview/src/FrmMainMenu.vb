@@ -567,6 +567,7 @@ Public Class FrmMainMenu
         Dim i As Control() = PnlFormMenu.Controls.Find(e.Control.Name.Trim & "_toolstrip1", False)
         If i.Length > 0 Then
             PnlFormMenu.Controls.Remove(i(0))
+            i(0).Dispose()
         End If
         GC.Collect()
     End Sub
@@ -682,6 +683,7 @@ Public Class FrmMainMenu
     ''' End stops the program at once, so no form closing events run.
     ''' </summary>
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+        Me.Dispose() ' the shown sections' strips and the dialogs it owns, which Mono could not finalise at the exit
         End
     End Sub
 

@@ -414,12 +414,15 @@ Module GlobalFunctions
     ''' <summary>
     ''' Opens a file (the manual) or a link (mailto) with the program the desktop associates with it: on Linux
     ''' through xdg-open, since Mono's shell execute runs only executables. A failure is shown after failText and
-    ''' the program goes on.
+    ''' the program goes on; xdg-open's non-zero exit status is shown when it comes, as xdg-open may wait for the viewer.
     ''' </summary>
     Public Sub OpenWithDesktop(ByVal target As String, Optional ByVal failText As String = "Fail to open the help file.")
         Try
             If Environment.OSVersion.Platform = PlatformID.Unix Then
-                Process.Start("xdg-open", """" & target.Replace("\", "/") & """")
+                Dim ui = Threading.SynchronizationContext.Current
+                Dim opener As New Process With {.StartInfo = New ProcessStartInfo("xdg-open", """" & target.Replace("\", "/") & """"), .EnableRaisingEvents = True}
+                AddHandler opener.Exited, Sub() If opener.ExitCode <> 0 Then ui.Post(Sub(state) MsgBox(failText & vbNewLine & "xdg-open exit status " & opener.ExitCode, pMsgInfo, MsgBoxTitle), Nothing)
+                opener.Start()
             Else
                 Process.Start(target)
             End If

@@ -211,6 +211,7 @@ Namespace My
                                     End
                                 End If
                             End If
+                            frmPass.Dispose() ' with its controls, before Mono finalises the message box it owned
                             frmPass = Nothing
                         End If
                     Else
