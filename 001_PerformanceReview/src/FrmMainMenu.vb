@@ -1182,16 +1182,12 @@ Public Class FrmMainMenu
         Dim strSubject As String
         Dim strBody As String
 
-        Try
-            ToAddress = "support@product-vendor.example"
-            strSubject = "Feedback to improve Performance Review"
-            strBody = ""
-            ' The mailto URI goes to the default mail handler, and a failure to start one is reported.
-            mailTo = "mailto:" & ToAddress & "?subject=" & strSubject & "&body=" & strBody
-            OpenWithDesktop(mailTo, "Fail to load mail application.")
-        Catch ex As Exception
-            MsgBox("Fail to load mail application." & vbNewLine & ex.Message)
-        End Try
+        ToAddress = "support@product-vendor.example"
+        strSubject = "Feedback to improve Performance Review"
+        strBody = ""
+        ' The mailto URI goes to the default mail handler; OpenWithDesktop reports a failure to start one.
+        mailTo = "mailto:" & ToAddress & "?subject=" & strSubject & "&body=" & strBody
+        OpenWithDesktop(mailTo, "Fail to load mail application.")
 
     End Sub
 
