@@ -133,7 +133,9 @@ Public Class Bar
                     oRectanguloObjetivo = New Rectangle(iTmpObjetivoW, oRectangulo.Y + 2, iTmpObjetivoX - iTmpObjetivoW, oRectangulo.Height - 4)
                     ' Horizontal gradient from transparent to the marker colour, fading in toward
                     ' the target point.
-                    oBrushObjetivo = New LinearGradientBrush(oRectanguloObjetivo, Color.FromArgb(0, aColores(1)), aColores(1), LinearGradientMode.Horizontal)
+                    If oRectanguloObjetivo.Width > 0 Then
+                        oBrushObjetivo = New LinearGradientBrush(oRectanguloObjetivo, Color.FromArgb(0, aColores(1)), aColores(1), LinearGradientMode.Horizontal)
+                    End If
                 End If
 
                 ' The frame sits one pixel outside the track on every side.
