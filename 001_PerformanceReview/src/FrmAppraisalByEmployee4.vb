@@ -858,6 +858,12 @@ Public Class FrmAppraisalByEmployee4
     End Sub
 
     Private Sub FrmAppraisalByEmployee4_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
-        MsgBox("Resized END in Appraisal List")
+        System.Diagnostics.Debug.WriteLine("Resized END in Appraisal List")
+    End Sub
+
+    Private Sub FrmAppraisalByEmployee4_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler My.Application.ChangeFormatDate, AddressOf ChangeFormatDate
+        RemoveHandler My.Application.RefreshList, AddressOf ChangeFormatDate
+        RemoveHandler My.Application.AddNewAppraisal, AddressOf DisplayAppraisal
     End Sub
 End Class
