@@ -123,7 +123,7 @@ Public Class FrmCalAppraisal
             dtCal.Rows.Add(ds)
             '- Returns a vaule mm/dd/yyyy , it means that only month and year need to check 
             strNextReview = GlobalVariable.oEmp.GetNextReviewDate(empID, GlobalVariable.gstrFormatDate)
-            If DateTime.TryParse(strNextReview, dtNextReview) Then ' use TryParse method to avoid error wrong date//
+            If DateTime.TryParseExact(strNextReview, GlobalVariable.gstrFormatDate, Globalization.CultureInfo.CurrentCulture, Globalization.DateTimeStyles.None, dtNextReview) Then ' use TryParseExact method to avoid error wrong date//
                 Status = ""
                 ds("NextReviewDate") = dtNextReview
                 ' Completion is checked against today's calendar year, not the year in cboYear.
@@ -161,9 +161,9 @@ Public Class FrmCalAppraisal
         Dim nextR As Date
         ' Skips the hidden EmployeeTreeID and NextReviewDate columns.
         If e.ColumnIndex > 1 Then
-            If Not dtCal.Rows(e.RowIndex).IsNull(e.ColumnIndex) Then
+            If Not CType(dgv.Rows(e.RowIndex).DataBoundItem, DataRowView).Row.IsNull(e.ColumnIndex) Then
                 If dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "DUE" Then
-                    nextR = dtCal.Rows(e.RowIndex)(1)
+                    nextR = CType(dgv.Rows(e.RowIndex).DataBoundItem, DataRowView).Row(1)
                     ' With 2025 selected, a DUE review dated 2024 is red, 2025 is light green and
                     ' 2026 is gold.
                     If nextR.Year = Convert.ToInt16(cboYear.Text) Then
