@@ -35,6 +35,7 @@ Public Class FrmCategoryReviewForm
             odr = odt.NewRow
             odr(0) = txtCategory.Text
             odt.Rows.Add(odr)
+            iRow = odt.Rows.IndexOf(odr)
         Else
             odt.Rows(iRow).Item(0) = txtCategory.Text
         End If
