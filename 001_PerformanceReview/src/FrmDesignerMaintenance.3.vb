@@ -89,6 +89,7 @@ Partial Public Class FrmDesignerMaintenance
         txtAlter2.Text = ""
         txtAlter3.Text = ""
         dtFactor.Rows.Clear()
+        totOriFactor = 0
         btnNewFactor.PerformClick()
         isNewEditCompetency = True
     End Sub
@@ -108,6 +109,7 @@ Partial Public Class FrmDesignerMaintenance
             drFact("FactorID") = txtFactorID.Text
             drFact("FactorName") = txtFactorName.Text.Trim
             dtFactor.Rows.Add(drFact)
+            txtFactorID.Tag = txtFactorID.Text
 
             ' A new row is appended at the end of the table, so selecting the last grid row puts
             ' the cursor on it.
@@ -126,7 +128,7 @@ Partial Public Class FrmDesignerMaintenance
     Private Sub btnRemoveFromList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveFromList.Click
         ' For example, with four factors loaded, ID 3 is refused, while a factor added later as ID
         ' 5 may be removed.
-        If System.Convert.ToInt32(txtFactorID.Text) <= totOriFactor Then
+        If dgFactor.CurrentRow IsNot Nothing AndAlso System.Convert.ToInt32(dgFactor.CurrentRow.Cells(0).Value) <= totOriFactor Then
             MsgBox("You can not remove this factor.", pMsgInfo, MsgBoxTitle)
             Exit Sub
         ElseIf dgFactor.Rows.Count = 1 Then
@@ -200,7 +202,7 @@ Partial Public Class FrmDesignerMaintenance
             ' Row entries are ignored while btnIntelitext_Click is preparing the Intelli-Text tab,
             ' so dtFactor and the editors are not reloaded during that switch.
             If isShowInteliText = True Then Exit Sub
-            rowIdx = IIf(e Is Nothing, 0, e.RowIndex)
+            rowIdx = If(e Is Nothing, 0, e.RowIndex)
             Dim r As DataGridViewRow = dgCompetency.Rows(rowIdx)
 
             txtElementID.Text = r.Cells(0).Value
@@ -238,11 +240,11 @@ Partial Public Class FrmDesignerMaintenance
                     txtFactorID.Text = dgFactor.Rows(0).Cells(0).Value
                     txtFactorID.Tag = dgFactor.Rows(0).Cells(0).Value
                     txtFactorName.Text = dgFactor.Rows(0).Cells(1).Value
-                    ' The count is updated only when factors were found, so a competency with no
-                    ' stored factors keeps the previous value.
-                    totOriFactor = dtFactor.Rows.Count
                 End If
             End If
+            ' The count is updated after every load, so a competency with no stored factors
+            ' sets it to 0.
+            totOriFactor = dtFactor.Rows.Count
 
         Catch ex As Exception
             MsgBox("Runtime error in dgCompetency_RowEnter." & vbCrLf & ex.Message, pMsgInfo, MsgBoxTitle)
@@ -318,6 +320,7 @@ Partial Public Class FrmDesignerMaintenance
             isShowInteliText = False
 
         Catch ex As Exception
+            isShowInteliText = False
             MsgBox("Runtime error in btnIntelitext_Click." & vbCrLf & ex.Message, pMsgInfo, MsgBoxTitle)
         End Try
     End Sub

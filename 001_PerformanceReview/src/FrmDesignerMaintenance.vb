@@ -99,7 +99,6 @@ Partial Public Class FrmDesignerMaintenance
     Private dtInteliText As System.Data.DataTable = New System.Data.DataTable()
     ''' <summary>
     ''' These flags start False and the counters start at 0 each time the form is constructed.
-    ''' Nothing in this class resets them later, so a fresh instance always starts from this state.
     ''' </summary>
     Private isNewEditCompetency As Boolean = False
     Private totOriFactor As Integer = 0
