@@ -265,6 +265,7 @@ Partial Public Class FrmDesignerMaintenance
                     ex.Message, pMsgInfo, MsgBoxTitle)
         End Try
 
+        v.Dispose()
         v = Nothing
     End Sub
 
@@ -363,8 +364,12 @@ Partial Public Class FrmDesignerMaintenance
 
     Private Sub btnSaveDevPlan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDevPlan.Click
 
-        ' The sequence box must hold an integer for CInt. The type is "IMP" or "DEV" depending on
-        ' which toggle is pushed.
+        ' The sequence box is empty until New Development Plan or a row fills it. The type is "IMP"
+        ' or "DEV" depending on which toggle is pushed.
+        If Not IsNumeric(txtSeqDevPlan.Text) Then
+            MsgBox("Please click New Development Plan first.", pMsgInfo, MsgBoxTitle)
+            Exit Sub
+        End If
         If oConfig.SaveCoachingIdea(CInt(lblCompetencyDevPlan.Tag), "STD", 1, _
                                   CInt(cboFactorDevPlan.SelectedValue), _
                                   CInt(txtSeqDevPlan.Text), _
