@@ -61,7 +61,7 @@ Public Class FrmDocReviewBlank
         btnPrevPage.Enabled = False
         Tern1.ReadOnlyMode = True
         Tern1.PageMode = True
-        iCurPage = 1 : ' page no = 1
+        iCurPage = 0 : ' page no = 1
     End Sub
 
     Private frmMsg As New FrmMsgBlankForm
@@ -121,11 +121,12 @@ Public Class FrmDocReviewBlank
         btnLastPage.Enabled = True
 
         ' All four buttons were just enabled, and each edge then disables its own pair. With a
-        ' one-page document CurPage 0 equals TotalPages-1, so only this first branch runs.
+        ' one-page document CurPage 0 equals TotalPages-1, so both checks apply.
         If sTernField.CurPage = (sTernField.TotalPages - 1) Then
             btnNextPage.Enabled = False
             btnLastPage.Enabled = False
-        ElseIf sTernField.CurPage = 0 Then
+        End If
+        If sTernField.CurPage = 0 Then
             btnPrevPage.Enabled = False
             btnFirstPage.Enabled = False
         End If
@@ -146,7 +147,7 @@ Public Class FrmDocReviewBlank
     ''' pages gives "5/5" and iCurPage 4.
     ''' </summary>
     Private Sub btnLastPage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLastPage.Click
-        Tern1.TerPosPage(sTernField.TotalPages)
+        Tern1.TerPosPage(sTernField.TotalPages - 1)
         btnPrevPage.Enabled = True
         btnFirstPage.Enabled = True
         btnNextPage.Enabled = False
