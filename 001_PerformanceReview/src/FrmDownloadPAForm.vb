@@ -354,6 +354,7 @@ Public Class FrmDownloadPAForm
         rowT = 0 ' Row for data entry; first
         ' The view's lock is taken before ActiveWorkbook is touched and released after the save.
         newBook.GetLock()
+        Try
 
         'Create New Workbook
         firstSheet = newBook.ActiveWorkbook.Sheets(0)
@@ -568,7 +569,10 @@ Public Class FrmDownloadPAForm
         firstSheet.Protect("SHEET_PASSWORD_PLACEHOLDER")
         firstSheet.SaveAs(dtFilename, FileFormat.Excel8)
 
-        newBook.ReleaseLock()
+        Finally
+            newBook.ReleaseLock()
+            newBook.Dispose()
+        End Try
 
     End Sub
 
