@@ -53,7 +53,10 @@ Public Class FrmEmployee
                 With GlobalVariable.oConfig.Configuration
                     If .isAutoNumberEmployee = True Then
                         txtID.Text = SetEmployeeID()
-                        If txtID.Text = "" Then btnOK.Enabled = False
+                        If txtID.Text = "" Then
+                            btnOK.Enabled = False
+                            Return
+                        End If
 
                     Else
                         MsgBox("ID Employee in GENERAL TAB must be filled.", GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
@@ -100,7 +103,7 @@ Public Class FrmEmployee
                                 dr("ReviewType") = "MANAGER"
                                 dtReviewer.Rows.Add(dr)
                             Else
-                                foundDatarow(0)("") = "MANAGER"
+                                foundDatarow(0)("ReviewType") = "MANAGER"
                             End If
                         End If
                     End If
@@ -267,6 +270,8 @@ Public Class FrmEmployee
 
         Catch ex As Exception
             MsgBox("Runtime error in btnOK_Click-->saving data." & vbNewLine & ex.Message, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
+            Me.Cursor = Cursors.Default
+            Return
         End Try
         Me.Cursor = Cursors.Default
 
@@ -359,7 +364,7 @@ Public Class FrmEmployee
             Dim strSQL As String = ""
             Dim strKey As String = "SOFTWARE\\DescriptionsNow\\Settings"
             Dim regItem As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine
-            regItem = regItem.OpenSubKey(strKey, True)
+            regItem = regItem.OpenSubKey(strKey)
             If regItem Is Nothing Then
                 GlobalVariable.isHasJDApplication = False
                 LoadJDTitle()
@@ -746,11 +751,17 @@ Public Class FrmEmployee
         frm = Nothing
     End Sub
 
+    Private infoToolTip As New ToolTip
+
     Private Sub ShowToolTip(ByVal obj As Windows.Forms.Control, ByVal stooltip As String)
-        Dim mytooltip As New ToolTip
+        Dim mytooltip As ToolTip = infoToolTip
         mytooltip.SetToolTip(obj, stooltip)
         '' Enable the ToolTip.
         mytooltip.Active = True
+    End Sub
+
+    Private Sub FrmEmployee_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        infoToolTip.Dispose()
     End Sub
 
     Private Sub cbManager_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbManager.CheckedChanged
