@@ -260,7 +260,7 @@ Partial Public Class FrmEmployeeList
         oEmpGoal.GetGoalList(iNode.Tag, dt)
         If dt.Rows.Count > 0 Then
             For Each drGoal As DataRow In dt.Rows
-                sCaption = Format(drGoal("reviewByDate"), "") & " - " & drGoal("GoalTitle")
+                sCaption = Format(drGoal("reviewByDate"), gstrFormatDate) & " - " & drGoal("GoalTitle")
                 Dim newNode As New Node(sCaption)
                 newNode.Tag = drGoal("GoalID")
                 newNode.Key = "3"
@@ -420,14 +420,16 @@ Partial Public Class FrmEmployeeList
         FrmEmployee.Method = "NEW"
         FrmEmployee.EmployeeTreeID = -1
         ' With no selection, group 1 is used. A group gives its own Tag and an employee gives its
-        ' parent's Tag. Any other node uses its grandparent's Tag, which for a header under an
-        ' employee is the group.
+        ' parent's Tag. A log, goal or appraisal entry gives its great-grandparent's Tag. Any other
+        ' node uses its grandparent's Tag, which for a header under an employee is the group.
         If tvEmp.SelectedNode Is Nothing Then
             FrmEmployee.GroupID = 1
         ElseIf tvEmp.SelectedNode.Key = 0 Then
             FrmEmployee.GroupID = tvEmp.SelectedNode.Tag
         ElseIf tvEmp.SelectedNode.Key = 1 Then
             FrmEmployee.GroupID = tvEmp.SelectedNode.Parent.Tag
+        ElseIf tvEmp.SelectedNode.Key = "3" OrElse tvEmp.SelectedNode.Key = "4" OrElse tvEmp.SelectedNode.Key = "5" Then
+            FrmEmployee.GroupID = tvEmp.SelectedNode.Parent.Parent.Parent.Tag
         Else
             FrmEmployee.GroupID = tvEmp.SelectedNode.Parent.Parent.Tag
         End If
