@@ -312,6 +312,7 @@ Partial Public Class FrmEmployeeList
         Dim sAData() As String = Split(CStr(CutToolStripButton.Tag), ";")
         ' Pasting onto the node that was cut is skipped silently, since a node cannot become its
         ' own parent.
+        If tvEmp.SelectedNode Is Nothing Then Exit Sub
         If tvEmp.SelectedNode.Tag = sAData(0) Then Exit Sub
 
         ' Only group nodes (Key "0") can receive a moved item. The root counts as one, which is
