@@ -165,6 +165,8 @@ Partial Public Class FrmEmployeeList
             ' Only the first Continue sets the dragged node. Hovering later changes
             ' SelectedNode, and this check stops that from replacing it.
             If oNodeDrag Is Nothing Then oNodeDrag = tvEmp.SelectedNode
+        ElseIf e.Action = DragAction.Cancel Then
+            oNodeDrag = Nothing
         End If
     End Sub
 
