@@ -586,10 +586,12 @@ Public Class FrmGoalByEmployee3
             Dim FrmSearchEmp As New FrmSearchEmployee
             FrmSearchEmp.isDisplayAll = True
             If FrmSearchEmp.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
+                FrmSearchEmp.Dispose()
                 FrmSearchEmp = Nothing
                 Exit Sub
             End If
             EmpTreeID = FrmSearchEmp.EmployeeTreeID
+            FrmSearchEmp.Dispose()
             FrmSearchEmp = Nothing
         End If
         Call ShowFormGoal(-1, "NEW", EmpTreeID)
@@ -613,6 +615,7 @@ Public Class FrmGoalByEmployee3
         Finally
             RemoveHandler FrmGoal.SaveGoal, AddressOf SaveGoal
         End Try
+        FrmGoal.Dispose()
         FrmGoal = Nothing
     End Sub
 
@@ -770,12 +773,9 @@ Public Class FrmGoalByEmployee3
                     lvList.Items.Remove(lvList.SelectedItems(0))
                     lvList.Invalidate()
                 Else
-                    ' After a tree deletion the view always switches to Subordinate mode, then
-                    ' selects and expands the employee's root row if that employee is listed
-                    ' there.
-                    btnMy.Pushed = False
-                    btnSub.Pushed = True
-                    btnSub_Click(sender, e)
+                    ' After a tree deletion the current view is rebuilt, then it selects and
+                    ' expands the employee's root row if that employee is listed there.
+                    ShowList()
                     For i As Integer = 0 To tv.Nodes.Count - 1
                         Dim pNode As MyNodeEmpName = tv.Nodes(i)
                         If pNode.EmployeeTreeID = nodeEmp.EmployeeTreeID Then
