@@ -274,7 +274,7 @@ Public Class FrmGoalEntry
             Exit Sub
         End If
 
-        Dim frm As New FrmGoalReplicating
+        Using frm As New FrmGoalReplicating
         With frm
             .employeeTreeID = EmployeeTreeID
             .lblEmployee.Text = lblEmployee.Text
@@ -312,6 +312,7 @@ Public Class FrmGoalEntry
             End If
 
         End With
+        End Using
 
     End Sub
 
@@ -323,6 +324,7 @@ Public Class FrmGoalEntry
         Dim frm As New FrmMstLogAndGoalCategory
         frm.sType = "GOAL"
         frm.ShowDialog()
+        frm.Dispose()
         frm = Nothing
 
         cboCategory.DataSource = GlobalVariable.oConfig.TblGoalCategory
@@ -377,7 +379,7 @@ Public Class FrmGoalEntry
     ''' from the search form's name and the employee record's ID.
     ''' </summary>
     Private Sub btnEmp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEmp.Click
-        Dim frm As New FrmSearchEmployee
+        Using frm As New FrmSearchEmployee
         frm.isDisplayAll = True
 
         If frm.ShowDialog = DialogResult.OK Then
@@ -390,6 +392,7 @@ Public Class FrmGoalEntry
 
 
         End If
+        End Using
     End Sub
 
  
