@@ -446,6 +446,8 @@ Public Class FrmGoalRating
             MsgBox("Runtime error in Replicating goal." & vbCrLf & ex.Message, pMsgInfo, MsgBoxTitle)
             Exit Sub
 
+        Finally
+            FrmRep.Dispose()
         End Try
 
         FrmRep = Nothing
@@ -520,8 +522,12 @@ Public Class FrmGoalRating
                 .Item("Description") = txtDescription.Text
                 .Item("Measurement") = txtMeasurement.Text
                 .Item("DueDate") = dtpickDue.Value
-                ' Stores the displayed category text, whereas btnCopyToForm stores SelectedValue.
-                .Item("Category") = cboCategory.Text
+                ' Stores the category code, as btnCopyToForm does.
+                .Item("Category") = cboCategory.SelectedValue
+
+                .Item("Target") = Convert.ToDouble(NumTarget.Text)
+                .Item("Achieve") = Convert.ToDouble(NumAchieve.Text)
+                .Item("Pct") = Convert.ToDouble(NumPct.Text)
             End With
             dRow = Nothing
 
@@ -595,10 +601,12 @@ Public Class FrmGoalRating
     End Sub
 
     Private Sub NumTarget_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumTarget.TextChanged
+        isChangingData = True
         Call CalcPct()
     End Sub
 
     Private Sub NumAchieve_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumAchieve.TextChanged
+        isChangingData = True
         Call CalcPct()
     End Sub
     ''' <summary>
