@@ -21,6 +21,10 @@ Public Class FrmList1
 
         ShowList()
     End Sub
+
+    Private Sub FrmList1_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler My.Application.ChangeFormatDate, AddressOf ShowList
+    End Sub
     ''' <summary>
     ''' Clears and refills the list. A non-administrator gets their own row, then, if a manager, one
     ''' row per subordinate ID. ADMINISTRATOR gets a row for every EmployeeTreeID from
@@ -68,9 +72,9 @@ Public Class FrmList1
             nextReview = GlobalVariable.oEmp.GetNextReviewDate(empID, GlobalVariable.gstrFormatDate)
             item.SubItems.Add(nextReview)
             ' Example: a next review three days ago gives DateDiff -3, so the row shows YES in
-            ' red. A review due today gives 0 and shows NO. Text that TryParse cannot read counts
-            ' as overdue.
-            If DateTime.TryParse(nextReview, dateReview) Then
+            ' red. A review due today gives 0 and shows NO. Text that TryParseExact cannot read
+            ' counts as overdue.
+            If DateTime.TryParseExact(nextReview, GlobalVariable.gstrFormatDate, Globalization.CultureInfo.CurrentCulture, Globalization.DateTimeStyles.None, dateReview) Then
                 nDateOver = DateDiff(DateInterval.Day, DateTime.Today, dateReview)
             Else
                 nDateOver = -1
@@ -105,6 +109,7 @@ Public Class FrmList1
             frm.GroupID = lv.SelectedItems(0).Tag
             frm.ShowDialog(Me)
         End If
+        frm.Dispose()
         frm = Nothing
         ShowList()
     End Sub
