@@ -30,6 +30,10 @@ Public Class FrmListFinalAppraisal
         ShowList()
     End Sub
 
+    Private Sub FrmListFinalAppraisal_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler My.Application.ChangeFormatDate, AddressOf ShowList
+    End Sub
+
     Public Sub ShowList()
         Me.Cursor = Cursors.WaitCursor
         dtStartYear = DateTime.Today.Year - 2
