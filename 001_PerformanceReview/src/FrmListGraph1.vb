@@ -32,6 +32,10 @@ Public Class FrmListGraph1
         isFirstTime = False
         ShowList()
     End Sub
+    Private Sub FrmListGraph1_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler My.Application.ChangeFormatDate, AddressOf ShowList
+        RemoveHandler My.Application.RefreshList, AddressOf ShowList
+    End Sub
     ''' <summary>
     ''' Clears and rebuilds the tree from the database on each call, so any expand state or
     ''' selection is lost.
