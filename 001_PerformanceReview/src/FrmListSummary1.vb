@@ -32,6 +32,11 @@ Public Class FrmListSummary1
         ShowList()
     End Sub
 
+    Private Sub FrmListSummary1_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler My.Application.ChangeFormatDate, AddressOf ShowList
+        RemoveHandler My.Application.RefreshList, AddressOf ShowList
+    End Sub
+
     ''' <summary>
     ''' Rebuilds the tree from scratch: a header node, then one top-level node per visible employee,
     ''' each holding that employee's appraisals. Non-admins see themselves, plus the employees
@@ -183,6 +188,7 @@ Public Class FrmListSummary1
         Catch ex As Exception
             MsgBox(ex.Message, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
         End Try
+        frm.Dispose()
         frm = Nothing
     End Sub
 
