@@ -305,11 +305,14 @@ Public Class FrmLogByEmployee3
       oFrm.LogID = iLogID
       oFrm.ShowDialog(Me)
 
-      RemoveHandler oFrm.SaveLog, AddressOf SaveLog
-
     Catch ex As Exception
 
       MsgBox(ex.Message, pMsgInfo, MsgBoxTitle)
+
+    Finally
+
+      RemoveHandler oFrm.SaveLog, AddressOf SaveLog
+      oFrm.Dispose()
 
     End Try
 
@@ -1120,6 +1123,7 @@ Public Class FrmLogByEmployee3
       frm.isDisplayAll = True
 
       If frm.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
+        frm.Dispose()
         frm = Nothing
         Exit Sub
 
@@ -1127,6 +1131,7 @@ Public Class FrmLogByEmployee3
 
       EmpTreeID = frm.EmployeeTreeID
 
+      frm.Dispose()
       frm = Nothing
 
     End If
@@ -1282,12 +1287,9 @@ Public Class FrmLogByEmployee3
 
       Else
 
-        ' After a tree delete the window switches to Subordinate mode, and the removed entry's
+        ' After a tree delete the current view is rebuilt, and the removed entry's
         ' employee is found again by ID, selected and expanded.
-        btnMy.Pushed = False
-        btnSub.Pushed = True
-
-        btnSub_Click(sender, e)
+        ShowList()
 
         For i As Integer = 0 To tv.Nodes.Count - 1
 
