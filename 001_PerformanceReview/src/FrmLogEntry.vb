@@ -228,6 +228,7 @@ Public Class FrmLogEntry
         ' The whole grid table goes to SaveAttachment, including rows added in this session with
         ' AttachmentID -1; rows removed by Unattach are simply absent from it.
         oEmpLog.SaveAttachment(rec.LogEntryID, dt)
+        Dim sAttachErr As String = oEmpLog.ErrMessage.Trim
 
         isSaved = True
 
@@ -262,7 +263,11 @@ Public Class FrmLogEntry
         ' Closing through the Cancel button leaves the dialog result as Cancel even after a
         ' successful save, so callers should check isSaved or handle the SaveLog event rather than
         ' the result.
-        btnClose.PerformClick()
+        If sAttachErr = "" Then
+            btnClose.PerformClick()
+        Else
+            MsgBox("Fail saving attachment ..!" & vbCrLf & sAttachErr, MsgBoxStyle.Critical, MsgBoxTitle)
+        End If
 
 
     End Sub
@@ -319,8 +324,8 @@ Public Class FrmLogEntry
             oForm.Text = "Edit Attachment Information"
 
             dt = dgAttach.DataSource
-            ' The grid row index is used directly as the index into the bound table's Rows.
-            drw = dt.Rows(dgAttach.SelectedRows(0).Cells(0).RowIndex)
+            ' The selected grid row's bound item gives the row of the bound table.
+            drw = CType(dgAttach.SelectedRows(0).DataBoundItem, DataRowView).Row
 
             oForm.txtTitle.Text = drw("AttachmentTitle")
             ' The original title and path are also kept in the Tag properties, so the info dialog
@@ -374,7 +379,7 @@ Public Class FrmLogEntry
 
             If MsgBox(sMsg, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, MsgBoxTitle) = MsgBoxResult.Yes Then
                 dt = dgAttach.DataSource
-                drw = dt.Rows(dgAttach.CurrentCell.RowIndex)
+                drw = CType(dgAttach.SelectedRows(0).DataBoundItem, DataRowView).Row
                 dt.Rows.Remove(drw)
 
                 lblAttachments.Text = dt.Rows.Count & " Attachment(s)"
@@ -496,6 +501,7 @@ Public Class FrmLogEntry
             ' Only the ID and caption change here; the new employee takes effect when the entry is
             ' saved, since btnSave_Click copies EmployeeTreeID into the record.
             Me.EmployeeTreeID = oForm.EmployeeTreeID
+            Call oEmp.GetEmployeeTreeData(Me.EmployeeTreeID, recEmp)
 
             Me.Text = oForm.FullName & " - " & _
                     Format(dtEvent.Value, gstrFormatDate) & " " & _
