@@ -5,7 +5,7 @@ Public Class FrmPreviewDocReview
 
 
     Private Sub FrmPreviewDocReview_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim strSql As String = "Update ReviewInfo set ReviewInUseByUserID = ''  where ReviewID = " & Me.ReviewID & " and seq = " & Me.Seq
+        Dim strSql As String = "Update ReviewInfo set ReviewInUseByUserID = ''  where ReviewID = " & Me.ReviewID & " and seq = " & Me.Seq & " and ReviewInUseByUserID = '" & GlobalVariable.oUser.UserID.Replace("'", "''") & "'"
         GlobalVariable.oDoc.DataBase.ExecuteNonQuery(strSql)
     End Sub
    
@@ -91,10 +91,17 @@ Public Class FrmPreviewDocReview
                         FinalDocButton.Enabled = False
                         SaveToolStripButton.Enabled = False
                         PrintToolStripButton.Enabled = False
+                        SaveToolStripMenuItem.Enabled = False
+                        FinalDocumentToolStripMenuItem.Enabled = False
+                        ExportAsToolStripMenuItem.Enabled = False
+                        PrintToolStripMenuItem.Enabled = False
                     End If
                 End If
             End With
 
+        Else
+            MsgBox("Fail to load document." & vbCrLf & GlobalVariable.oDoc.DataBase.ErrMessage, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
+            Me.Close()
         End If
     End Sub
     Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
@@ -159,7 +166,7 @@ Public Class FrmPreviewDocReview
         
         Dim strRtf As String = Tern1.Data
         Dim strSql As String
-        strSql = "Update ReviewInfo set isFinal=TRUE, Completed=TRUE, status=2, CompletedDate = #" & Format(Today, "yyyy-MM-dd") & "#  where ReviewID = " & Me.ReviewID & " and seq = " & Me.Seq
+        strSql = "Update ReviewInfo set ReviewDocument='" & strRtf.Replace("'", "''") & "', isFinal=TRUE, Completed=TRUE, status=2, CompletedDate = #" & Format(Today, "yyyy-MM-dd") & "#  where ReviewID = " & Me.ReviewID & " and seq = " & Me.Seq
         GlobalVariable.oDoc.DataBase.ExecuteNonQuery(strSql)
         If GlobalVariable.oDoc.DataBase.ErrMessage.Trim <> "" Then
             MsgBox("Fail to update document." & vbCrLf & GlobalVariable.oDoc.DataBase.ErrMessage, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
