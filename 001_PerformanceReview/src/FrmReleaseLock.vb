@@ -19,8 +19,7 @@ Public Class FrmReleaseLock
     Private Sub DisplayListLockTransaction()
 
         Dim oTable As New DataTable
-        ' On failure the old rows stay shown and Unlock is disabled, and no code here enables it
-        ' again.
+        ' On failure the old rows stay shown and Unlock is disabled until a later load succeeds.
         If Not oDoc.ListLockedTransaction(lblUserName.Tag, oTable) Then
             MsgBox("Fail to search transaction." & vbNewLine & oDoc.ErrMsg, pMsgInfo, MsgBoxTitle)
             btnUnlock.Enabled = False
@@ -29,6 +28,7 @@ Public Class FrmReleaseLock
         End If
 
         dgv.DataSource = oTable
+        btnUnlock.Enabled = True
 
     End Sub
 
