@@ -245,6 +245,7 @@ Partial Public Class FrmReviewDesigner
         Dim frm As New FrmCategoryReviewForm
         frm.oDesigner = oDesigner
         frm.ShowDialog(Me)
+        frm.Dispose()
         frm = Nothing
     End Sub
 
@@ -401,7 +402,8 @@ Partial Public Class FrmReviewDesigner
                     ' In number mode, a single weight should lie between 1 and 999.
                     If m < 1 Or m > 999 Then
                         MsgBox("Value must be between 1 and 999 ...!", MsgBoxStyle.Critical, GlobalVariable.MsgBoxTitle)
-                        dgCompetencyWeights.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = m
+                        dgCompetencyWeights.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = dgCompetencyWeights.Tag
+                        Exit Sub
                     End If
                     ' Every row, the edited one included, is summed here. Any "%" is removed so
                     ' the grid and the label show plain numbers in number mode.
