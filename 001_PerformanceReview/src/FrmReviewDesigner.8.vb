@@ -4,7 +4,7 @@ Partial Public Class FrmReviewDesigner
     Inherits Crownwood.DotNetMagic.Forms.DotNetMagicForm
 
 #Region "Variable"
-
+    Private oCompetencyMarkFont As Font
 #End Region
 
 #Region "Function"
@@ -150,7 +150,8 @@ Partial Public Class FrmReviewDesigner
     ''' which the grid then uses to draw that cell.
     ''' </summary>
     Private Sub SetFormatCell(ByRef e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
-        e.CellStyle.Font = New Font(e.CellStyle.Font, FontStyle.Bold Or FontStyle.Italic)
+        If oCompetencyMarkFont Is Nothing Then oCompetencyMarkFont = New Font(e.CellStyle.Font, FontStyle.Bold Or FontStyle.Italic)
+        e.CellStyle.Font = oCompetencyMarkFont
         e.CellStyle.ForeColor = Color.Purple
     End Sub
 
