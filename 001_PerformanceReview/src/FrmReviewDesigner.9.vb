@@ -301,20 +301,28 @@ Partial Public Class FrmReviewDesigner
     ''' Sets To5 from From4 and refreshes To4 from From3.
     ''' </summary>
     Private Sub txtFrom4_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFrom4.LostFocus
-        tdec = CDec(Math.Round(Convert.ToDouble(txtFrom4.Text), 2))
-        txtTo5.Text = CDbl(tdec) - 0.01
-        tdec = CDec(Math.Round(Convert.ToDouble(txtFrom3.Text), 2))
-        txtTo4.Text = CDbl(tdec) - 0.01
+        Try
+            tdec = CDec(Math.Round(Convert.ToDouble(txtFrom4.Text), 2))
+            txtTo5.Text = CDbl(tdec) - 0.01
+            tdec = CDec(Math.Round(Convert.ToDouble(txtFrom3.Text), 2))
+            txtTo4.Text = CDbl(tdec) - 0.01
+        Catch ex As Exception
+            MsgBox("Runtime error in txtfrom4_lostfocus." & vbCrLf & ex.Message, pMsgInfo)
+        End Try
     End Sub
 
     ''' <summary>
     ''' From5 is the last lower bound, so it drives To6 and also refreshes To5 from From4.
     ''' </summary>
     Private Sub txtFrom5_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFrom5.LostFocus
-        tdec = CDec(Math.Round(Convert.ToDouble(txtFrom5.Text), 2))
-        txtTo6.Text = CDbl(tdec) - 0.01
-        tdec = CDec(Math.Round(Convert.ToDouble(txtFrom4.Text), 2))
-        txtTo5.Text = CDbl(tdec) - 0.01
+        Try
+            tdec = CDec(Math.Round(Convert.ToDouble(txtFrom5.Text), 2))
+            txtTo6.Text = CDbl(tdec) - 0.01
+            tdec = CDec(Math.Round(Convert.ToDouble(txtFrom4.Text), 2))
+            txtTo5.Text = CDbl(tdec) - 0.01
+        Catch ex As Exception
+            MsgBox("Runtime error in txtfrom5_lostfocus." & vbCrLf & ex.Message, pMsgInfo)
+        End Try
     End Sub
 
 End Class
