@@ -168,7 +168,7 @@ Public Class FrmReviewResult
             If dr1.Item("Category") = 1 Then
                 If (Not GlobalVariable.isShowPeerName And dr1.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID) Or (Me.isForCurrentUser And dr1.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID) Then
                     Av_Count += 1
-                    dr1.Item("ReviewerName") = "PEER - " & Av_Count
+                    dr.Item("ReviewerName") = "PEER - " & Av_Count
                 Else
                     dr.Item("ReviewerName") = dr1.Item("ReviewerName")
                 End If
@@ -176,6 +176,7 @@ Public Class FrmReviewResult
                 dr.Item("ReviewerName") = dr1.Item("ReviewerName")
             End If
 
+            If IsDBNull(dr1.Item("elementID")) Then Continue For
             dr.Item("elementID") = dr1.Item("elementID")
             dr.Item("Result") = dr1.Item("Result")
             ' sSQL is reused to carry the element name from the lookup into the Competency column;
@@ -360,7 +361,7 @@ Public Class FrmReviewResult
                 If drEl.Item("Category") = 1 Then
                     If (Not GlobalVariable.isShowPeerName And drEl.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID) Or (Me.isForCurrentUser And drEl.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID) Then
                         I_Av_peer += 1
-                        drEl.Item("ReviewerName") = "PEER - " & I_Av_peer
+                        dri.Item("ReviewerName") = "PEER - " & I_Av_peer
                     Else
                         dri.Item("ReviewerName") = drEl.Item("ReviewerName")
                     End If
@@ -769,7 +770,7 @@ Public Class FrmReviewResult
                 .Filter = "XLS Files (*.XLS)|*.XLS|All Files (*.*)|*.*"
                 .AddExtension = True
                 .CheckPathExists = True
-                .DefaultExt = "RTF"
+                .DefaultExt = "XLS"
                 .FilterIndex = 0
                 .Title = "Export Performance Review"
                 If .ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
