@@ -145,7 +145,7 @@ Public Class FrmReviewResultGraph
 
         '---Populate Table Combobox---
         '-----------------------------
-        dt = oDoc.DataBase.GetDataTable("select reviewerID, reviewerName, category from reviewInfo where (GroupReviewID = " & groupReviewID & ") order by ReviewID, seq")
+        dt = oDoc.DataBase.GetDataTable("select reviewerID, reviewerName, category, ReviewID from reviewInfo where (GroupReviewID = " & groupReviewID & ") order by ReviewID, seq")
 
         ' The peer counter follows query row order and starts again at zero for each table built
         ' below.
@@ -210,6 +210,8 @@ Public Class FrmReviewResultGraph
 
         iPeer = 0
         For Each r As DataRow In dtTemp.Rows
+            ' A review with no element ratings comes back from the left join with a null element.
+            If IsDBNull(r("elementID")) Then Continue For
 
             dr2 = dtCompetency.NewRow
             dr2("ReviewID") = r("ReviewID")
@@ -276,6 +278,8 @@ Public Class FrmReviewResultGraph
 
         iPeer = 0
         For Each r As DataRow In dtTemp.Rows
+            ' A review with no element ratings comes back from the left join with a null element.
+            If IsDBNull(r("elementID")) Then Continue For
 
             dr2 = dtFactor.NewRow
             dr2("ReviewID") = r("ReviewID")
@@ -304,6 +308,7 @@ Public Class FrmReviewResultGraph
 
             If r("elementID") <> iElementID Then
                 iElementID = CInt(r("elementID"))
+                iFactorID = -1
                 If Not oConfig.GetElementName(CInt(r("elementID")), "STD", 2, sElement) Then sElement = " ** ERROR ** "
             End If
             dr2("elementID") = iElementID
@@ -338,7 +343,7 @@ Public Class FrmReviewResultGraph
         '---Summary
         sSQL = "select ReviewID, Seq, ReviewerID, ReviewerName, category, SummarySectionOverallRating, SummarySectionOverallRatingText, " & _
                   "ElementsSectionOverallRating, ElementsSectionOverallRatingText, GoalsSectionOverallRating, GoalsSectionOverallRatingText  " & _
-               "from ReviewInfo where GroupReviewID = " & groupReviewID
+               "from ReviewInfo where GroupReviewID = " & groupReviewID & " order by ReviewID, seq"
         Dim dr3 As DataRow
         dtSumReview.Rows.Clear()
         dtTemp = oDoc.DataBase.GetDataTable(sSQL)
@@ -577,7 +582,7 @@ Public Class FrmReviewResultGraph
                 Dim drSel() As DataRow
                 ' Looks up this reviewer's rating of this competency. If several rows match, only
                 ' the first one is used.
-                drSel = dtCompetency.Select("ReviewerID=" & dt.Rows(iRowSel)("reviewerID") & " and elementID=" & dtEl.Rows(iCount)("elementID"))
+                drSel = dtCompetency.Select("ReviewerID=" & dt.Rows(iRowSel)("reviewerID") & " and ReviewID=" & dt.Rows(iRowSel)("ReviewID") & " and elementID=" & dtEl.Rows(iCount)("elementID"))
                 If drSel.Length > 0 Then
 
                     ' Column 2 plus the reviewer index is the REVIEWER column added for this
@@ -613,8 +618,9 @@ Public Class FrmReviewResultGraph
             Next
 
             ' The average is rounded to three decimal places. When nothing was counted, 0/0
-            ' produces NaN.
+            ' produces NaN, which is replaced by 0.
             average = Math.Round(totalResult / cntResult, 3)
+            If Double.IsNaN(average) Then average = 0
 
             ' The table stores 0 in place of NaN.
             dr("Average") = IIf(Double.IsNaN(average), 0, Math.Round(average, 4, MidpointRounding.AwayFromZero))
@@ -692,6 +698,8 @@ Public Class FrmReviewResultGraph
         If cboReviewer1.Text = "System.Data.DataRowView" Then Exit Sub 'list not bound yet
         If cboReviewer1.Text.Trim = "" Then
             dA = dtCompetency.Select("", "SeqScr")
+        ElseIf cboReviewer1.SelectedIndex < 0 Then
+            Exit Sub
         Else
             ' The combo index is also used as a row index into dtSumReview, so both must list the
             ' reviews in the same order. Matching on the review ID restricts a reviewer with
@@ -831,14 +839,14 @@ Public Class FrmReviewResultGraph
     Private Sub cboReviewer1_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboReviewer1.SelectedValueChanged
         ' The selected value is an Int32 only once the value member is in effect. Earlier events
         ' carry the row object and are ignored.
-        If cboReviewer1.SelectedValue.GetType.ToString = "System.Int32" Then
+        If cboReviewer1.SelectedValue IsNot Nothing AndAlso cboReviewer1.SelectedValue.GetType.ToString = "System.Int32" Then
             DisplayResultCompetency()
         End If
     End Sub
 
     Private Sub cboReviewer1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboReviewer1.TextChanged
         ' Typing in the combo also redraws the chart, under the same guard as a selection change.
-        If cboReviewer1.SelectedValue.GetType.ToString = "System.Int32" Then
+        If cboReviewer1.SelectedValue IsNot Nothing AndAlso cboReviewer1.SelectedValue.GetType.ToString = "System.Int32" Then
             DisplayResultCompetency()
         End If
     End Sub
@@ -988,7 +996,7 @@ Public Class FrmReviewResultGraph
         With dtF.Columns
             .Add(New DataColumn("FactorID", System.Type.GetType("System.Int32")))
             .Add(New DataColumn("FactorName", System.Type.GetType("System.String")))
-            .Add(New DataColumn("Result", System.Type.GetType("System.Int32")))
+            .Add(New DataColumn("Result", System.Type.GetType("System.Double")))
         End With
 
         Dim iReviewerID As Long = -1
@@ -1000,7 +1008,7 @@ Public Class FrmReviewResultGraph
         If cboReviewer2.Text.Trim = "" Then
             iReviewerID = -1
         Else
-            If cboReviewer2.SelectedValue.ToString = "System.Data.DataRowView" Then Exit Sub 'list not bound yet
+            If cboReviewer2.SelectedValue Is Nothing OrElse cboReviewer2.SelectedValue.ToString = "System.Data.DataRowView" Then Exit Sub 'list not bound yet
             iReviewerID = CLng(cboReviewer2.SelectedValue)
         End If
 
@@ -1037,9 +1045,8 @@ Public Class FrmReviewResultGraph
         dr("FactorName") = dA(0)("FactorName")
         dr("Result") = dA(0)("Result")
         Dim iCountFactor As Integer = 1
-        ' Consecutive rows with the same factor are summed and averaged. Because the Result column
-        ' is Int32, the stored average becomes a whole number. Example: 3 and 4 averaged give 3.5,
-        ' which is stored as a whole number.
+        ' Consecutive rows with the same factor are summed and averaged. The Result column is
+        ' Double, so the stored average keeps its fraction. Example: 3 and 4 averaged give 3.5.
         For iCount As Integer = 1 To dA.Length - 1
             If dA(iCount)("FactorID") <> dr("FactorID") Then
                 'create new row
@@ -1206,10 +1213,9 @@ Public Class FrmReviewResultGraph
         ' competency.
         If result.Series.Name = Chart1.Series(0).Name Then
             cboReviewer2.SelectedIndex = cboReviewer1.SelectedIndex
-            ' The point index is matched against SeqScr, which lines up when the bars follow
-            ' template order. When nothing matches, the element of the first competency row is
-            ' used.
-            drs = dtCompetency.Select("SeqScr = " & result.PointIndex)
+            ' The point index is the row of the drawn competency table shown in DataGridView1.
+            ' When nothing matches, the element of the first competency row is used.
+            drs = dtCompetency.Select("ElementID = " & CType(DataGridView1.DataSource, DataTable).Rows(result.PointIndex)("ElementID"))
             If drs.Length = 0 Then
                 cboCompetency.SelectedValue = dtCompetency.Rows(0)("ElementID")
             Else
@@ -1284,7 +1290,7 @@ Public Class FrmReviewResultGraph
             .Filter = "XLS Files (*.XLS)|*.XLS|All Files (*.*)|*.*"
             .AddExtension = True
             .CheckPathExists = True
-            .DefaultExt = "RTF"
+            .DefaultExt = "XLS"
             .FilterIndex = 0
             .Title = "Export Performance Review"
 
