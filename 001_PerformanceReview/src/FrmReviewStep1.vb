@@ -105,9 +105,12 @@ Public Class FrmReviewStep1
 
                     dtReviewer.Rows.Add(dr)
                 Else
-                    ' The result is not checked; only rET.EmployeeTreeId is needed for the
+                    ' Only rET.EmployeeTreeId is needed for the
                     ' reviewer query below.
-                    oEmp.GetEmployeeTreeData(SelectedEmployee, rET)
+                    If Not oEmp.GetEmployeeTreeData(SelectedEmployee, rET) Then
+                        MsgBox(oEmp.ErrMessage, MsgBoxStyle.OkOnly + pMsgInfo, MsgBoxTitle)
+                        btnOK.Enabled = False : Exit Sub
+                    End If
                 End If
 
                 'find reviewder other
