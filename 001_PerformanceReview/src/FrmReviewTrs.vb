@@ -118,13 +118,14 @@ Public Class FrmReviewTrs
 
     ''' <summary>
     ''' Handler for the entry form's CloseReview event. A hidden document or an unsaved review just
-    ''' closes the window and leaves isUnlockTrs as it is. A user who is not the review's reviewer
+    ''' closes the window and sets isUnlockTrs, so a stored review is unlocked. A user who is not the review's reviewer
     ''' closes the window and unlocks the review. The reviewer instead stays, with the document
     ''' toolbar shown through SetBtnDocument.
     ''' </summary>
     Private Sub CloseReview()
         If Not Tern1.Visible Or ReviewID = -1 Then
             isInReviewScreen = False
+            isUnlockTrs = True
             Me.Close()
         ElseIf oUser.empTreeID <> CDbl(oDoc.ReviewerID) Then
             isInReviewScreen = False
@@ -1164,7 +1165,7 @@ Public Class FrmReviewTrs
                                  GlobalVariable.oConfig.Configuration.LogoPath, GlobalVariable.oConfig.Configuration.LogoAlignment)
 
         frmEntry.btnForm_Click(Nothing, Nothing)
-        oDoc.SetSectionList()
+        If Not oDoc.SetSectionList() Then MsgBox("Fail to lay out the sections." & vbCrLf & oDoc.ErrMsg, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
 
         ' Rebinds this form's Tern1 field to the editor oDoc holds, so TerPosPage, the saves and
         ' the export act on the same control oDoc wrote to.
@@ -1181,7 +1182,7 @@ Public Class FrmReviewTrs
     ''' <summary>
     ''' Handler for the entry form's SaveReview event. With isAuto True it saves with only a status
     ''' message. With False it asks for confirmation when CalculateOverAllRating returns False, and
-    ''' afterwards closes a window. All entry values, grid tables and the document text are copied
+    ''' after a successful save closes a window. All entry values, grid tables and the document text are copied
     ''' into oDoc, then stored by SaveAssessment in ASSESS mode or by SaveReviewDoc otherwise.
     ''' </summary>
     Public Sub SaveReviewDocument(ByVal isAuto As Boolean)
@@ -1312,9 +1313,9 @@ Public Class FrmReviewTrs
             End If
         End If
 
-        ' Manual saves end the editing session. With the document hidden, this window closes too
+        ' Successful manual saves end the editing session. With the document hidden, this window closes too
         ' and releases the lock; otherwise only the entry form closes and the document stays open.
-        If Not isAuto Then
+        If Not isAuto And isSaved Then
             My.Application.RaiseEvent_DisplayMessage("")
             If Not Me.Tern1.Visible Then
                 isInReviewScreen = False
@@ -1355,9 +1356,12 @@ Public Class FrmReviewTrs
 
         Dim sTistr As String = _Tern1.data
 
+        If Not oDoc.SaveDocument(isFinal, sTistr) Then
+            MsgBox("Fail to save review document." & vbCrLf & oDoc.ErrMsg, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
+            Exit Sub
+        End If
         isInReviewScreen = False
         isUnlockTrs = True
-        oDoc.SaveDocument(isFinal, sTistr)
         Me.Close()
     End Sub
 
