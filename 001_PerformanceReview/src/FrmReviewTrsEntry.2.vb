@@ -184,6 +184,7 @@ Partial Public Class FrmReviewTrsEntry
             CalculateOverAllRating()
         End If
 
+        f.Dispose()
         f = Nothing
 
     End Sub
