@@ -89,7 +89,7 @@ Partial Public Class FrmReviewTrsEntry
         frm.dgv.Columns(0).HeaderText = "Competency"
         ' Adding Count blank rows at once makes dialog row i line up with competency row i in the
         ' loops below.
-        frm.dgv.Rows.Add(dgCompetency.Rows.Count)
+        If dgCompetency.Rows.Count > 0 Then frm.dgv.Rows.Add(dgCompetency.Rows.Count)
 
         For i As Integer = 0 To dgCompetency.Rows.Count - 1
             frm.dgv.Rows(i).Cells(0).Value = dgCompetency.Rows(i).Cells(1).Value
@@ -117,10 +117,13 @@ Partial Public Class FrmReviewTrsEntry
     ''' </summary>
     Private Sub btnRateCompetency_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRateCompetency.Click
         Dim AlreadyClosed As Boolean = False
+        If dgCompetency.SelectedRows.Count < 1 Then
+            Exit Sub
+        End If
         Dim frm As New FrmCompetencyRating
         frm.oForm = GlobalVariable.oForm
         frm.dgv = dgCompetency
-        ' SelectedRows(0) requires a selected row; with none it throws before the dialog opens.
+        ' SelectedRows(0) requires a selected row, which is checked at the top.
         frm.IRecNo = dgCompetency.SelectedRows(0).Index
         frm.FirstName = lblFirstName.Text
         frm.Gender = rec.Gender
@@ -180,6 +183,7 @@ Partial Public Class FrmReviewTrsEntry
         End If
 
         RemoveHandler frm.ProcessOtherRecord, AddressOf DisplayOtherResult
+        frm.Dispose()
         frm = Nothing
 
         ' The chart is built only when the form contains section 30. An empty path means there
@@ -274,7 +278,7 @@ Partial Public Class FrmReviewTrsEntry
                     .Dock = DockStyle.Fill
                     ' This method runs again each time ProcessOtherRecord fires, so the previously
                     ' embedded view is removed and only one is shown.
-                    If frm.PnlOther.Controls.Count > 0 Then frm.PnlOther.Controls.RemoveAt(0)
+                    If frm.PnlOther.Controls.Count > 0 Then frm.PnlOther.Controls(0).Dispose()
                     My.Application.DoEvents()
                     frm.PnlOther.Controls.Add(frmDisplay)
                     frm.PnlOther.Refresh()
@@ -338,6 +342,7 @@ Partial Public Class FrmReviewTrsEntry
             XbookView.ActiveWorkbookWindowInfo.DisplayWorkbookTabs = False
             XbookView.ReleaseLock()
             XbookView.Dock = DockStyle.Fill
+            If frm.PnlOther.Controls.Count > 0 Then frm.PnlOther.Controls(0).Dispose()
             frm.PnlOther.Controls.Add(XbookView)
 
         End If
@@ -355,7 +360,7 @@ Partial Public Class FrmReviewTrsEntry
         Try
             If dtcompetency.Rows.Count = 0 Then Return ""
 
-            Dim chart1 As New Dundas.Charting.WinControl.Chart
+            Using chart1 As New Dundas.Charting.WinControl.Chart
             With chart1
                 ' Enlarges the chart to 1.5 times its default width and 1.25 times its default
                 ' height.
@@ -455,6 +460,7 @@ Partial Public Class FrmReviewTrsEntry
                 chart1.SaveAsImage(GraphVal, ChartImageFormat.Jpeg)
 
             End With
+            End Using
 
         Catch ex As Exception
 
