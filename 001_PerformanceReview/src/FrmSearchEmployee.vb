@@ -4,7 +4,8 @@ Imports CompPerformanceReview
 ''' Lets the caller pick an employee either from a tree of groups and staff or from a grid filtered
 ''' by group, department or division, chosen by the mode given to the constructor. Load fills the
 ''' controls for that mode, and later clicks write the choice into the public fields. OK and Next
-''' both take the employee from the tree, look up the job title and close with DialogResult OK.
+''' both take the employee from the grid in grid mode or from the tree otherwise, look up the job
+''' title and close with DialogResult OK.
 ''' Cancel clears the identifier and name.
 ''' </summary>
 Public Class FrmSearchEmployee
@@ -226,17 +227,22 @@ Public Class FrmSearchEmployee
     End Sub
 
     ''' <summary>
-    ''' Both buttons read only the tree selection, whichever one raised the event. A group node, the
-    ''' root or no selection leaves the dialog open without any message.
+    ''' Both buttons read the grid selection in grid mode and the tree selection otherwise, whichever
+    ''' one raised the event. A group node, the root or no selection leaves the dialog open without
+    ''' any message.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click, btnOK2.Click
-        If tv.SelectedNode Is Nothing Then Return
-        If tv.SelectedNode.Tag <> "EMPLOYEE" Then
-            Return
+        If iType = 0 Then
+            If EmployeeTreeID = -1 Then Return
+        Else
+            If tv.SelectedNode Is Nothing Then Return
+            If tv.SelectedNode.Tag <> "EMPLOYEE" Then
+                Return
 
+            End If
+            EmployeeTreeID = tv.SelectedNode.Key
+            FullName = tv.SelectedNode.Text
         End If
-        EmployeeTreeID = tv.SelectedNode.Key
-        FullName = tv.SelectedNode.Text
         Dim rodEmp As CompPerformanceReview.Employee.RecEmpAdd
         ' If the lookup fails, JobTitle keeps its earlier value.
         If GlobalVariable.oEmp.GetEmployeeAdditionalRec(EmployeeTreeID, rodEmp) Then
