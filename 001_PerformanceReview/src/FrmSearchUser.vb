@@ -45,6 +45,7 @@ Public Class FrmSearchUser
             sEmployeeTreeID = sEmployeeTreeID & IIf(sEmployeeTreeID.Trim = "", "", ", ") & "'" & row("EmployeeTreeID").ToString.Trim & "'"
         Next
 
+        dtList.Rows.Clear()
         If sEmployeeTreeID.Trim = "" Then
             MsgBox("No employee with this name. Please try again.", GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
             Exit Sub
