@@ -14,7 +14,7 @@ Public Class FrmSetFirstAdmin
     ''' chosen. Cancelling the picker leaves any path already in txtLogoPath as it is.
     ''' </summary>
     Private Sub btnSearchLogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearchLogo.Click
-        Dim dlgOpen As New OpenFileDialog
+        Using dlgOpen As New OpenFileDialog
         With dlgOpen
             .Title = "Logo Path"
             .CheckFileExists = True
@@ -22,6 +22,7 @@ Public Class FrmSetFirstAdmin
                 txtLogoPath.Text = .FileName.Trim
             End If
         End With
+        End Using
     End Sub
 
     ''' <summary>
@@ -188,14 +189,19 @@ Public Class FrmSetFirstAdmin
         Dim sSQL As String
         sSQL = "insert into iniConfig ([GROUP], [CODE], [DESC], [DEFAULT], [REMARK]) " & _
                   "values ('ADMINID', 1, '" & txtUserID.Text.Trim.Replace("'", "''") & "', FALSE, 'ADMINSTRATOR user ID' )"
-        GlobalVariable.oConfig.Database.ExecuteNonQuery(sSQL)
+        If Not GlobalVariable.oConfig.Database.ExecuteNonQuery(sSQL) Then
+            MsgBox("Fail to save admin ID.", GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
+            Exit Sub
+        End If
         sSQL = ""
 
         'make employee as line manager
         sSQL = "insert into [Reviewer] (EmployeeTreeID, Seq, ReviewerID, Category) values (3, 1, " & EmpID & ", 2)"
         ' EmpID is numeric and is concatenated without quotes. The new employee becomes ReviewerID
         ' in this Reviewer row.
-        GlobalVariable.oEmp.dbEmpDetail.ExecuteNonQuery(sSQL)
+        If Not GlobalVariable.oEmp.dbEmpDetail.ExecuteNonQuery(sSQL) Then
+            MsgBox("Fail to set employee as line manager." & vbCrLf & GlobalVariable.oEmp.dbEmpDetail.ErrMessage, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
+        End If
 
         Me.DialogResult = DialogResult.OK
         Me.Close()
