@@ -78,6 +78,7 @@ Public Class FrmSummaryExample
 
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If dgList.SelectedRows.Count = 0 Then Exit Sub
         Dim lfrm As New FrmEditSumExampleText
         lfrm.txtSum.Text = dgList.SelectedRows(0).Cells(1).Value
         lfrm.ShowDialog(Me)
@@ -87,6 +88,7 @@ Public Class FrmSummaryExample
             Me.SelectedSummary = lfrm.txtSum.Text.Trim
             CopyTextToForm()
         End If
+        lfrm.Dispose()
 
 
     End Sub
@@ -96,6 +98,7 @@ Public Class FrmSummaryExample
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If dgList.SelectedRows.Count = 0 Then Exit Sub
         SelectedSummary = dgList.SelectedRows(0).Cells(1).Value
         CopyTextToForm()
         ' A direct copy closes the dialog even when the user declines the insert in
