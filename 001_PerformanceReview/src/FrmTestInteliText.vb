@@ -155,6 +155,8 @@ Public Class FrmTestInteliText
             Me.ResumeLayout()
 
         Catch ex As Exception
+            Me.ResumeLayout()
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -253,7 +255,7 @@ Public Class FrmTestInteliText
 
                 newTxtLevel1 &= IIf(newTxtLevel1.Trim.Length > 0, " ", "") & dr("Text1")
 
-                If chkOneLevel Then newTxtLevel1 = newTxtLevel1.Substring(0, 1).ToUpper() & newTxtLevel1.Substring(1)
+                If chkOneLevel AndAlso newTxtLevel1.Length > 0 Then newTxtLevel1 = newTxtLevel1.Substring(0, 1).ToUpper() & newTxtLevel1.Substring(1)
 
                 ' Left side text - optional
                 If IsDBNull(dr("Spen1")) Then dr("Spen1") = "N"
@@ -331,8 +333,8 @@ Public Class FrmTestInteliText
 
             If irec = drTempTxt("code") Then
                 strSelectedText = newTxtLevel1
-                ' The start is the narrative length before the separating space is added.
-                SelelctStart = str.Length
+                ' The start is the narrative length plus the separating space, when one is added.
+                SelelctStart = str.Length + If(str.Trim.Length > 1, 1, 0)
                 SelelctLen = newTxtLevel1.Length
             End If
 
@@ -341,7 +343,7 @@ Public Class FrmTestInteliText
             str &= IIf(str.Trim.Length > 1, " ", "") & newTxtLevel1
 
             ' Reset after two named subjects, so the name comes back on the next sentence.
-            If (cntstatus = 3) Then cntstatus = 1
+            If (cntstatus >= 3) Then cntstatus = 1
 
             prevRate = rate
 
