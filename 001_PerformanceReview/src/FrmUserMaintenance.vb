@@ -106,7 +106,7 @@ Public Class FrmUserMaintenance
         Next
 
         Me.dgv.DataSource = dtList
-        Me.dgv.Columns(1).Width = Me.dgv.Width - Me.dgv.Columns(0).Width - 5
+        Me.dgv.Columns(2).Width = Me.dgv.Width - Me.dgv.Columns(0).Width - Me.dgv.Columns(1).Width - Me.dgv.Columns(3).Width - 5
 
     End Sub
 
@@ -116,6 +116,8 @@ Public Class FrmUserMaintenance
         Me.txtEmpID.Text = ""
         Me.txtEmpID.Tag = -1
         Me.txtEmpName.Text = ""
+        Me.cbActive.Checked = True
+        Me.cbAdmin.Checked = False
 
         GlobalFunctions.ShowTab(Me.TabControl1, 1)
     End Sub
@@ -132,7 +134,8 @@ Public Class FrmUserMaintenance
         Me.txtPassword.Text = dt.Rows(0).Item("UserPWD")
 
         Me.txtEmpID.Tag = dt.Rows(0).Item("employeeTreeID")
-        GlobalVariable.oEmp.GetEmployeeTreeData(Me.txtEmpID.Tag, rec)
+        If Not GlobalVariable.oEmp.GetEmployeeTreeData(Me.txtEmpID.Tag, rec) Then _
+            MsgBox("Fail searching data employee." & vbCrLf & GlobalVariable.oEmp.ErrMessage) : Exit Sub
         Me.txtEmpID.Text = rec.EmployeeID
         Me.txtEmpName.Text = rec.LastName.Trim & ", " & rec.FirstName
         Me.cbActive.Checked = dt.Rows(0).Item("Active")
@@ -188,6 +191,7 @@ Public Class FrmUserMaintenance
             Me.txtEmpName.Text = dlg.FullName
         End If
 
+        dlg.Dispose()
         dlg = Nothing
     End Sub
 
@@ -213,7 +217,7 @@ Public Class FrmUserMaintenance
         If MsgBox("Delete " & Me.dgv.CurrentRow.Cells(2).Value & " ?", GlobalVariable.pMsgYesNo, GlobalVariable.MsgBoxTitle) = MsgBoxResult.Yes Then
 
             If Not GlobalVariable.oUser.DeleteUser(Me.dgv.CurrentRow.Cells(0).Value) Then _
-                MsgBox("Fail to delete user." & vbCrLf & GlobalVariable.oUser.errMsg)
+                MsgBox("Fail to delete user." & vbCrLf & GlobalVariable.oUser.errMsg) : Exit Sub
 
             Me.btnClose.PerformClick()
         End If
