@@ -52,6 +52,8 @@ Module GlobalFunctions
             ' its message text and treated as invalid.
             MsgBox(ex.Message, pMsgInfo, MsgBoxTitle)
             Return False
+        Finally
+            If img IsNot Nothing Then CType(img, IDisposable).Dispose()
         End Try
         Return True
     End Function
@@ -136,7 +138,7 @@ Module GlobalFunctions
 
 
         Dim rEmp As New Employee.RecEmpTree
-        oEmp.GetEmployeeTreeData(EmpTreeID, rEmp)
+        If Not oEmp.GetEmployeeTreeData(EmpTreeID, rEmp) Then MsgBox(oEmp.ErrMessage, pMsgInfo, MsgBoxTitle) : Return False
 
         Dim obj As New FrmReviewStep1
         obj.SelectedEmployee = EmpTreeID
@@ -174,7 +176,7 @@ Module GlobalFunctions
     ''' <summary>
     ''' Collects the EmployeeTreeIDs in group GroupID, excluding empId, then recurses into every
     ''' subgroup returned by GetGroupList and appends their results, so the list covers the whole
-    ''' group subtree. Duplicates are kept, and any exception silently stops the walk and returns
+    ''' group subtree. Duplicates are kept, and any exception is shown, stops the walk and returns
     ''' what was gathered so far.
     ''' </summary>
     Function GetListEmployee(ByVal empId As Integer, ByVal GroupID As Integer) As ArrayList
@@ -182,7 +184,7 @@ Module GlobalFunctions
         Dim dt As New DataTable
 
         Try
-            oEmp.GetEmployeeList(GroupID, dt, 1)
+            If Not oEmp.GetEmployeeList(GroupID, dt, 1) Then Err.Raise(400, , oEmp.ErrMessage)
             For Each dRow As DataRow In dt.Rows
                 If dRow.Item("employeeTreeID") <> empid Then
                     oRet.Add(dRow.Item("EmployeeTreeID"))
@@ -200,8 +202,11 @@ Module GlobalFunctions
                         oRet.Add(oTemp(I))
                     Next
                 Next
+            Else
+                Err.Raise(400, , oEmp.ErrMessage)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, pMsgInfo, MsgBoxTitle)
         End Try
         
         Return oRet
@@ -225,6 +230,8 @@ Module GlobalFunctions
                 For Each drX As DataRow In dt.Rows
                     temp.Add(drX("EmployeeTreeID"))
                 Next
+            Else
+                MsgBox(oEmp.ErrMessage, pMsgInfo, MsgBoxTitle)
             End If
 
             If oConfig.GetManageUnit(empID, dt) Then
@@ -234,6 +241,8 @@ Module GlobalFunctions
                         temp.Add(arr(i))
                     Next
                 Next
+            Else
+                MsgBox(oConfig.ErrMessage, pMsgInfo, MsgBoxTitle)
             End If
 
             ' Sorting brings equal IDs together, so comparing each one with the previous kept
@@ -401,11 +410,17 @@ Module GlobalFunctions
 
         Dim fi As System.IO.FileInfo
         For i As Integer = 0 To srcFiles.Length - 1
+            If System.IO.File.Exists(dirPath & "\" & System.IO.Path.GetFileName(srcFiles(i))) Then
+                MsgBox("File " & System.IO.Path.GetFileName(srcFiles(i)) & " already exists in " & dirPath, pMsgInfo, MsgBoxTitle)
+                dirPath = "" : Exit Sub
+            End If
+        Next
+        For i As Integer = 0 To srcFiles.Length - 1
             fi = New System.IO.FileInfo(srcFiles(i))
             With fi
                 curr_srcPath = dirPath & "\" & .Name
                 ' CopyTo without the overwrite flag throws if a file of the same name is already
-                ' in dirPath, and nothing here catches it.
+                ' in dirPath, so such names are refused before copying starts.
                 .CopyTo(curr_srcPath)
             End With
         Next
