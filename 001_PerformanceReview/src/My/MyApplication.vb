@@ -707,7 +707,7 @@ Namespace My
 
                 dt = dbConfig.GetDataTable("select * from ReviewInfo where ReviewID=0 and seq=0")
                 If dbConfig.ErrMessage.Trim = "" Then
-                    If dt.Columns("JobTitle").MaxLength <= 30 Then
+                    If dt.Columns("EmployeeName").MaxLength <= 30 Then
                         If Not dbConfig.ExecuteNonQuery("ALTER TABLE ReviewInfo ALTER COLUMN [EmployeeName] TEXT(100)") Then
                             MsgBox("Fail to update database. Program will now be closed." & vbCrLf & dbConfig.ErrMessage, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
                             End
