@@ -202,6 +202,7 @@ Public Class MyNodeEmpName
         If isDrawBox = True Then
             pn = New Pen(LineBoxColor)
             e.Graphics.DrawRectangle(pn, e.ClipRectangle)
+            pn.Dispose()
         End If
 
         ' Color.Empty, the value _BackColor has until BackColor is set, means only the base
@@ -220,6 +221,8 @@ Public Class MyNodeEmpName
             End If
             MyBase.OnPaint(e)
         End If
+        GradientBrush.Dispose()
+        mysolidbrushbackcolor.Dispose()
     End Sub
 
 
