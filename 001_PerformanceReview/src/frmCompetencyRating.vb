@@ -89,7 +89,7 @@ Public Class FrmCompetencyRating
     End Sub
     Private Sub DisplayRating()
         Dim arr() As DataRow
-        ' Any exception raised below ends the method without a message. The form may then be only
+        ' Any exception raised below ends the method with an error message. The form may then be only
         ' partly refreshed.
         Try
             ' FormRatings must have at least two rows. Scale labels 3 to 5 are filled only when
@@ -145,7 +145,12 @@ Public Class FrmCompetencyRating
             Dim sp As Integer = 3
 
             'remove from panel
+            Dim oldControls(Panel2.Controls.Count - 1) As Control
+            Panel2.Controls.CopyTo(oldControls, 0)
             Panel2.Controls.Clear()
+            For Each oldCtl As Control In oldControls
+                oldCtl.Dispose()
+            Next
 
             'create current datatable rating
             dtCurrRating = New DataTable
@@ -211,7 +216,7 @@ Public Class FrmCompetencyRating
                 Dim lbl As New System.Windows.Forms.Label
                 With lbl
                     .Name = "lbl" & i
-                    .Tag = dtRating.Rows(i)("Code")
+                    .Tag = arr(i)("Code")
                     ' An unrated factor shows "0". Otherwise the slider position is mapped through
                     ' oForm.GetRatingNumeric.
                     If r("rate") = 0 Then
@@ -268,6 +273,8 @@ Public Class FrmCompetencyRating
             btnCopyToForm.Enabled = False
 
         Catch ex As Exception
+            Me.ResumeLayout()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, GlobalVariable.MsgBoxTitle)
         End Try
     End Sub
     ''' <summary>
@@ -345,10 +352,10 @@ Public Class FrmCompetencyRating
                 ' NAME "Y" means the template needs a subject. iCnt counts subjects used in the
                 ' current run. At 1 the first name is used, or "However, he/she" once after a
                 ' template whose alone column was "N". Above 1 the pronoun is used, joined with
-                ' "and" when the rate equals the running row count PrevVal.
+                ' "and" when the rate equals the previous factor's rate.
                 If ri("NAME") = "Y" Then
                     If iCnt > 1 Then 'If not at the first character of the competency text
-                        If MyPrev = PrevVal Then
+                        If MyPrev = MyID Then
                             str1 = str1 & "and " & sHeSHe 'link with the "and", and don't repeat the candidate's name
                             FirstCompetency = False
                         Else
@@ -366,9 +373,9 @@ Public Class FrmCompetencyRating
                     iCnt = iCnt + 1
                 End If
                 str1 = str1 & IIf(str1.Trim.Length > 0, " ", "") & ri("Text1") 'Put the proper text in
-                ' Capitalises the first letter unless the sentence was joined with "and". str1
-                ' must be non-empty here, since Substring(0, 1) on an empty string throws.
-                If FirstCompetency = True Then
+                ' Capitalises the first letter unless the sentence was joined with "and" or is
+                ' still empty.
+                If FirstCompetency = True AndAlso str1.Length > 0 Then
                     str1 = str1.Substring(0, 1).ToUpper & str1.Substring(1)
                 End If
                 'finish phase one
@@ -429,7 +436,7 @@ Public Class FrmCompetencyRating
             ' txtSupport after the text is replaced.
             If irec = r("code") Then
                 strSelectedText = str1
-                Cstart = str.Length
+                Cstart = str.Length + If(str.Trim.Length > 1, 1, 0)
                 CLen = str1.Length
             End If
 
@@ -439,7 +446,7 @@ Public Class FrmCompetencyRating
 
             ' After two subject mentions the counter wraps back to 1, so the next sentence with a
             ' subject uses the first name again.
-            If iCnt = 3 Then
+            If iCnt >= 3 Then
                 iCnt = 1
             End If
 
