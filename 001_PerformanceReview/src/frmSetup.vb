@@ -154,6 +154,7 @@ Public Class frmSetup
         ' 1. Apostrophes are doubled for the SQL literal.
         If txtBusiness.Text.Trim.ToUpper <> txtBusiness.Tag.ToString.Trim.ToUpper Then
             If Not GlobalVariable.oEmp.dbEmpTree.ExecuteNonQuery("update employeeTree set GroupName ='" & txtBusiness.Text.Trim.Replace("'", "''") & "' where employeeTreeID=1") Then
+                MsgBox("Fail to update business name in employee tree.", MsgBoxStyle.Critical, GlobalVariable.MsgBoxTitle)
             End If
             My.Application.RaiseEvent_ChangeBusinessName()
         End If
@@ -450,7 +451,7 @@ Public Class frmSetup
         ElseIf btnGoal.Pushed Then
             iTotRec = GlobalVariable.oEmpGoal.CountRecByStatus(drTmp("code"))
             If iTotRec < 0 Then
-                MsgBox("Fail to check transaction." & vbCrLf & GlobalVariable.oDoc.ErrMsg, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
+                MsgBox("Fail to check transaction." & vbCrLf & GlobalVariable.oEmpGoal.ErrMessage, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
                 Exit Sub
             End If
             If iTotRec > 0 Then
@@ -460,7 +461,7 @@ Public Class frmSetup
         Else
             iTotRec = GlobalVariable.oEmpLog.CountRecByStatus(drTmp("code"))
             If iTotRec < 0 Then
-                MsgBox("Fail to check transaction." & vbCrLf & GlobalVariable.oDoc.ErrMsg, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
+                MsgBox("Fail to check transaction." & vbCrLf & GlobalVariable.oEmpLog.ErrMessage, GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle)
                 Exit Sub
             End If
             If iTotRec > 0 Then
