@@ -27,8 +27,8 @@ Public Class FrmMstJobDesc
     End Sub
 
     ''' <summary>
-    ''' SaveJD itself does not refuse a title that exists, so the check is made here against the
-    ''' list, ignoring case and the entry with id iID.
+    ''' SaveJD refuses a new title only when it is stored with the same case, so the check is made
+    ''' here against the list, ignoring case and the entry with id iID.
     ''' </summary>
     Private Sub SaveEntry(ByVal iID As Integer)
         If txtDesc.Text.Trim = "" Then

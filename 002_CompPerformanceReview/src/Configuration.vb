@@ -780,6 +780,9 @@ Public Class Configuration
             If elementVersion < 1 Then Err.Raise(1, , "parameter elementVersion must be greater than ZERO")
 
             If elementId = 0 Then
+                Dim maxId As Object = oDB.ExecuteScalar("select max(elementID) from elements where elementType='" & elementType.Trim.Replace("'", "''") & "'")
+                If oDB.ErrMessage <> "" Then Err.Raise(2, , oDB.ErrMessage)
+                elementId = CInt(IIf(maxId Is Nothing OrElse IsDBNull(maxId), 0, maxId)) + 1
                 strSQL = "insert into elements (elementID, elementType, elementVersion, elementName, ITDNumRatingLevels) values (" & elementId & ", '" & elementType.Trim.Replace("'", "''") & "', '" & elementVersion & "', '" & elementName.Trim.Replace("'", "''") & "', " & ITDNumRatingLevel & " ) "
 
             Else
@@ -874,7 +877,7 @@ Public Class Configuration
             Return True
         Catch ex As Exception
             _errMsg = ex.Message
-            objTrans.Rollback()
+            If objTrans IsNot Nothing Then objTrans.Rollback()
             Return False
         End Try
     End Function
@@ -908,7 +911,7 @@ Public Class Configuration
             If elementVersion < 1 Then Err.Raise(1, , "parameter elementVersion must be greater than ZERO")
 
             oTbl = New DataTable
-            oTbl = oDB.GetDataTable("select * from [Factors] where elementType='" & elementType.Trim.ToUpper.Replace("'", "''") & "' and elementVersion=" & elementVersion)
+            oTbl = oDB.GetDataTable("select * from [Factors] where elementType='" & elementType.Trim.ToUpper.Replace("'", "''") & "' and elementVersion='" & elementVersion & "'")
             If Not oDB.ErrMessage.Trim = "" Then
                 _errMsg = oDB.ErrMessage
                 Return False
@@ -1196,6 +1199,7 @@ Public Class Configuration
             For Each iRow As DataRow In dtInteliText.Rows
                 sql = "select count(*) from FactorIntellitext where elementID=" & elementID & " and elementType='" & elementType.Trim.Replace("'", "''") & "'" & " and elementVersion='" & elementVersion.Trim.Replace("'", "''") & "'" & " and factorID = " & iRow.Item("factorID") & " and ratingID = " & iRow.Item("ratingID")
                 rowNo = oDB.ExecuteScalar(sql)
+                If oDB.ErrMessage <> "" Then Err.Raise(400, , oDB.ErrMessage)
                 If rowNo = 0 Then
                     sql = "insert into FactorIntellitext (elementID, elementType, elementVersion, factorID, ratingID, [NAME], [ALONE], [TEXT1], [SPEN1], [TEXT2], [SPEN2], [TEXT3] " & _
                     " ) values (" & elementID & ", '" & elementType.Trim.Replace("'", "''") & "', '" & elementVersion.Trim.Replace("'", "''") & "', " & iRow.Item("factorID") & ", " & iRow.Item("ratingID") & ", '" & iRow.Item("NAME").ToString.Replace("'", "''") & "', " & _
@@ -1213,7 +1217,7 @@ Public Class Configuration
                     " [TEXT3]='" & iRow.Item("TEXT3").ToString.Replace("'", "''") & "' " & _
                     " where elementID=" & elementID & " and elementType='" & elementType.Trim.Replace("'", "''") & "'" & " and elementVersion='" & elementVersion.Trim.Replace("'", "''") & "'" & " and factorID = " & iRow.Item("factorID") & " and ratingID = " & iRow.Item("ratingID")
                 End If
-                oDB.ExecuteNonQuery(sql)
+                If Not oDB.ExecuteNonQuery(sql) Then Err.Raise(400, , oDB.ErrMessage)
             Next
 
             Return True
@@ -1513,7 +1517,7 @@ Public Class Configuration
             Return True
         Catch ex As Exception
             _errMsg = ex.Message
-            objTrans.Rollback()
+            If objTrans IsNot Nothing Then objTrans.Rollback()
             Return False
         End Try
 
@@ -1741,7 +1745,7 @@ Public Class Configuration
             Return True
         Catch ex As Exception
             _errMsg = ex.Message
-            objTrans.Rollback()
+            If objTrans IsNot Nothing Then objTrans.Rollback()
             Return False
         End Try
 
@@ -1792,7 +1796,7 @@ Public Class Configuration
             Return True
         Catch ex As Exception
             _errMsg = ex.Message
-            objTrans.Rollback()
+            If objTrans IsNot Nothing Then objTrans.Rollback()
             Return False
         End Try
 
@@ -1842,7 +1846,7 @@ Public Class Configuration
             Return True
         Catch ex As Exception
             _errMsg = ex.Message
-            objTrans.Rollback()
+            If objTrans IsNot Nothing Then objTrans.Rollback()
             Return False
         End Try
 
@@ -1984,7 +1988,7 @@ Public Class Configuration
 
             ' After the loop, any unit absent from Tbl loses its manager. Passing only some units
             ' therefore deletes the others.
-            cmd.CommandText = "delete from mstUnitManager where unitID not in(" & sUnitID & ")"
+            cmd.CommandText = "delete from mstUnitManager" & IIf(sUnitID.Trim = "", "", " where unitID not in(" & sUnitID & ")")
             cmd.ExecuteNonQuery()
 
             objTrans.Commit()
@@ -2070,7 +2074,7 @@ Public Class Configuration
         Try
             If id < 1 Then
                 Dim cnt As Integer
-                cnt = CInt(oDB.ExecuteScalar("select count(*) from MstJobDesc where JDID=" & id))
+                cnt = CInt(oDB.ExecuteScalar("select count(*) from MstJobDesc where JDTitle='" & strDesc.Trim.Replace("'", "''") & "'"))
                 If oDB.ErrMessage <> "" Then
                     Err.Raise(2, , oDB.ErrMessage)
                 End If
