@@ -51,9 +51,9 @@ Public Class EmpGoal
         _dbPath = vdbPath
         If oDB Is Nothing Then
             oDB = New clsDatabase(_dbPath, "ADMIN", "", "")
+            _cnStr = oDB.ConnectionStr
             If oDB.ErrMessage.Trim <> "" Then
                 _errMsg = oDB.ErrMessage
-                _cnStr = oDB.ConnectionStr
             End If
         End If
     End Sub
@@ -73,7 +73,7 @@ Public Class EmpGoal
             Return True
         Catch ex As Exception
             _errMsg = ex.Message
-            Return True
+            Return False
         End Try
     End Function
     ''' <summary>
@@ -93,7 +93,7 @@ Public Class EmpGoal
             Return True
         Catch ex As Exception
             _errMsg = ex.Message
-            Return True
+            Return False
         End Try
     End Function
     Public Function GetGoalList(ByVal emptreeid As Integer, ByVal dtFrom As Date, ByRef oTbl As DataTable) As Boolean
@@ -187,9 +187,9 @@ Public Class EmpGoal
                     & rec.GoalDescription.Trim.Replace("'", "''") & "', '" _
                     & rec.GoalMeasurement.Trim.Replace("'", "''") & "', " _
                     & rec.GoalStatus & ", " _
-                    & rec.GoalTarget & ", " _
-                    & rec.GoalAchieve & ", " _
-                    & rec.GoalPct & " ) "
+                    & rec.GoalTarget.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " _
+                    & rec.GoalAchieve.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " _
+                    & rec.GoalPct.ToString(System.Globalization.CultureInfo.InvariantCulture) & " ) "
 
                 oDB.ExecuteNonQuery(s)
                 If oDB.ErrMessage.Trim <> "" Then Err.Raise(2, , oDB.ErrMessage)
@@ -209,9 +209,9 @@ Public Class EmpGoal
                     & "', GoalDescription = '" & rec.GoalDescription.Trim.Replace("'", "''") _
                     & "', GoalMeasurement = '" & rec.GoalMeasurement.Trim.Replace("'", "''") _
                     & "', GoalStatus = " & rec.GoalStatus _
-                    & ", GoalTarget = " & rec.GoalTarget _
-                    & ", GoalAchieve = " & rec.GoalAchieve _
-                    & ", GoalPct = " & rec.GoalPct _
+                    & ", GoalTarget = " & rec.GoalTarget.ToString(System.Globalization.CultureInfo.InvariantCulture) _
+                    & ", GoalAchieve = " & rec.GoalAchieve.ToString(System.Globalization.CultureInfo.InvariantCulture) _
+                    & ", GoalPct = " & rec.GoalPct.ToString(System.Globalization.CultureInfo.InvariantCulture) _
                     & " where GoalId = " & rec.GoalID
 
 
