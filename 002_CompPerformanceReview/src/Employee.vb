@@ -543,15 +543,20 @@ Public Class Employee
       Dim nodeorder As Integer = 0
 
       Try
-         nodeorder = oDBTree.ExecuteScalar("select max(NodeOrder) from employeeTree where pNodeID = " & id)
+         Dim maxOrder As Object = oDBTree.ExecuteScalar("select max(NodeOrder) from employeeTree where pNodeID = " & id)
          If oDBTree.ErrMessage.Trim <> "" Then
             Err.Raise(4, , oDBTree.ErrMessage)
+         End If
+         If Not maxOrder Is Nothing AndAlso Not IsDBNull(maxOrder) Then
+            nodeorder = maxOrder
          End If
 
       Catch ex As Exception
          nodeorder = -1
          _errMsg = ex.Message
       End Try
+
+      Return nodeorder
 
    End Function
 
@@ -932,7 +937,7 @@ Public Class Employee
 
       Try
          oTblGroup = New DataTable
-         GetGroupList(oTblGroup)
+         GetEmployeeTree(oTblGroup, 0)
 
          TrecEmpTree = New RecEmpTree
          GetEmployeeTreeData(EmpID, TrecEmpTree)
@@ -946,13 +951,14 @@ Public Class Employee
             Dim cnt As Integer = 0
             Do While True
                findrows = oTblGroup.Select("EmployeeTreeID = " & lastpnodeID)
-               If findrows.Length < 0 Then
+               If findrows.Length < 1 Then
                   Err.Raise(403, , "Fail verify structure")
                End If
-               If findrows(0)("pnode") = 0 Then
+               If findrows(0)("pNodeID") = 0 Then
                   Return False
                Else
                   lastpnodeID = findrows(0)("pNodeID")
+                  If lastpnodeID = GroupID Then Return True
                End If
                cnt += 1
                ' The 300-step counter ends the walk with an error if the parent chain never
@@ -1475,6 +1481,10 @@ Public Class Employee
 
          _errMsg = ex.Message
          Return False
+      Finally
+         ' Closing a private connection also rolls back any transaction still pending on it.
+         If Not cnTree Is Nothing Then cnTree.Close()
+         If Not cnDetail Is Nothing Then cnDetail.Close()
       End Try
    End Function
    Public Function UpdateReviewDate(ByVal EmployeeTreeID As Long _
@@ -1583,6 +1593,7 @@ Public Class Employee
 
       Try
          oTblDist = Nothing
+         oTbl = New DataTable
          ' Matching takes two steps because department is in the detail database and names are in
          ' the tree database. Ids are collected from the detail table, then joined into an IN list
          ' for the tree query. The department match ignores case and surrounding spaces.
@@ -1595,6 +1606,9 @@ Public Class Employee
 
             ' get employeeTree
             oTblDist = oDBDetail.GetDataTable(strSQL)
+            If oDBDetail.ErrMessage.Trim <> "" Then
+               Err.Raise(400, , oDBDetail.ErrMessage)
+            End If
 
             strSQL = ""
             ' Builds a comma list: ids 4, 9 and 12 give "4, 9, 12".
@@ -1602,10 +1616,13 @@ Public Class Employee
                strSQL = strSQL & IIf(strSQL.Trim = "", "", ", ") & r("employeeTreeID")
             Next r
             strSQL = "select employeeTreeID, employeeID, rtrim(LastName)+', ' + FirstName as FullName, FirstName, LastName, email, DateOfBirth " & _
-   "from employeeTree  where employeeTreeID in (" & strSQL & ")"
+   "from employeeTree  where " & IIf(strSQL = "", "1 = 0", "employeeTreeID in (" & strSQL & ")")
          End If
 
          oTbl = oDBTree.GetDataTable(strSQL)
+         If oDBTree.ErrMessage.Trim <> "" Then
+            Err.Raise(400, , oDBTree.ErrMessage)
+         End If
 
          Return True
 
@@ -1628,6 +1645,7 @@ Public Class Employee
 
       Try
          oTblDist = Nothing
+         oTbl = New DataTable
          ' Same two-step lookup as GetEmployeeByDept, keyed on division. A blank DivID lists every
          ' Employee node.
          strSQL = "select employeeTreeID from employee where ucase(division) = '" & DivID.ToUpper.Trim.Replace("'", "''") & "'"
@@ -1637,6 +1655,9 @@ Public Class Employee
          Else
             ' get employeeTree
             oTblDist = oDBDetail.GetDataTable(strSQL)
+            If oDBDetail.ErrMessage.Trim <> "" Then
+               Err.Raise(400, , oDBDetail.ErrMessage)
+            End If
 
             strSQL = ""
             For Each r As DataRow In oTblDist.Rows
@@ -1644,10 +1665,13 @@ Public Class Employee
             Next r
 
             strSQL = "select employeeTreeID, employeeID, rtrim(LastName)+', ' + FirstName as FullName, FirstName, LastName, email, DateOfBirth " & _
-   "from employeeTree  where employeeTreeID in (" & strSQL & ")"
+   "from employeeTree  where " & IIf(strSQL = "", "1 = 0", "employeeTreeID in (" & strSQL & ")")
          End If
 
          oTbl = oDBTree.GetDataTable(strSQL)
+         If oDBTree.ErrMessage.Trim <> "" Then
+            Err.Raise(400, , oDBTree.ErrMessage)
+         End If
 
          Return True
 
