@@ -294,7 +294,7 @@ Public Class UserAuthorization
             trans.Commit()
             trans = Nothing
             oCmd = Nothing
-            oDB = Nothing
+            CloseConnection()
 
             Return True
 
@@ -304,10 +304,10 @@ Public Class UserAuthorization
                 trans.Rollback()
                 trans = Nothing
                 oCmd = Nothing
-                oDB = Nothing
             Catch ex2 As Exception
 
             End Try
+            CloseConnection()
             Return False
         End Try
     End Function
@@ -381,6 +381,7 @@ Public Class UserAuthorization
             Return True
 
         Catch ex As Exception
+            _errMsg = ex.Message
             Return False
         End Try
     End Function
