@@ -134,8 +134,9 @@ Public Class clsDatabase
 
             cmd = _cn.CreateCommand
             cmd.CommandText = strSQL
-            Dim dr As OleDbDataReader = cmd.ExecuteReader
-            dt.Load(dr)
+            Using dr As OleDbDataReader = cmd.ExecuteReader
+                dt.Load(dr)
+            End Using
 
         Catch ex As Exception
             _errMsg = ex.Message
@@ -170,7 +171,7 @@ Public Class clsDatabase
 
         Catch ex As Exception
             _errMsg = ex.Message
-            tran.Rollback()
+            If tran IsNot Nothing Then tran.Rollback()
             Return False
         End Try
 
@@ -232,7 +233,7 @@ Public Class clsDatabase
             _errMsg = ex.Message
             Return False
         Finally
-            If oleCon.State <> ConnectionState.Closed Then
+            If oleCon IsNot Nothing AndAlso oleCon.State <> ConnectionState.Closed Then
                 oleCon.Close()
             End If
         End Try
@@ -316,7 +317,7 @@ Public Class clsDatabase
             ' Covers the path where an exception left the reader or connection open before the
             ' explicit Close calls ran.
             If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
-            If Not oleCon.State = ConnectionState.Closed Then oleCon.Close()
+            If oleCon IsNot Nothing AndAlso Not oleCon.State = ConnectionState.Closed Then oleCon.Close()
         End Try
 
     End Function
