@@ -234,7 +234,7 @@ Partial Public Class clsDocReview
     'Returns: True/ False
     '**************************************************************************
     Public Function AppendSection(ByVal SectionID As Integer, ByVal SectionName As String, Optional ByVal remark As String = "") As Boolean
-        ' Each section is keyed by the input field SECTION_<SectionID>; if that field exists,
+        ' Each section is keyed by the field SECTION_<SectionID>; if that field exists,
         ' nothing is added and True is returned, otherwise the section is appended at the
         ' document's end.
         Dim ID As Integer = -1
@@ -243,7 +243,7 @@ Partial Public Class clsDocReview
         Dim s As String = ""
         Try
             Dim oRow As DataRow
-            If Not inputFieldIsExist("SECTION_" & SectionID, ID) Then
+            If Not SectionIsExist("SECTION_" & SectionID) Then
                 Call _Tern.GetTerFields(sTernField)
                 r = sTernField.TotalLines
 
@@ -348,9 +348,11 @@ Partial Public Class clsDocReview
                 Else
                     strSectionName = oRow.Item("Section")
                 End If
-                ' The result of AppendSection is ignored; because it clears _Errmsg on each call,
-                ' only a failure on the last row leaves a message behind.
-                AppendSection(oRow.Item("SectionID"), strSectionName, oRow.Item("SectionExplanatoryText"))
+                ' A failed AppendSection stops the loop and returns False, leaving its message in
+                ' _Errmsg.
+                If Not AppendSection(oRow.Item("SectionID"), strSectionName, oRow.Item("SectionExplanatoryText")) Then
+                    Return False
+                End If
             Next
             Return (True)
         Catch ex As Exception
@@ -481,7 +483,7 @@ Partial Public Class clsDocReview
                 ' gives rowEnd, and lines rowStart+1 to rowEnd-1 are selected before command 606
                 ' runs on them.
                 res = _Tern.GetTerCursorPos(rowStart)
-                res = _Tern.TerPosTag(0, "END_CURGOAL", 1, True)
+                res = _Tern.TerPosTag(-1, "END_CURGOAL", 1, True)
                 res = _Tern.GetTerCursorPos(rowEnd)
 
                 res = _Tern.SelectTerText(rowStart + 1, 0, rowEnd - 1, 0)
