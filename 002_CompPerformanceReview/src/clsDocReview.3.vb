@@ -62,7 +62,7 @@ Partial Public Class clsDocReview
                     ' to the next END_FUTUREGOAL to bound the old content.
                     Dim iEndLineTag As Integer = 0
                     res = _Tern.GetTerCursorPos(iLineStartTag, 0)
-                    res = _Tern.TerPosTag(0, "END_FUTUREGOAL", 1, True)
+                    res = _Tern.TerPosTag(-1, "END_FUTUREGOAL", 1, True)
                     res = _Tern.GetTerCursorPos(iEndLineTag, 0)
                     res = _Tern.SelectTerText(iLineStartTag + 1, 0, iEndLineTag - 1, 0, True)
                     _Tern.Command = 606
@@ -92,8 +92,9 @@ Partial Public Class clsDocReview
                 tagIsExist = Not _Tern.TerPosTag(-1, keyGoal, 1, True)
 
                 If tagIsExist Then
-                    ' TotalLines is taken from sTernField as it was last filled; this branch does
-                    ' not call GetTerFields again first.
+                    ' TotalLines is taken from sTernField after GetTerFields refills it from the
+                    ' current document.
+                    _Tern.GetTerFields(sTernField)
                     iLineStartTag = sTernField.TotalLines
                     '-- set position cursor dan Append text section
                     res = _Tern.SetTerCursorPos(iLineStartTag, 0, True)
@@ -106,7 +107,7 @@ Partial Public Class clsDocReview
                 Else
                     Dim iEndLineTag As Integer = 0
                     res = _Tern.GetTerCursorPos(iLineStartTag, 0)
-                    res = _Tern.TerPosTag(0, "END_FUTUREGOAL", 1, True)
+                    res = _Tern.TerPosTag(-1, "END_FUTUREGOAL", 1, True)
                     res = _Tern.GetTerCursorPos(iEndLineTag, 0)
                     res = _Tern.SelectTerText(iLineStartTag + 1, 0, iEndLineTag - 1, 0, True)
                     _Tern.Command = 606
@@ -173,8 +174,8 @@ Partial Public Class clsDocReview
             If Not SectionIsExist("SECTION_22") Then Err.Raise(300, , "Section Performance Competency is not exist in current document review ..!")
             res = _Tern.GetTerCursorPos(iLineStartTag, 0)
 
-            ' Without a remark, the start line stays at the current cursor position; with one, it
-            ' becomes the END_SECTION_REMARK line.
+            ' Without a remark, the start line stays at the SECTION_22 line, where SectionIsExist
+            ' left the cursor; with one, it becomes the END_SECTION_REMARK line.
             If SectionIsExist("SECTION_22_REMARK") Then
                 res = _Tern.TerLocateField(0, "SECTION_22_REMARK", True, True)
                 res = _Tern.GetTerCursorPos(iLineStartTag, 0)
@@ -213,7 +214,7 @@ Partial Public Class clsDocReview
                 ' next END_COMPETENCY are selected, and Command 606 runs on that selection.
                 Dim iEndLineTag As Integer = 0
                 res = _Tern.GetTerCursorPos(iLineStartTag, 0)
-                res = _Tern.TerPosTag(0, "END_COMPETENCY", 1, True)
+                res = _Tern.TerPosTag(-1, "END_COMPETENCY", 1, True)
                 res = _Tern.GetTerCursorPos(iEndLineTag, 0)
                 res = _Tern.SelectTerText(iLineStartTag + 1, 0, iEndLineTag - 1, 0, True)
                 _Tern.Command = 606
