@@ -19,8 +19,7 @@ Partial Public Class clsDocReview
             ' The same command object runs every statement, so binding the transaction once covers
             ' all of them.
             oCmd.Transaction = oTrans
-            If (iseq > 0) Then
-            ElseIf (iseq = 0) Then
+            If (iseq = 0) Then
                 ' With seq 0 the ReviewID alone selects the rows, so every version of the review
                 ' is removed.
                 oCmd.CommandText = "delete from ReviewInfo where ReviewID = " & iReviewID
@@ -54,14 +53,14 @@ Partial Public Class clsDocReview
             ' skips it and goes to the rollback.
             oTrans.Commit()
             ' InitilizeComponent is called only when the deleted review and seq match the loaded
-            ' ReviewID and Seq. With iseq 0 this matches only when Seq is also 0.
-            If iReviewID = ReviewID And iseq = Seq Then       'refer to current document deleted
+            ' ReviewID and Seq. With iseq 0 this matches any loaded Seq of that review.
+            If iReviewID = ReviewID And (iseq = 0 Or iseq = Seq) Then       'refer to current document deleted
                 InitilizeComponent()
             End If
             Return True
         Catch ex As Exception
             _Errmsg = ex.Message
-            oTrans.Rollback()
+            If oTrans IsNot Nothing Then oTrans.Rollback()
             Return False
         End Try
     End Function
