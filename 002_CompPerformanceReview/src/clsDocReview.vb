@@ -326,7 +326,7 @@ Partial Public Class clsDocReview
             Return _Gender
         End Get
         Set(ByVal Value As Boolean)
-            _Gender = False
+            _Gender = Value
         End Set
     End Property
     Public Property JobTitle() As String
@@ -508,7 +508,9 @@ Partial Public Class clsDocReview
                     ' form.
                     _ReviewFormID = Value
                     _oForm = o
+                    _dtCompetency.Rows.Clear()
                     LoadCompetency()
+                    LoadSummary()
                 End If
             End If
         End Set
@@ -742,6 +744,30 @@ Partial Public Class clsDocReview
                 nRow("Weight") = oRow("Weight")
                 nRow("EmpSupportText") = ""
                 _dtCompetency.Rows.Add(nRow)
+            Next
+        End If
+    End Sub
+    ''' <summary>
+    ''' Empties the summary table and adds one row for each summary section of the current form.
+    ''' </summary>
+    Private Sub LoadSummary()
+        _dtSummary.Rows.Clear()
+        If ReviewFormID() > 0 Then
+            For Each oRow As DataRow In FormDesigner.FormSections.Rows
+                If oRow("SectionID") = 22 Or oRow("SectionID") = 24 Then
+                    Dim nRow As DataRow = _dtSummary.NewRow
+                    If oRow("SectionID") = 22 Then
+                        nRow("Section") = "Competencies"
+                    Else
+                        nRow("Section") = "Current Goals"
+                    End If
+                    nRow("SectionID") = oRow("SectionID")
+                    nRow("Weight") = IIf(IsDBNull(oRow("SectionWeight")), 0, oRow("SectionWeight"))
+                    nRow("WeightText") = IIf(IsDBNull(oRow("SectionWeight")), 0, oRow("SectionWeight")) & "%"
+                    nRow("RatingVal") = 0
+                    nRow("Rating") = ""
+                    _dtSummary.Rows.Add(nRow)
+                End If
             Next
         End If
     End Sub
@@ -1012,6 +1038,8 @@ Partial Public Class clsDocReview
                 SetRightText = SetRightText & " "
             Next
             SetRightText = SetRightText & iText
+        Else
+            SetRightText = iText
         End If
     End Function
 
