@@ -99,6 +99,7 @@ Public Class EmpLog
         _errMsg = ""
         Try
             otbl = oDB.GetDataTable("select * from employeelogs")
+            If oDB.ErrMessage.Trim <> "" Then Err.Raise(2, , oDB.ErrMessage)
             Return True
         Catch ex As Exception
             _errMsg = ex.Message : Return False
@@ -112,6 +113,9 @@ Public Class EmpLog
         _errMsg = ""
         Try
             otbl = oDB.GetDataTable("select * from employeelogs where employeeTreeID = " & EmpTreeID & " order by EventDate, LogEntryID")
+            If oDB.ErrMessage.Trim <> "" Then
+                Err.Raise(2, , oDB.ErrMessage)
+            End If
             Return True
         Catch ex As Exception
             _errMsg = ex.Message : Return False
@@ -133,6 +137,7 @@ Public Class EmpLog
                     " order by EventDate, LogEntryID"
 
             otbl = oDB.GetDataTable(strSQL)
+            If oDB.ErrMessage.Trim <> "" Then Err.Raise(2, , oDB.ErrMessage)
             Return True
 
         Catch ex As Exception
@@ -156,6 +161,7 @@ Public Class EmpLog
                     "order by EventDate, LogEntryID"
 
             otbl = oDB.GetDataTable(strSQL)
+            If oDB.ErrMessage.Trim <> "" Then Err.Raise(2, , oDB.ErrMessage)
             Return True
 
         Catch ex As Exception
@@ -264,6 +270,9 @@ Public Class EmpLog
                    " where z.due >= " & iDueDays
 
             otbl = oDB.GetDataTable(qstr)
+            If oDB.ErrMessage.Trim <> "" Then
+                Err.Raise(2, , oDB.ErrMessage)
+            End If
 
             Return True
         Catch ex As Exception
@@ -609,7 +618,9 @@ Public Class EmpLog
             Return True
 
         Catch ex As Exception
-            _errMsg = ex.Message : oTrans.Rollback() : Return False
+            _errMsg = ex.Message
+            If oTrans IsNot Nothing Then oTrans.Rollback()
+            Return False
         End Try
 
     End Function
