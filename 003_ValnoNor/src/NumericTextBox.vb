@@ -44,7 +44,7 @@ Public Class NumericTextBox
             handled = True
         ElseIf e.KeyChar.ToString.Equals(negativeSign) Then
             handled = True
-        ElseIf CType(e.KeyChar, String) = CType(ControlChars.Back, String) Then
+        ElseIf Char.IsControl(e.KeyChar) Then
             handled = True
         ElseIf Me.SpaceOK AndAlso e.KeyChar = " "c Then
             handled = True
