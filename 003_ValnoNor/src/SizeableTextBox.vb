@@ -22,7 +22,9 @@ Public Class SizeableTextBox
         ' Measures the text wrapped at the current width in the control's font, and the height is
         ' set from that, so the control resizes on every text change; CInt rounds, e.g. 31.4
         ' becomes 31.
-        textSize = Me.CreateGraphics.MeasureString(Me.Text, Me.Font, Me.Width)
+        Using g As Graphics = Me.CreateGraphics()
+            textSize = g.MeasureString(Me.Text, Me.Font, Me.Width)
+        End Using
         Me.Height = CInt(textSize.Height)
     End Sub
 
