@@ -30,6 +30,17 @@ Partial Public Class FrmEmployeeList
 
     End Sub
 
+    Private Sub FrmEmployeeList_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler My.Application.DisplayEmployeeGoal, AddressOf DisplayEmployeeGoal
+        RemoveHandler My.Application.AddNewGoal, AddressOf AddingNewGoal
+        RemoveHandler My.Application.ChangeGoal, AddressOf ChangeGoal
+        RemoveHandler My.Application.AddNewAppraisal, AddressOf AddNewAppraisal
+        RemoveHandler My.Application.DisplayLog, AddressOf DisplayLog
+        RemoveHandler My.Application.ChangeBusinessName, AddressOf ChangeBusinessName
+        RemoveHandler My.Application.AddNewEmployee, AddressOf ShowEmployee
+        RemoveHandler My.Application.RefreshList, AddressOf ShowEmployeeList
+    End Sub
+
     ''' <summary>
     ''' Places the employee's node under the group whose node Tag equals GroupID, replacing any node
     ''' already shown for EmpTreeID; if the group node is not found nothing changes.

@@ -27,6 +27,10 @@ Public Class FrmGoalByEmployee3
     Private isFirstTime As Boolean = True
     Private sMsgNotTrs As String = "Please select Employee goal transaction."
 
+    Private Sub FrmGoalByEmployee3_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler My.Application.ChangeFormatDate, AddressOf ShowList
+    End Sub
+
     Private Sub FrmGoalByEmployee3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If isFirstTime Then
             ' When the application changes its date format, ShowList runs again, so the list dates

@@ -35,6 +35,9 @@ Public Class FrmLogByEmployee3
   ''' Shared prompt shown whenever edit or delete is asked for with no log entry selected.
   ''' </summary>
   Dim sMsgNotTrs As String = "Please select Employee log transaction."
+  Private Sub Form_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    RemoveHandler My.Application.ChangeFormatDate, AddressOf ShowList
+  End Sub
   Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     ' Whenever ChangeFormatDate is raised, ShowList runs again, rebuilding the current view with
