@@ -135,7 +135,7 @@ Partial Public Class FrmEmployeeList
                 ' Only the first row is used, so a True result from GetEmpGoal is taken to mean at
                 ' least one row.
                 RowGoal = dtblGoal.Rows(0)
-                sStr = Format(RowGoal("reviewByDate"), "") & " - " & RowGoal("GoalTitle")
+                sStr = Format(RowGoal("reviewByDate"), gstrFormatDate) & " - " & RowGoal("GoalTitle")
                 nodGoal = New Crownwood.DotNetMagic.Controls.Node(sStr)
                 nodGoal.Tag = RowGoal("GoalID")
                 ' Key "3" marks goal nodes, whose Tag holds the GoalID.
@@ -174,7 +174,7 @@ Partial Public Class FrmEmployeeList
                     bSts = GlobalVariable.oEmpGoal.GetEmpGoal(GoalID, dtblGoal)
                     If bSts = True Then
                         RowGoal = dtblGoal.Rows(0)
-                        sStr = Format(RowGoal("reviewByDate"), "") & " - " & RowGoal("GoalTitle")
+                        sStr = Format(RowGoal("reviewByDate"), gstrFormatDate) & " - " & RowGoal("GoalTitle")
                         nodEmpTree.Nodes(i).Text = sStr
                         tvEmp.SelectedNode = nodEmpTree.Nodes(i)
                         RowGoal = Nothing
