@@ -1237,7 +1237,7 @@ Public Class FormReviewDesigner
             Return True
         Catch ex As Exception
             _ErrMsg = ex.Message
-            tran.Rollback()
+            If tran IsNot Nothing Then tran.Rollback()
             Return False
         End Try
     End Function

@@ -349,8 +349,8 @@ Partial Public Class clsDocReview
                     VB6.Format(dr.Item("DueDate"), "yyyy-MM-dd") & "#, '" & dr.Item("Category").ToString.Replace("'", "''") & "'," & _
                     "'" & dr.Item("Description").ToString.Replace("'", "''") & "', '" & dr.Item("Measurement").ToString.Replace("'", "''") & "', " & _
                     "'" & ElementRating & "', '" & ElemmentComment & "', " & _
-                    dr.Item("Target") & ", " & dr.Item("Achieve") & ", " & _
-                    dr.Item("PCT") & " )"
+                    Convert.ToString(dr.Item("Target"), System.Globalization.CultureInfo.InvariantCulture) & ", " & Convert.ToString(dr.Item("Achieve"), System.Globalization.CultureInfo.InvariantCulture) & ", " & _
+                    Convert.ToString(dr.Item("PCT"), System.Globalization.CultureInfo.InvariantCulture) & " )"
                     rowUpdated = cmd.ExecuteNonQuery()
                     If rowUpdated < 1 Then
                         Err.Raise(902, , "Fail to save goals. No record inserted")
@@ -377,7 +377,7 @@ Partial Public Class clsDocReview
                     "insert into ReviewRatings_EleFact(ReviewID, Seq, ElementID, FactorID, Result, idxResult) " & _
                     " values " & _
                     "(" & revObjID & ", " & recordAdded & ", " & dr.Item("elementID") & ", " & _
-                    "" & dr.Item("code") & ", " & intResultidx & ", " & strResult & " )"
+                    "" & dr.Item("code") & ", " & intResultidx.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & strResult.ToString(System.Globalization.CultureInfo.InvariantCulture) & " )"
                     rowUpdated = cmd.ExecuteNonQuery()
 
                     If rowUpdated < 1 Then
@@ -396,7 +396,7 @@ Partial Public Class clsDocReview
             Return True
         Catch ex As Exception
             _Errmsg = ex.Message
-            trans.Rollback()
+            If trans IsNot Nothing Then trans.Rollback()
             Return False
         End Try
     End Function
