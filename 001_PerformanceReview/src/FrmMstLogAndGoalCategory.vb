@@ -65,9 +65,8 @@ Public Class FrmMstLogAndGoalCategory
             Exit Sub
         End If
         Dim dt As DataTable = dgvSts.DataSource
-        ' The grid row index is used as the table row index, which holds only while the grid shows
-        ' rows in table order.
-        Dim drow As DataRow = dt.Rows(dgvSts.CurrentRow.Index)
+        ' The current grid row's bound item gives the table row, in whatever order the grid shows.
+        Dim drow As DataRow = CType(dgvSts.CurrentRow.DataBoundItem, DataRowView).Row
         ' A default (built-in) category is never written by the save, so removing one would drop the last code instead.
         If drow("default") Then MsgBox("Can not delete a default category.", pMsgInfo, MsgBoxTitle) : Exit Sub
         Dim iCount As Integer = 0
@@ -147,7 +146,7 @@ Public Class FrmMstLogAndGoalCategory
         sStatus = InputBox("Edit category :", sCaption, CStr(dgvSts.CurrentRow.Cells(1).Value))
         If sStatus.Trim <> "" Then
             Dim dt As DataTable = dgvSts.DataSource
-            Dim drow As DataRow = dt.Rows(dgvSts.CurrentRow.Index)
+            Dim drow As DataRow = CType(dgvSts.CurrentRow.DataBoundItem, DataRowView).Row
             ' Excluding the row's own code lets a row keep its own text or change only the spacing
             ' without being flagged as a duplicate.
             Dim drows() As DataRow = dt.Select("desc ='" & sStatus.Trim.Replace("'", "''") & "' and code <> " & drow("code"))

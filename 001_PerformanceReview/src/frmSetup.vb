@@ -411,9 +411,8 @@ Public Class frmSetup
         ' The prompt is pre-filled with the selected row's description from grid column 1.
         strStatus = InputBox("Edit status :", strDescNewStatus, dgvSts.CurrentRow.Cells(1).Value)
         If strStatus.Trim <> "" Then
-            ' The table row is found by the grid row index, which assumes the grid shows the rows
-            ' in table order.
-            Dim oRow As DataRow = dt.Rows(dgvSts.SelectedRows(0).Index)
+            ' The table row is the selected grid row's bound item, in whatever order the grid shows.
+            Dim oRow As DataRow = CType(dgvSts.SelectedRows(0).DataBoundItem, DataRowView).Row
             ' The row's own code is excluded, so saving an unchanged description is not reported
             ' as a duplicate.
             Dim drTmp() As DataRow = dt.Select("desc ='" + strStatus.Trim.Replace("'", "''") + "' and code <> " & oRow("code"))
@@ -429,9 +428,8 @@ Public Class frmSetup
         If dgvSts.SelectedRows.Count < 1 Then Exit Sub
         Dim dt As DataTable = dgvSts.DataSource
 
-        ' The row is looked up by grid index, on the same assumption of table order as in
-        ' btnEdit_Click.
-        Dim drTmp As DataRow = dt.Rows(dgvSts.CurrentRow.Index)
+        ' The row is the current grid row's bound item, as in btnEdit_Click.
+        Dim drTmp As DataRow = CType(dgvSts.CurrentRow.DataBoundItem, DataRowView).Row
         ' A default (built-in) status is never written by SaveConfigAndReminder, so removing one would drop the last code instead.
         If drTmp("default") Then MsgBox("Can not delete a default status.", GlobalVariable.pMsgInfo, GlobalVariable.MsgBoxTitle) : Exit Sub
 
