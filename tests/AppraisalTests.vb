@@ -95,11 +95,12 @@ Public Class AppraisalTests
         Assert.True(enabled)
         Assert.True(trs.ReviewID > 0)
         Assert.Equal(CLng(trs.ReviewID), added)
-        Dim rows = Db("select Seq, ReviewerID, Category, ReviewInUseByUserID, ReviewDocument from ReviewInfo order by Seq")
+        Dim rows = Db("select Seq, ReviewerID, Category, ReviewInUseByUserID, ReviewDocument, Gender from ReviewInfo order by Seq")
         Assert.Equal({"0:" & mary & ":2", "1:" & tom & ":0"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("Seq") & ":" & r("ReviewerID") & ":" & r("Category")))
         Assert.Equal("mary", rows.Rows(0)("ReviewInUseByUserID")) ' Mary's review stays open in FrmReviewTrs
         Assert.Contains("Staff, Tom", CStr(rows.Rows(0)("ReviewDocument")))
         Assert.Contains("Tom's own view.", CStr(rows.Rows(0)("ReviewDocument")))
+        Assert.True(CBool(rows.Rows(0)("Gender"))) ' Tom is male
         Done(trs)
         Assert.Equal("", Db("select ReviewInUseByUserID from ReviewInfo where Seq = 0").Rows(0)(0))
     End Sub
@@ -314,10 +315,12 @@ Public Class AppraisalTests
                                Dim p = CType(f, FrmPreviewDocReview)
                                p.PrintToolStripButton.PerformClick()
                                p.SaveToolStripButton.PerformClick()
+                               p.Tern1.InsertTerText("Signed off by Mary.", True)
                                p.FinalDocButton.PerformClick()
                            End Sub, Sub(m) m.Close(), Sub(m) m.Close(), Press("Yes"))
         Assert.Equal({"FrmPreviewDocReview", "frmEvalMsgBox", "frmEvalMsgBox", MsgMarkAsFinalDocument}, seen)
         Assert.True(CBool(Db("select isFinal from ReviewInfo where Seq = 0").Rows(0)(0)))
+        Assert.Contains("Signed off by Mary.", CStr(Db("select ReviewDocument from ReviewInfo where Seq = 0").Rows(0)(0)))
         ' a final document can't be edited; viewed it is read-only, and Mary (an admin) may unlock it
         Assert.Equal({"You can not edit final document."}, Driving(Sub() GlobalFunctions.EditDocAppraisal(id, 0, "EDIT")))
         Dim view As FrmPreviewDocReview = Nothing, state As New List(Of Boolean)

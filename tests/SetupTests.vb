@@ -155,6 +155,11 @@ Public Class SetupTests
         Program()
         Using f As New FrmDesignerMaintenance()
             f.Show()
+            ' Communication's stored factors stay, even when New Factor was clicked on one of them
+            Front(f.dgFactor)
+            f.dgFactor.CurrentCell = f.dgFactor.Rows(0).Cells(1)
+            Click(f.btnNewFactor)
+            Assert.Equal({"You can not remove this factor."}, Answering(Sub() Click(f.btnRemoveFromList)))
             ' Section: rename "Summary"
             f.dgSection.CurrentCell = f.dgSection.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = 11).Cells(1)
             f.txtDescSection.Text = "Overall Summary"
