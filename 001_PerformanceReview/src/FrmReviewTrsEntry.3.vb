@@ -106,6 +106,7 @@ Partial Public Class FrmReviewTrsEntry
                 dgCompetency.Rows(i).Cells(2).Value = frm.dgv.Rows(i).Cells(1).Value
             Next
         End If
+        frm.Dispose()
 
 
     End Sub
@@ -502,6 +503,7 @@ Partial Public Class FrmReviewTrsEntry
                     dgCurGoal.Rows(i).Cells(2).Value = frm.dgv.Rows(i).Cells(1).Value
                 Next
             End If
+            frm.Dispose()
 
         Else
 
@@ -565,6 +567,7 @@ Partial Public Class FrmReviewTrsEntry
                 End If
             Next
         End If
+        frm.Dispose()
         frm = Nothing
 
         Exit Sub

@@ -226,6 +226,7 @@ Partial Public Class FrmReviewTrsEntry
         frm.TopLevel = True
         frm.oDoc = GlobalVariable.oDoc
         frm.ShowDialog(Me)
+        frm.Dispose()
         frm = Nothing
     End Sub
 
@@ -310,6 +311,7 @@ Partial Public Class FrmReviewTrsEntry
         frm.employeeTreeID = idEmployee
         frm.ReviewerID = CLng(txtReviewer.Tag)
         frm.ShowDialog(Me)
+        frm.Dispose()
         frm = Nothing
     End Sub
 
