@@ -754,10 +754,9 @@ Public Class FrmEmployee
     Private infoToolTip As New ToolTip
 
     Private Sub ShowToolTip(ByVal obj As Windows.Forms.Control, ByVal stooltip As String)
-        Dim mytooltip As ToolTip = infoToolTip
-        mytooltip.SetToolTip(obj, stooltip)
+        infoToolTip.SetToolTip(obj, stooltip)
         '' Enable the ToolTip.
-        mytooltip.Active = True
+        infoToolTip.Active = True
     End Sub
 
     Private Sub FrmEmployee_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
