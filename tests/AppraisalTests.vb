@@ -2,7 +2,7 @@ Imports CompPerformanceReview
 Imports PerformanceReview
 
 ''' <summary>
-''' Performance Appraisal (jobs 41–50): Mary (manager, admin) appraises Tom (her MANAGER reviewee) with Tom's self review,
+''' Performance Appraisal: Mary (manager, admin) appraises Tom (her MANAGER reviewee) with Tom's self review,
 ''' through FrmReviewStep1, FrmReviewTrs with FrmReviewTrsEntry and their dialogs, driven by their own handlers.
 ''' </summary>
 Public Class AppraisalTests

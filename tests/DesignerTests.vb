@@ -1,7 +1,7 @@
 Imports CompPerformanceReview
 Imports PerformanceReview
 
-''' <summary>The Form Review Designer and its blank form (jobs 39–40), driven through FrmReviewDesigner's own controls on a data folder copied from template/.</summary>
+''' <summary>The Form Review Designer and its blank form, driven through FrmReviewDesigner's own controls on a data folder copied from template/.</summary>
 Public Class DesignerTests
 
     ''' <summary>Picks the grid row whose first cell is id and presses b (select or deselect).</summary>

@@ -2,7 +2,7 @@ Imports CompPerformanceReview
 Imports PerformanceReview
 Imports Crownwood.DotNetMagic.Controls
 
-''' <summary>Employee Setup (jobs 12–14, 24–30, 57): FrmEmployeeList and its dialogs driven through their own handlers.</summary>
+''' <summary>Employee Setup: FrmEmployeeList and its dialogs driven through their own handlers.</summary>
 Public Class EmployeeTests
 
     Private Shared Function NewGroup(ByVal name As String) As Action(Of Form)

@@ -1,7 +1,7 @@
 Imports CompPerformanceReview
 Imports PerformanceReview
 
-''' <summary>Annual Goal and Employee Log (jobs 31–38): FrmGoalByEmployee3, FrmLogByEmployee3 and their dialogs driven through their own handlers.</summary>
+''' <summary>Annual Goal and Employee Log: FrmGoalByEmployee3, FrmLogByEmployee3 and their dialogs driven through their own handlers.</summary>
 Public Class GoalLogTests
 
     ''' <summary>Tree ids of the people Program() seeds: a manager, her report and a third employee, each with a logon.</summary>

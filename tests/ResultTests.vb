@@ -2,7 +2,7 @@ Imports CompPerformanceReview
 Imports PerformanceReview
 
 ''' <summary>
-''' Results, graphs, lists and reports (jobs 51–56) on appraisals saved the way review entry saves them: Ann and Bob,
+''' Results, graphs, lists and reports on appraisals saved the way review entry saves them: Ann and Bob,
 ''' each started by their manager Mary with Multi Reviewer (seq 0) and assessed by their peer Pete (seq 1); Mary's
 ''' review of Ann is final.
 ''' </summary>
@@ -108,7 +108,7 @@ Public Class ResultTests
         Assert.True(False, "no point " & i)
     End Sub
 
-    ''' <summary>Job 51: Summary and Graph and Factor Result show each reviewer's ratings; Export is refused in evaluation and, past that check, writes an .xls that opens with the values.</summary>
+    ''' <summary>Summary and Graph and Factor Result show each reviewer's ratings; Export is refused in evaluation and, past that check, writes an .xls that opens with the values.</summary>
     <Fact>
     Public Sub ResultSheetShowsTheRatingsAndExportsAsXls()
         Dim ids = Appraisals()
@@ -135,7 +135,7 @@ Public Class ResultTests
         End Using
     End Sub
 
-    ''' <summary>Job 52: the Summary, Competency and Factors charts show bars for the ratings; hover and clicks drill down; print is refused in evaluation and the export, past that check, puts the chart into an RTF.</summary>
+    ''' <summary>The Summary, Competency and Factors charts show bars for the ratings; hover and clicks drill down; print is refused in evaluation and the export, past that check, puts the chart into an RTF.</summary>
     <Fact>
     Public Sub ResultGraphsShowBarsAndDrillDown()
         Dim ids = Appraisals()
@@ -179,7 +179,7 @@ Public Class ResultTests
         End Using
     End Sub
 
-    ''' <summary>Job 53: the graph, summary and final-document lists show the appraisals the user may see.</summary>
+    ''' <summary>The graph, summary and final-document lists show the appraisals the user may see.</summary>
     <Fact>
     Public Sub AppraisalListsFollowTheUsersRights()
         Appraisals()
@@ -228,7 +228,7 @@ Public Class ResultTests
         End Using
     End Sub
 
-    ''' <summary>Job 54: the due-date list follows the next review dates the appraisals set.</summary>
+    ''' <summary>The due-date list follows the next review dates the appraisals set.</summary>
     <Fact>
     Public Sub DueDatesFollowTheNextReviewDates()
         Appraisals()
@@ -254,7 +254,7 @@ Public Class ResultTests
         End Using
     End Sub
 
-    ''' <summary>Job 55: the planning calendar marks the month of each next review, COMPLETED for a manager review finished this year.</summary>
+    ''' <summary>The planning calendar marks the month of each next review, COMPLETED for a manager review finished this year.</summary>
     <Fact>
     Public Sub PlanningCalendarMarksTheNextReviewMonth()
         Appraisals()
@@ -268,7 +268,7 @@ Public Class ResultTests
         End Using
     End Sub
 
-    ''' <summary>Job 56: Employee → Reports lists the goals, log events, employee information and next review dates entered.</summary>
+    ''' <summary>Employee → Reports lists the goals, log events, employee information and next review dates entered.</summary>
     <Fact>
     Public Sub ReportsListWhatWasEntered()
         Appraisals()
@@ -286,7 +286,7 @@ Public Class ResultTests
         Assert.Equal(3, report("NEXT REVIEW").Rows.Count)
     End Sub
 
-    ''' <summary>Issue 6: the competency chart FrmReviewTrsEntry draws for a form with section 30 reaches the appraisal document.</summary>
+    ''' <summary>The competency chart FrmReviewTrsEntry draws for a form with section 30 reaches the appraisal document.</summary>
     <Fact>
     Public Sub CompetencyChartPictureReachesTheDocument()
         Program(admin:=True)

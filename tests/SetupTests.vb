@@ -1,7 +1,7 @@
 Imports CompPerformanceReview
 Imports PerformanceReview
 
-''' <summary>Tools → Setup (jobs 17–23): the setup dialogs driven through their own handlers, on a data folder copied from template/.</summary>
+''' <summary>Tools → Setup: the setup dialogs driven through their own handlers, on a data folder copied from template/.</summary>
 Public Class SetupTests
 
     <Fact>

@@ -1,7 +1,7 @@
 Imports CompPerformanceReview
 Imports PerformanceReview
 
-''' <summary>Start, sign-in, passwords, data folders and the database chores (jobs 1–11, 58–61), through the program's own forms and calls.</summary>
+''' <summary>Start, sign-in, passwords, data folders and the database chores, through the program's own forms and calls.</summary>
 Public Class StartupTests
 
     ''' <summary>Adds the employee Jane Doe (tree id 3) with the plain logon JANE / jpass.</summary>
