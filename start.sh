@@ -6,7 +6,7 @@ cd "$(dirname "$0")"
 if [ -n "${ARTIFACTS:-}" ]; then
   exe="$ARTIFACTS/bin/PerformanceReview/release/PerformanceReview.exe"; art=(-p:ArtifactsPath="$ARTIFACTS")
 else
-  exe=001_PerformanceReview/src/bin/Release/net48/PerformanceReview.exe; art=()
+  exe=PerformanceReview/bin/Release/net48/PerformanceReview.exe; art=()
 fi
 [ -f "$exe" ] || dotnet build PerformanceReview.sln -c Release -nologo -v q "${art[@]}"
 export MONO_IOMAP=all
