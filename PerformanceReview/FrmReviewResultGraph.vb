@@ -57,7 +57,7 @@ Public Class FrmReviewResultGraph
     Private iShowTab As Integer = -1
     ''' <summary>
     ''' True when the reviewed employee is the signed-in user. In that case the name of every other
-    ''' reviewer in the Comeptency category is replaced by a peer number.
+    ''' reviewer in the peer category is replaced by a peer number.
     ''' </summary>
     Private isForCurrentUser As Boolean = False
     ''' <summary>
@@ -152,10 +152,10 @@ Public Class FrmReviewResultGraph
         Dim iPeer As Integer = 0
 
         For Each r As DataRow In dt.Rows
-            ' Only rows in the Comeptency category are masked, and never the signed-in user's own
+            ' Only rows in the peer category are masked, and never the signed-in user's own
             ' row. A row is masked when peer names are not to be shown, or when the user is the
             ' reviewed employee.
-            If r("Category") = GlobalEnum.RatingCategory.Comeptency Then
+            If r("Category") = GlobalEnum.RatingCategory.Peer Then
                 If (Not isShowPeerName And r("ReviewerID") <> oUser.empTreeID) _
                    Or _
                    (isForCurrentUser And r("ReviewerID") <> oUser.empTreeID) _
@@ -217,7 +217,7 @@ Public Class FrmReviewResultGraph
             dr2("ReviewID") = r("ReviewID")
             dr2("ReviewerID") = r("ReviewerID")
 
-            If r("Category") = GlobalEnum.RatingCategory.Comeptency Then
+            If r("Category") = GlobalEnum.RatingCategory.Peer Then
 
                 If (Not isShowPeerName And r("ReviewerID") <> oUser.empTreeID) _
                    Or _
@@ -286,7 +286,7 @@ Public Class FrmReviewResultGraph
             dr2("ReviewerID") = r("ReviewerID")
 
 
-            If r("Category") = GlobalEnum.RatingCategory.Comeptency Then
+            If r("Category") = GlobalEnum.RatingCategory.Peer Then
 
                 If (Not isShowPeerName And r("ReviewerID") <> oUser.empTreeID) _
                    Or _
@@ -353,7 +353,7 @@ Public Class FrmReviewResultGraph
             dr3 = dtSumReview.NewRow
             dr3("ReviewerID") = r("ReviewerID")
 
-            If r("Category") = GlobalEnum.RatingCategory.Comeptency Then
+            If r("Category") = GlobalEnum.RatingCategory.Peer Then
                 If (Not isShowPeerName And r("ReviewerID") <> oUser.empTreeID) _
                    Or _
                    (isForCurrentUser And r("ReviewerID") <> oUser.empTreeID) _

@@ -30,7 +30,7 @@ End Enum
 Public Class GlobalEnum
     ''' <summary>Category of a review result row (as in AppraisalCategory): 1 is a peer, whose name is masked.</summary>
     Public Enum RatingCategory
-        Comeptency = 1
+        Peer = 1
     End Enum
 End Class
 
