@@ -231,9 +231,9 @@ Partial Public Class clsDocReview
         '** Added in the latest build (06/18/2012) **
         oRow("JobTitle") = dtrow("ReviewerTitle")
 
-        If dtrow("Category") = 0 Then
+        If dtrow("Category") = Employee.ReviewCategory.User Then
           oRow("ReviewType") = "SELF"
-        ElseIf dtrow("Category") = 1 Then
+        ElseIf dtrow("Category") = Employee.ReviewCategory.Peer Then
           oRow("ReviewType") = "PEER"
         Else
           oRow("ReviewType") = "MANAGER"

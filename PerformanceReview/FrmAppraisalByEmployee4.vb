@@ -347,9 +347,9 @@ Public Class FrmAppraisalByEmployee4
             Dim nodeC As New MyAppraisalNodeList
             ' In the user's own view, peer reviewers are always hidden behind a number, whatever
             ' isShowPeerName says.
-            If (Category = 1) And (stype = "MY") Then
+            If (Category = AppraisalCategory.Peer) And (stype = "MY") Then
                 nodeC = New MyAppraisalNodeList(c.Item("ReviewerID"), "Reviewed by PEER - " & id, c.Item("ReviewPeriodStartDate"), c.Item("ReviewPeriodEndDate"), GlobalVariable.oConfig.GetReviewStatus(c.Item("Status")))
-            ElseIf (Category = 1) And (Not GlobalVariable.isShowPeerName) Then
+            ElseIf (Category = AppraisalCategory.Peer) And (Not GlobalVariable.isShowPeerName) Then
                 If c.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID Then
                     nodeC = New MyAppraisalNodeList(c.Item("ReviewerID"), "Reviewed by PEER - " & id, c.Item("ReviewPeriodStartDate"), c.Item("ReviewPeriodEndDate"), GlobalVariable.oConfig.GetReviewStatus(c.Item("Status")))
                 Else

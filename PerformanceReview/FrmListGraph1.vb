@@ -112,11 +112,11 @@ Public Class FrmListGraph1
                 ' Category 1 rows are shown anonymously to users who are neither admin nor
                 ' manager. Admins and managers see them anonymously too unless isShowPeerName is
                 ' set. All other rows show ReviewerName.
-                If r.Item("Category") = 1 And Not (GlobalVariable.oUser.isAdmin Or GlobalVariable.oUser.isManager) Then
+                If r.Item("Category") = AppraisalCategory.Peer And Not (GlobalVariable.oUser.isAdmin Or GlobalVariable.oUser.isManager) Then
                     i += 1
                     node = New MyAppraisalNodeList(r.Item("ReviewerID"), "Reviewed by PEER - " & i, _
                                     r.Item("ReviewPeriodStartDate"), r.Item("ReviewPeriodEndDate"), GlobalVariable.oConfig.GetReviewStatus(r.Item("Status")))
-                ElseIf r.Item("Category") = 1 And Not GlobalVariable.isShowPeerName Then
+                ElseIf r.Item("Category") = AppraisalCategory.Peer And Not GlobalVariable.isShowPeerName Then
                     i += 1
                     node = New MyAppraisalNodeList(r.Item("ReviewerID"), "Reviewed by PEER - " & i, _
                                     r.Item("ReviewPeriodStartDate"), r.Item("ReviewPeriodEndDate"), GlobalVariable.oConfig.GetReviewStatus(r.Item("Status")))

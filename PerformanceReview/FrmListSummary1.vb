@@ -114,10 +114,10 @@ Public Class FrmListSummary1
                 Dim nAppraisal As New MyAppraisalNodeList
                 ' Users who are neither admin nor manager always see peers as numbered labels.
                 ' Admins and managers fall through to the next test.
-                If dr("Category") = 1 And (GlobalVariable.oUser.isAdmin = False And GlobalVariable.oUser.isManager = False) Then
+                If dr("Category") = AppraisalCategory.Peer And (GlobalVariable.oUser.isAdmin = False And GlobalVariable.oUser.isManager = False) Then
                     iPeer = iPeer + 1
                     nAppraisal = New MyAppraisalNodeList(dr("ReviewerID"), "Reviewed by PEER - " & iPeer, dr("ReviewPeriodStartDate"), dr("ReviewPeriodEndDate"), GlobalVariable.oConfig.GetReviewStatus(dr("Status")))
-                ElseIf dr("Category") = 1 And GlobalVariable.isShowPeerName = False Then
+                ElseIf dr("Category") = AppraisalCategory.Peer And GlobalVariable.isShowPeerName = False Then
                     iPeer = iPeer + 1
                     nAppraisal = New MyAppraisalNodeList(dr("ReviewerID"), "Reviewed by PEER - " & iPeer, dr("ReviewPeriodStartDate"), dr("ReviewPeriodEndDate"), GlobalVariable.oConfig.GetReviewStatus(dr("Status")))
                 Else
@@ -250,7 +250,7 @@ Public Class FrmListSummary1
         For Each dr As DataRow In dt.Rows
             Dim newRow As DataRow = newTbl.NewRow
             newRow("ReviewerID") = dr("ReviewerID")
-            If dr("Category") = 1 Then
+            If dr("Category") = AppraisalCategory.Peer Then
                 If GlobalVariable.oUser.isManager Or GlobalVariable.oUser.isAdmin Then
                     newRow("ReviewerName") = dr("ReviewerName")
                 Else
@@ -303,7 +303,7 @@ Public Class FrmListSummary1
         If GlobalVariable.oUser.isManager = False And GlobalVariable.oUser.isAdmin = False Then
             iPeer = 0
             For Each dr As DataRow In dtReviewers.Rows
-                If dr("Category") = 1 Then
+                If dr("Category") = AppraisalCategory.Peer Then
                     iPeer = iPeer + 1
                     dr("ReviewerName") = "PEER - " & iPeer
 
@@ -346,7 +346,7 @@ Public Class FrmListSummary1
             Dim tbRow As DataRow = dtScore.NewRow()
             tbRow("ReviewerID") = dr("ReviewerID")
 
-            If dr("Category") = 1 Then
+            If dr("Category") = AppraisalCategory.Peer Then
                 If GlobalVariable.oUser.isManager Or GlobalVariable.oUser.isAdmin Then
                     tbRow("ReviewerName") = dr("ReviewerName")
                 Else

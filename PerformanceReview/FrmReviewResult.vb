@@ -116,7 +116,7 @@ Public Class FrmReviewResult
         ' on in list order when peer names are hidden or the review is about the current user.
         ' Only the in-memory rows change, and these are the names the headers show.
         For Each dr In dt.Rows
-            If dr.Item("Category") = 1 Then
+            If dr.Item("Category") = AppraisalCategory.Peer Then
                 If (Not GlobalVariable.isShowPeerName And dr.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID) Or (Me.isForCurrentUser And dr.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID) Then
                     I_Av_Peer += 1
                     dr.Item("ReviewerName") = "PEER - " & I_Av_Peer
@@ -165,7 +165,7 @@ Public Class FrmReviewResult
 
             ' Peer relabelling here uses its own counter, restarted for this query, so labels
             ' follow this query's row order.
-            If dr1.Item("Category") = 1 Then
+            If dr1.Item("Category") = AppraisalCategory.Peer Then
                 If (Not GlobalVariable.isShowPeerName And dr1.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID) Or (Me.isForCurrentUser And dr1.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID) Then
                     Av_Count += 1
                     dr.Item("ReviewerName") = "PEER - " & Av_Count
@@ -358,7 +358,7 @@ Public Class FrmReviewResult
                 dri.Item("ReviewID") = drEl.Item("ReviewID")
                 dri.Item("Seq") = drEl.Item("Seq")
                 dri.Item("ReviewerID") = drEl.Item("ReviewerID")
-                If drEl.Item("Category") = 1 Then
+                If drEl.Item("Category") = AppraisalCategory.Peer Then
                     If (Not GlobalVariable.isShowPeerName And drEl.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID) Or (Me.isForCurrentUser And drEl.Item("ReviewerID") <> GlobalVariable.oUser.empTreeID) Then
                         I_Av_peer += 1
                         dri.Item("ReviewerName") = "PEER - " & I_Av_peer
