@@ -149,7 +149,6 @@ Partial Public Class clsDocReview
     ''' DocumentIsInUsed report the document as free.
     ''' </summary>
     Function ReleaseLockReviewDocument(ByVal ReviewID As Long, ByVal seq As Byte) As Boolean
-        Dim strSql As String
         _Errmsg = ""
         Try
             oDB.ExecuteNonQuery("update ReviewInfo set ReviewInUseByUserID='' where reviewID = " & ReviewID & " and seq = " & seq)
@@ -169,7 +168,6 @@ Partial Public Class clsDocReview
     ''' DocumentIsInUsed first when the current holder matters.
     ''' </summary>
     Function LockReviewDocument(ByVal userid As String, ByVal ReviewID As Long, ByVal seq As Byte) As Boolean
-        Dim strSql As String
         _Errmsg = ""
         Try
             ' Single quotes in userid are doubled so the value stays inside the SQL literal; for

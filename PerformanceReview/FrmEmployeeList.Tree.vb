@@ -115,7 +115,6 @@ Partial Public Class FrmEmployeeList
     Public Sub ShowEmployeeList()
         tvEmp.Nodes.Clear()
         My.Application.DoEvents()
-        Dim sString As String
         Dim aRows() As DataRow
         Dim dt As DataTable = Nothing
         ' IIf turns the status combo into a flag: the first entry passes 1 and any other entry

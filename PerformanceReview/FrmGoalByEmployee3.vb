@@ -425,7 +425,6 @@ Public Class FrmGoalByEmployee3
             rslt = oEmpGoal.GetGoalList(CInt(empID), tblGoalList)
         End If
         Dim CatID As Int32
-        Dim CatGoal As String
         Dim pGoal As MyGoalNodeList
         If rslt Then
             Dim pDtArr() As DataRow

@@ -193,7 +193,6 @@ Module GlobalFunctions
             ' The same DataTable is refilled with subgroups here, which works because the employee
             ' rows were already copied into oRet.
             If oEmp.GetGroupList(GroupID, dt) Then
-                Dim Hasil As String = ""
                 For Each dr As DataRow In dt.Rows
                     ' Each recursive call uses its own DataTable, so the loop over this dt is not
                     ' disturbed.

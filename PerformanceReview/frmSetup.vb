@@ -53,7 +53,6 @@ Public Class frmSetup
         ErrorSave = False
     End Function
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        Dim oRec As ConfigurationRecord
         ' The logo is checked before anything is copied, so a bad path leaves oConfig untouched
         ' and the dialog open. A blank path skips the check and saves an empty LogoPath.
         If txtLogoPath.Text.Trim <> "" Then
