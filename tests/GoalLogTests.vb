@@ -129,6 +129,15 @@ Public Class GoalLogTests
             Dim seen = Driving(Sub() f.RemoveGoal.PerformClick(), Press("Yes"))
             Assert.StartsWith("Are you sure want to delete the goal Titled 'Close in 5 days'", seen(0))
             Assert.Empty(Rows(f.tv)(ed))
+            ' deleted from the All list, the list stays All
+            Goal(ed, "Call back in a day", 1, 1)
+            f.btnALL.PerformClick()
+            row = f.tv.Nodes.Cast(Of MyNodeEmpName)().First(Function(n) n.EmployeeTreeID = ed)
+            row.Expand()
+            f.tv.SelectedNode = row.Nodes(0)
+            Driving(Sub() f.RemoveGoal.PerformClick(), Press("Yes"))
+            Assert.True(f.btnALL.Pushed)
+            Assert.Empty(Rows(f.tv)(ed))
         End Using
         Dim t As DataTable = Nothing
         Assert.True(oEmpGoal.GetEmpGoal(id, t))
