@@ -752,8 +752,12 @@ Partial Public Class clsDocReview
     ''' </summary>
     Private Sub LoadSummary()
         _dtSummary.Rows.Clear()
+        ' Summary rows are created only when a form is loaded, and only for the sections handled
+        ' below.
         If ReviewFormID() > 0 Then
             For Each oRow As DataRow In FormDesigner.FormSections.Rows
+                ' Only section IDs 22 and 24 get summary rows: 22 is labelled "Competencies" and
+                ' 24 "Current Goals"; every other section is skipped.
                 If oRow("SectionID") = 22 Or oRow("SectionID") = 24 Then
                     Dim nRow As DataRow = _dtSummary.NewRow
                     If oRow("SectionID") = 22 Then
@@ -762,7 +766,10 @@ Partial Public Class clsDocReview
                         nRow("Section") = "Current Goals"
                     End If
                     nRow("SectionID") = oRow("SectionID")
+                    ' A null SectionWeight is stored as 0 so the Double column always has a value.
                     nRow("Weight") = IIf(IsDBNull(oRow("SectionWeight")), 0, oRow("SectionWeight"))
+                    ' For example, a SectionWeight of 40 gives "40%", and a null weight gives
+                    ' "0%".
                     nRow("WeightText") = IIf(IsDBNull(oRow("SectionWeight")), 0, oRow("SectionWeight")) & "%"
                     nRow("RatingVal") = 0
                     nRow("Rating") = ""
@@ -894,31 +901,7 @@ Partial Public Class clsDocReview
             .Add(New DataColumn("SectionID", Type.GetType("System.Int16")))
         End With
 
-        ' Summary rows are created only when a form is loaded, and only for the sections handled
-        ' below.
-        If ReviewFormID() > 0 Then
-            For Each oRow As DataRow In FormDesigner.FormSections.Rows
-                ' Only section IDs 22 and 24 get summary rows: 22 is labelled "Competencies" and
-                ' 24 "Current Goals"; every other section is skipped.
-                If oRow("SectionID") = 22 Or oRow("SectionID") = 24 Then
-                    Dim nRow As DataRow = _dtSummary.NewRow
-                    If oRow("SectionID") = 22 Then
-                        nRow("Section") = "Competencies"
-                    Else
-                        nRow("Section") = "Current Goals"
-                    End If
-                    nRow("SectionID") = oRow("SectionID")
-                    ' A null SectionWeight is stored as 0 so the Double column always has a value.
-                    nRow("Weight") = IIf(IsDBNull(oRow("SectionWeight")), 0, oRow("SectionWeight"))
-                    ' For example, a SectionWeight of 40 gives "40%", and a null weight gives
-                    ' "0%".
-                    nRow("WeightText") = IIf(IsDBNull(oRow("SectionWeight")), 0, oRow("SectionWeight")) & "%"
-                    nRow("RatingVal") = 0
-                    nRow("Rating") = ""
-                    _dtSummary.Rows.Add(nRow)
-                End If
-            Next
-        End If
+        LoadSummary()
 
         ' Factor ratings start empty; IDs, codes and rates are held as Int16.
         _dtRating = New DataTable()
