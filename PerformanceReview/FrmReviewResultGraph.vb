@@ -622,8 +622,7 @@ Public Class FrmReviewResultGraph
             average = Math.Round(totalResult / cntResult, 3)
             If Double.IsNaN(average) Then average = 0
 
-            ' The table stores 0 in place of NaN.
-            dr("Average") = IIf(Double.IsNaN(average), 0, Math.Round(average, 4, MidpointRounding.AwayFromZero))
+            dr("Average") = Math.Round(average, 4, MidpointRounding.AwayFromZero)
             dtWS.Rows.Add(dr)
             ' After the inner loop iRowSel equals the number of reviewers, so this cell is in the
             ' Average column.
