@@ -147,7 +147,11 @@ Partial Public Class clsDocReview
                 While (1 = 1)
                     recordAdded = recordAdded + 1
                     reviewDocID = reviewDocID + 1
-                    cmd.CommandText = "insert into ReviewInfo (ReviewID, Seq, EmployeeTreeID, EmployeeName, ReviewerID, " & "ReviewPeriodEndDate, ReviewPeriodStartDate, ReviewName, Gender, JobTitle, JobCode, Department, " & "Division, Location, ReviewerName, ReviewerTitle, LastReviewDate, NextReviewDate, Salary, " & "SalaryCur, Frequency, SalaryGrade, Exempt, UserDefined1, UserDefined2,UserDefined3, " & "UserDefined4, ReviewFormName, ReviewFormID, ElementsSectionOverallRating, " & "ElementsSectionOverallRatingText, GoalsSectionOverallRating, GoalsSectionOverallRatingText, " & "SummarySectionOverallRating, SummarySectionOverallRatingText, ElementsSectionWeight, " & "GoalsSectionWeight, ReviewDocument, ReviewInUseByUserID, ElementVersion, completed, " & "status, category, CreatedDate, GroupReviewID, EmpComment, RevComment " & " ) values (" & reviewDocID & ", 0, " & EmployeeTreeID & ", '" & EmployeeName.Replace("'", "''") & "', '" & ReviewerID & "', " & "#" & VB6.Format(EndDate, "yyyy-MM-dd") & "#, #" & VB6.Format(StartDate, "yyyy-MM-dd") & "#, '" & ReviewName.Replace("'", "''") & "', " & Gender & ", '" & JobTitle.Replace("'", "''") & "', '" & JobCode & "', '" & Department.Replace("'", "''") & "', '" & Division.Replace("'", "''") & "', '" & Location.Replace("'", "''") & "', '" & ReviewerName.Replace("'", "''") & "', " & "'" & ReviewerTitle.Replace("'", "''") & "', " & "#" & VB6.Format(LastReviewDate, "yyyy-MM-dd") & "#, #" & VB6.Format(NextReviewDate, "yyyy-MM-dd") & "#, " & Salary & ", " & "'" & SalaryCur & "', '" & Frequency & "', '" & SalaryGrade & "', " & "'" & taxstatus & "', '" & UDF1.Replace("'", "''") & "', '" & UDF2.Replace("'", "''") & "', '" & UDF3.Replace("'", "''") & "', " & "'" & UDF4.Replace("'", "''") & "', '" & ReviewFormName.Replace("'", "''") & "', " & ReviewFormID & ", " & "'" & strElementsSectionOverallRating & "', '" & strElementsSectionOverallRatingText & "', '" & strGoalsSectionOverallRating & "', " & "'" & strGoalsSectionOverallRatingText & "', '" & strSummarySectionOverallRating & "', '" & strSummarySectionOverallRatingText & "', " & "'" & ElementsSectionWeight & "', '" & GoalsSectionWeight & "', '" & ReviewDocument.Replace("'", "''") & "', " & "'" & strUserID & "', '" & ElementVersion & "', " & Completed & ", " & ReviewStatus & ", " & reviewInfoSeq & ", " & "#" & VB6.Format(Date.Now, "yyyy-MM-dd hh:mm:ss") & "#, " & reviewGroupID & ", '" & strEmpComment.Replace("'", "''") & "', " & "'" & strRevComment.Replace("'", "''") & "' )"
+                    cmd.CommandText = "insert into ReviewInfo (ReviewID, Seq, EmployeeTreeID, EmployeeName, ReviewerID, " & "ReviewPeriodEndDate, ReviewPeriodStartDate, ReviewName, Gender, JobTitle, JobCode, Department, " & "Division, Location, ReviewerName, ReviewerTitle, LastReviewDate, NextReviewDate, Salary, " & "SalaryCur, Frequency, SalaryGrade, Exempt, UserDefined1, UserDefined2,UserDefined3, " & "UserDefined4, ReviewFormName, ReviewFormID, ElementsSectionOverallRating, " & "ElementsSectionOverallRatingText, GoalsSectionOverallRating, GoalsSectionOverallRatingText, " & "SummarySectionOverallRating, SummarySectionOverallRatingText, ElementsSectionWeight, " & "GoalsSectionWeight, ReviewDocument, ReviewInUseByUserID, ElementVersion, completed, " & "status, category, CreatedDate, GroupReviewID, EmpComment, RevComment " & " ) values (" & reviewDocID & ", 0, " & EmployeeTreeID & ", '" & EmployeeName.Replace("'", "''") & "', ?, " & "#" & VB6.Format(EndDate, "yyyy-MM-dd") & "#, #" & VB6.Format(StartDate, "yyyy-MM-dd") & "#, '" & ReviewName.Replace("'", "''") & "', " & Gender & ", '" & JobTitle.Replace("'", "''") & "', ?, '" & Department.Replace("'", "''") & "', '" & Division.Replace("'", "''") & "', '" & Location.Replace("'", "''") & "', '" & ReviewerName.Replace("'", "''") & "', " & "'" & ReviewerTitle.Replace("'", "''") & "', " & "#" & VB6.Format(LastReviewDate, "yyyy-MM-dd") & "#, #" & VB6.Format(NextReviewDate, "yyyy-MM-dd") & "#, " & Salary & ", " & "?, ?, ?, " & "?, '" & UDF1.Replace("'", "''") & "', '" & UDF2.Replace("'", "''") & "', '" & UDF3.Replace("'", "''") & "', " & "'" & UDF4.Replace("'", "''") & "', '" & ReviewFormName.Replace("'", "''") & "', " & ReviewFormID & ", " & "?, ?, ?, " & "?, ?, ?, " & "?, ?, '" & ReviewDocument.Replace("'", "''") & "', " & "?, ?, " & Completed & ", " & ReviewStatus & ", " & reviewInfoSeq & ", " & "#" & VB6.Format(Date.Now, "yyyy-MM-dd hh:mm:ss") & "#, " & reviewGroupID & ", '" & strEmpComment.Replace("'", "''") & "', " & "'" & strRevComment.Replace("'", "''") & "' )"
+                    cmd.Parameters.Clear()
+                    For Each v As String In New String() {ReviewerID, JobCode, SalaryCur, Frequency, SalaryGrade, taxstatus, strElementsSectionOverallRating, strElementsSectionOverallRatingText, strGoalsSectionOverallRating, strGoalsSectionOverallRatingText, strSummarySectionOverallRating, strSummarySectionOverallRatingText, ElementsSectionWeight, GoalsSectionWeight, strUserID, ElementVersion}
+                        AddTextParameter(cmd, v)
+                    Next
                     rowUpdated = cmd.ExecuteNonQuery()
                     If rowUpdated = 1 Then
                         rowDeleted = 1
@@ -164,7 +168,11 @@ Partial Public Class clsDocReview
                 cmd.CommandText = "select GroupReviewID from ReviewInfo where reviewID = " & revObjID
                 reviewGroupID = cmd.ExecuteScalar
 
-                cmd.CommandText = "update ReviewInfo set EmployeeName = '" & EmployeeName.Replace("'", "''") & "', " & "ReviewerID = '" & ReviewerID.Replace("'", "''") & "', " & "ReviewPeriodEndDate = #" & VB6.Format(EndDate, "yyyy-MM-dd") & "#, ReviewPeriodStartDate = #" & VB6.Format(StartDate, "yyyy-MM-dd") & "#, ReviewName = '" & ReviewName.Replace("'", "''") & "', " & "Gender = " & Gender & ", JobTitle = '" & JobTitle.Replace("'", "''") & "', " & "JobCode = '" & JobCode & "', Department = '" & Department.Replace("'", "''") & "', " & "Division = '" & Division.Replace("'", "''") & "'," & "Location = '" & Location.Replace("'", "''") & "', ReviewerName = '" & ReviewerName.Replace("'", "''") & "', " & "ReviewerTitle = '" & ReviewerTitle.Replace("'", "''") & " ', LastReviewDate = #" & VB6.Format(LastReviewDate, "yyyy-MM-dd") & "#, " & "NextReviewDate = #" & VB6.Format(NextReviewDate, "yyyy-MM-dd") & "#, Salary = " & Salary & ", " & "SalaryCur ='" & SalaryCur & "', Frequency ='" & Frequency & "', " & "SalaryGrade = '" & SalaryGrade & "', Exempt = '" & taxstatus & "', " & "UserDefined1 = '" & UDF1.Replace("'", "''") & "', UserDefined2 = '" & UDF2.Replace("'", "''") & "', " & "UserDefined3 = '" & UDF3.Replace("'", "''") & "', UserDefined4 = '" & UDF4.Replace("'", "''") & "', " & "ReviewFormName = '" & ReviewFormName.Replace("'", "''") & "', ReviewFormID = " & ReviewFormID & ", " & "ElementsSectionOverallRating = '" & strElementsSectionOverallRating & "', " & "ElementsSectionOverallRatingText = '" & strElementsSectionOverallRatingText & "', " & "GoalsSectionOverallRating = '" & strGoalsSectionOverallRating & "', " & "GoalsSectionOverallRatingText = '" & strGoalsSectionOverallRatingText & "', " & "SummarySectionOverallRating = '" & strSummarySectionOverallRating & "', " & "SummarySectionOverallRatingText = '" & strSummarySectionOverallRatingText & "', " & "ElementsSectionWeight = '" & ElementsSectionWeight & "', GoalsSectionWeight = '" & GoalsSectionWeight & "', " & "ReviewDocument = '" & ReviewDocument.Replace("'", "''") & "', " & "ReviewInUseByUserID = '" & ReviewInUseByUserID & "', " & "ElementVersion = '" & ElementVersion & "', completed = " & Completed & ", " & "status = " & ReviewStatus & ", EmpComment = '" & strEmpComment.Replace("'", "''") & "', " & "RevComment = '" & strRevComment.Replace("'", "''") & "'  where reviewID = " & revObjID & " and seq = 0"
+                cmd.CommandText = "update ReviewInfo set EmployeeName = '" & EmployeeName.Replace("'", "''") & "', " & "ReviewerID = '" & ReviewerID.Replace("'", "''") & "', " & "ReviewPeriodEndDate = #" & VB6.Format(EndDate, "yyyy-MM-dd") & "#, ReviewPeriodStartDate = #" & VB6.Format(StartDate, "yyyy-MM-dd") & "#, ReviewName = '" & ReviewName.Replace("'", "''") & "', " & "Gender = " & Gender & ", JobTitle = '" & JobTitle.Replace("'", "''") & "', " & "JobCode = ?, Department = '" & Department.Replace("'", "''") & "', " & "Division = '" & Division.Replace("'", "''") & "'," & "Location = '" & Location.Replace("'", "''") & "', ReviewerName = '" & ReviewerName.Replace("'", "''") & "', " & "ReviewerTitle = '" & ReviewerTitle.Replace("'", "''") & " ', LastReviewDate = #" & VB6.Format(LastReviewDate, "yyyy-MM-dd") & "#, " & "NextReviewDate = #" & VB6.Format(NextReviewDate, "yyyy-MM-dd") & "#, Salary = " & Salary & ", " & "SalaryCur = ?, Frequency = ?, " & "SalaryGrade = ?, Exempt = ?, " & "UserDefined1 = '" & UDF1.Replace("'", "''") & "', UserDefined2 = '" & UDF2.Replace("'", "''") & "', " & "UserDefined3 = '" & UDF3.Replace("'", "''") & "', UserDefined4 = '" & UDF4.Replace("'", "''") & "', " & "ReviewFormName = '" & ReviewFormName.Replace("'", "''") & "', ReviewFormID = " & ReviewFormID & ", " & "ElementsSectionOverallRating = ?, " & "ElementsSectionOverallRatingText = ?, " & "GoalsSectionOverallRating = ?, " & "GoalsSectionOverallRatingText = ?, " & "SummarySectionOverallRating = ?, " & "SummarySectionOverallRatingText = ?, " & "ElementsSectionWeight = ?, GoalsSectionWeight = ?, " & "ReviewDocument = '" & ReviewDocument.Replace("'", "''") & "', " & "ReviewInUseByUserID = ?, " & "ElementVersion = ?, completed = " & Completed & ", " & "status = " & ReviewStatus & ", EmpComment = '" & strEmpComment.Replace("'", "''") & "', " & "RevComment = '" & strRevComment.Replace("'", "''") & "'  where reviewID = " & revObjID & " and seq = 0"
+                cmd.Parameters.Clear()
+                For Each v As String In New String() {JobCode, SalaryCur, Frequency, SalaryGrade, taxstatus, strElementsSectionOverallRating, strElementsSectionOverallRatingText, strGoalsSectionOverallRating, strGoalsSectionOverallRatingText, strSummarySectionOverallRating, strSummarySectionOverallRatingText, ElementsSectionWeight, GoalsSectionWeight, ReviewInUseByUserID, ElementVersion}
+                    AddTextParameter(cmd, v)
+                Next
                 rowUpdated = cmd.ExecuteNonQuery
                 If rowUpdated < 1 Then Err.Raise(902, , "Fail to save review info. No updated.")
                 If rowUpdated > 1 Then Err.Raise(902, , "Fail to save review info. Many record updated.")
@@ -238,36 +246,40 @@ Partial Public Class clsDocReview
                             ") values " & _
                             "(" & revObjID & ", " & recordAdded & ", " & EmployeeTreeID & ", " & _
                             "'" & EmployeeName.Replace("'", "''") & "', " & _
-                            "'" & dr.Item("EmployeeTreeID") & "', #" & _
+                            "?, #" & _
                             VB6.Format(EndDate, "yyyy-MM-dd") & "#, " & "#" & VB6.Format(StartDate, "yyyy-MM-dd") & "#, " & _
                             "'" & ReviewName.Replace("'", "''") & "', " & Gender & ", '" & JobTitle.Replace("'", "''") & "', " & _
-                            "" & "'" & JobCode & "', " & _
+                            "" & "?, " & _
                             "'" & Department.Replace("'", "''") & "', '" & Division.Replace("'", "''") & "', " & _
                             "'" & Location.Replace("'", "''") & "', " & _
                             "'" & dr.Item("FullName").ToString.Replace("'", "''") & "', " & _
                             "'" & dr.Item("JobTitle").ToString.Replace("'", "''") & "', " & _
                             "#" & VB6.Format(LastReviewDate, "yyyy-MM-dd") & "#, " & _
                             "#" & VB6.Format(NextReviewDate, "yyyy-MM-dd") & "#, " & Salary & ", " & _
-                            "'" & SalaryCur & "', '" & Frequency & "', '" & SalaryGrade & "', " & _
-                            "" & "'" & taxstatus & "', " & _
+                            "?, ?, ?, " & _
+                            "" & "?, " & _
                             "'" & UDF1.Replace("'", "''") & "', '" & UDF2.Replace("'", "''") & "', " & _
                             "'" & UDF3.Replace("'", "''") & "', " & "'" & UDF4.Replace("'", "''") & "', " & _
                             "'" & ReviewFormName.Replace("'", "''") & "', " & ReviewFormID & ", " & _
-                            "" & "'" & strElementsSectionOverallRating & "', " & _
-                            "'" & strElementsSectionOverallRatingText & "', " & _
-                            "'" & strGoalsSectionOverallRating & "', " & _
-                            "" & "'" & strGoalsSectionOverallRatingText & "', " & _
-                            "'" & strSummarySectionOverallRating & "', " & _
-                            "'" & strSummarySectionOverallRatingText & "', " & _
-                            "" & "'" & ElementsSectionWeight & "', " & _
-                            "'" & GoalsSectionWeight & "', " & _
+                            "" & "?, " & _
+                            "?, " & _
+                            "?, " & _
+                            "" & "?, " & _
+                            "?, " & _
+                            "?, " & _
+                            "" & "?, " & _
+                            "?, " & _
                             "'" & ReviewDocument.Replace("'", "''") & "', " & _
-                            "'', " & "" & "'" & ElementVersion & "', " & _
+                            "'', " & "" & "?, " & _
                             Completed & ", " & ReviewStatus & ", " & reviewInfoSeq & ", " & _
                             "#" & VB6.Format(Date.Now, "yyyy-MM-dd hh:mm:ss") & "#, " & reviewGroupID & ", " & _
                             "" & "'" & strEmpComment.Replace("'", "''") & "', " & _
                             "'" & strRevComment.Replace("'", "''") & "' " & _
                             " " & ")"
+                        cmd.Parameters.Clear()
+                        For Each v As String In New String() {dr.Item("EmployeeTreeID").ToString, JobCode, SalaryCur, Frequency, SalaryGrade, taxstatus, strElementsSectionOverallRating, strElementsSectionOverallRatingText, strGoalsSectionOverallRating, strGoalsSectionOverallRatingText, strSummarySectionOverallRating, strSummarySectionOverallRatingText, ElementsSectionWeight, GoalsSectionWeight, ElementVersion}
+                            AddTextParameter(cmd, v)
+                        Next
                         rowUpdated = cmd.ExecuteNonQuery()
                         If rowUpdated > 1 Then
                             Err.Raise(902, , "Fail to save review info. Many record inserted.")
@@ -282,6 +294,7 @@ Partial Public Class clsDocReview
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
             'End Add Seq object and Self Assessment 20111003
 
+            cmd.Parameters.Clear()
             cmd.CommandText = "delete from ReviewRatings_elements where reviewID = " & revObjID
             cmd.ExecuteNonQuery()
 
