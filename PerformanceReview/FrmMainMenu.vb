@@ -401,9 +401,9 @@ Public Class FrmMainMenu
     End Sub
 
     Private Sub btnPerformanceAppraisal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPerformanceAppraisal.Click
-        ' Clicking while the appraisal list is already current does nothing, so its list is not
-        ' reloaded.
-        If iPrevMenu = 4 Then Exit Sub
+        ' Clicking while the appraisal list is already in front does nothing, so its list is not
+        ' reloaded; an appraisal document opened from it is left through ShowFormMenu.
+        If iPrevMenu = 4 AndAlso SplitContainer3.Panel2.Controls(0).Name <> "FrmReviewTrs" Then Exit Sub
 
         ToggleButton(4)
         Dim mForm As FrmAppraisalByEmployee4 = New FrmAppraisalByEmployee4
@@ -460,6 +460,7 @@ Public Class FrmMainMenu
                     ' On No, the buttons go back to the section that was showing and the caller
                     ' stops.
                     ToggleButton(iPrevMenu)
+                    Me.SplitContainer3.Panel2.ResumeLayout()
                     Return False
                 End If
             End If
@@ -501,6 +502,7 @@ Public Class FrmMainMenu
                     MsgBox(ex.Message, pMsgInfo, MsgBoxTitle)
                 End If
                 SplitContainer3.Panel2.Controls.Remove(frm)
+                Me.SplitContainer3.Panel2.ResumeLayout()
                 Return False
             End Try
             frm.BringToFront()
@@ -516,6 +518,8 @@ Public Class FrmMainMenu
                 mtool.GripStyle = ToolStripGripStyle.Hidden
             End If
             mtool.Name = frm.Name.Trim & "_toolstrip1"
+            ' As for a form already embedded, only the new strip stays shown.
+            For Each c As Control In PnlFormMenu.Controls : c.Hide() : Next
             PnlFormMenu.Controls.Add(mtool)
         Else
             ' For a form already embedded, its strip is shown and every other strip in the panel

@@ -90,6 +90,7 @@ Public Class AppraisalTests
         Dim trs = Started(Sub(f)
                               enabled = f.Enabled ' it was shown once already, then hidden for ShowDialog
                               CType(f, FrmReviewTrsEntry).txtEmpComment.Text = "Tom's own view."
+                              CType(f, FrmReviewTrsEntry).txtSalaryGrade.Text = "B'2"
                               SaveUnrated(0)(f)
                           End Sub, SaveUnrated(1), SaveUnrated(2))
         Assert.True(enabled)
@@ -101,6 +102,7 @@ Public Class AppraisalTests
         Assert.Contains("Staff, Tom", CStr(rows.Rows(0)("ReviewDocument")))
         Assert.Contains("Tom's own view.", CStr(rows.Rows(0)("ReviewDocument")))
         Assert.True(CBool(rows.Rows(0)("Gender"))) ' Tom is male
+        Assert.Equal({"B'2", "B'2"}, Db("select SalaryGrade from ReviewInfo order by Seq").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
         Done(trs)
         Assert.Equal("", Db("select ReviewInUseByUserID from ReviewInfo where Seq = 0").Rows(0)(0))
     End Sub
@@ -128,6 +130,30 @@ Public Class AppraisalTests
         Assert.Equal("tom", Db("select ReviewInUseByUserID from ReviewInfo where Seq = 1").Rows(0)(0))
         Done(trs)
         Assert.Equal("", Db("select ReviewInUseByUserID from ReviewInfo where Seq = 1").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub AppraisalOpenedInTheMainWindowIsLeftThroughTheSectionButtons()
+        Program()
+        Dim saved = Started(SaveUnrated), id = saved.ReviewID
+        Done(saved)
+        Using main As New FrmMainMenu
+            Messages(Sub() main.Show())
+            Dim panel = main.SplitContainer3.Panel2, strips = main.SplitContainer2.Panel2
+            Messages(Sub() main.btnEmployee.PerformClick())
+            Messages(Sub() main.btnPerformanceAppraisal.PerformClick())
+            Assert.Equal({"FrmAppraisalByEmployee4_toolstrip1"}, strips.Controls.Cast(Of Control)().Where(Function(c) c.Visible).Select(Function(c) c.Name))
+            Driving(Sub() GlobalFunctions.EditingAppraisal(id, 0), Sub(f) f.Close())
+            Assert.Equal("FrmReviewTrs", panel.Controls(0).Name)
+            ' No keeps the document; Yes closes it and shows the list again
+            Assert.Equal({"Do you wish to close this performance appraisal document?"}, Answering(Sub() main.btnGoal.PerformClick(), "No"))
+            Assert.Equal("FrmReviewTrs", panel.Controls(0).Name)
+            Assert.Equal({"Do you wish to close this performance appraisal document?"}, Answering(Sub() main.btnPerformanceAppraisal.PerformClick(), "Yes"))
+            Assert.Equal("FrmAppraisalByEmployee4", panel.Controls(0).Name)
+            ' the panel still lays out: the goal list fills it
+            Messages(Sub() main.btnGoal.PerformClick())
+            Assert.Equal(panel.ClientSize, panel.Controls(0).Size)
+        End Using
     End Sub
 
     ''' <summary>Rates the selected competency in FrmCompetencyRating with its two sliders at a and b.</summary>
