@@ -137,9 +137,7 @@ Public Class FormReviewDesigner
     End Property
     Public Property IncludeNumeric() As Boolean
         Get
-            Dim b As Boolean
-            b = b
-            Return b
+            Return _IncludeNumeric
         End Get
         Set(ByVal value As Boolean)
             _IncludeNumeric = value
@@ -472,11 +470,10 @@ Public Class FormReviewDesigner
         If vdbConfig.Trim <> "" Then
             _dbConfig = vdbConfig
         Else
-            ' When vdbConfig is not given, the config path is the text of vdbPath before its last
-            ' backslash with forms.mdb appended. A path with no backslash gives -1 here, and
-            ' Substring throws out of the constructor.
+            ' When vdbConfig is not given, the config path is the text of vdbPath up to its last
+            ' backslash with forms.mdb appended; a path with no backslash gives forms.mdb alone.
             Dim L As Integer = vdbPath.LastIndexOf("\")
-            _dbConfig = vdbPath.Substring(0, L) & "forms.mdb"
+            _dbConfig = vdbPath.Substring(0, L + 1) & "forms.mdb"
         End If
         ' oDB is always Nothing at this point in a new instance, and InitializeData replaces this
         ' object straight away.

@@ -78,6 +78,7 @@ Public Class DesignerTests
             Assert.Equal(3, f.dgSelectedCompetency.Rows.Count)
             Assert.Equal(3, f.dgCompetencyWeights.Rows.Count)
             Assert.Equal(5D, f.numLevel.Value)
+            Assert.True(f.cbIncludeNumeric.Checked) ' Numeric Ratings, as the new form had it
             Assert.Equal("Outstanding", f.cboRate1.Text)
             Assert.Equal("60%", f.dgSectionWeight.Rows(0).Cells(1).Value)
             ' objectives moved last and a four-level scale: both come back as saved, and again after a second save
