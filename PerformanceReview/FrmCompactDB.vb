@@ -14,6 +14,8 @@ Public Class FrmCompactDB
     End Sub
 
     Private Sub btnProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcess.Click
+        ' The DoEvents calls below would otherwise run a second click on the objects cleared here.
+        btnProcess.Enabled = False
 
         '---------- prepare ------------------------
         If GlobalVariable.oConfig.Database.Connection.State = ConnectionState.Open Then GlobalVariable.oConfig.Database.Connection.Close()

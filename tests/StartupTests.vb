@@ -206,6 +206,7 @@ Public Class StartupTests
         AddJane(data)
         oUser = LogOn("JANE", "jpass")
         Dim frm As New FrmCompactDB
+        AddHandler frm.lblMsg.TextChanged, Sub() frm.btnProcess.PerformClick() ' clicked again while it runs
         Dim seen = Messages(Sub() frm.ShowDialog(), Sub(d) frm.btnProcess.PerformClick())
         Assert.Equal({"Finish"}, seen.ToArray())
         Assert.Equal("JANE", oUser.UserID)
