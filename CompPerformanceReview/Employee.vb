@@ -486,7 +486,8 @@ Public Class Employee
          Dim oTblDetail As New DataTable
          oTblDetail = oDBDetail.GetDataTable(strQuery)
 
-         For Each rowDetail As DataRow In oTblDetail.Rows
+         ' Only an employee whose next review falls within dueDays of ComparedDate, or before it, is due.
+         For Each rowDetail As DataRow In oTblDetail.Select("NextReviewDate <= #" & ComparedDate.AddDays(dueDays).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "#")
             Dim newRow As DataRow = oTbl.NewRow
             newRow("employeeTreeID") = rowDetail("employeeTreeID")
             Dim empTreeStruct As New RecEmpTree

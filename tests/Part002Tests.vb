@@ -34,6 +34,16 @@ Public Class Part002Tests
     End Sub
 
     <Fact>
+    Public Sub EmployeesDueForReviewAreThoseWithinTheDays()
+        Program(admin:=True)
+        Dim soon = Person("Ann", "Soon", False, False, #3/10/2026#), late = Person("Ben", "Late", False, False, #2/1/2026#)
+        Person("Cy", "Later", False, False, #6/1/2026#)
+        Dim due As DataTable = Nothing
+        Assert.True(oEmp.GetEmployeeDueReview(#3/1/2026#, 30, due), oEmp.ErrMessage)
+        Assert.Equal({late, soon}, due.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("employeeTreeID"))))
+    End Sub
+
+    <Fact>
     Public Sub ReviewFormIsReadWithItsParts()
         Dim dir = NewDataFolder()
         Dim form As New FormReviewDesigner(dir & "\Forms.kpd", dir & "\PRConfig.kpd")
